@@ -1,0 +1,4 @@
+Partial Public Class frmMain
+    Inherits DevComponents.DotNetBar.Office2007RibbonForm
+
+End Class
