@@ -1,0 +1,3 @@
+Public Class SplashScreen1
+    Inherits System.Windows.Forms.Form
+End Class
