@@ -52,6 +52,7 @@ namespace DevComponents.DotNetBar
         private const int ButtonHeight = 28;
         private readonly SubItemsCollection items;
         private BaseItem selected;
+        private int buttonsTop;
 
         public NavigationPane() { items = new SubItemsCollection(this); }
 
@@ -71,24 +72,33 @@ namespace DevComponents.DotNetBar
                 if (c is Button) ((Button)c).TextAlign = ContentAlignment.MiddleLeft;
             }
             if (selected == null || !items.Contains(selected))
+            {
+                foreach (BaseItem i in items) if (i is ButtonItem && ((ButtonItem)i).Checked) { Show(i); return; }
                 foreach (BaseItem i in items) if (i.Visible) { Show(i); return; }
+            }
             PerformLayout();
         }
 
         protected override void OnControlAdded(ControlEventArgs e)
         {
             base.OnControlAdded(e);
-            if (e.Control is NavigationPanePanel) e.Control.Visible = ((NavigationPanePanel)e.Control).ParentItem == selected;
+            if (e.Control is NavigationPanePanel) ShowPanels();
         }
 
-        private void Show(BaseItem item)
+        internal void Show(BaseItem item)
         {
             selected = item;
             foreach (BaseItem i in items)
                 if (i is ButtonItem) ((ButtonItem)i).Checked = i == item;
-            foreach (Control c in Controls)
-                if (c is NavigationPanePanel) c.Visible = ((NavigationPanePanel)c).ParentItem == item;
+            ShowPanels();
             PerformLayout();
+        }
+
+        // Only the panel of the chosen button shows.
+        internal void ShowPanels()
+        {
+            foreach (Control c in Controls)
+                if (c is NavigationPanePanel) c.Visible = ((NavigationPanePanel)c).ParentItem == selected;
         }
 
         protected override void OnLayout(LayoutEventArgs e)
@@ -101,14 +111,26 @@ namespace DevComponents.DotNetBar
                 y -= ButtonHeight;
                 c.Bounds = new Rectangle(0, y, Width, ButtonHeight);
             }
-            Padding = new Padding(0, 0, 0, Height - y);
+            buttonsTop = y;
             base.OnLayout(e);
+        }
+
+        // The panels fill the room above the buttons.
+        public override Rectangle DisplayRectangle
+        {
+            get { return new Rectangle(0, 0, Width, Math.Max(0, buttonsTop)); }
         }
     }
 
     public class NavigationPanePanel : PanelControl
     {
-        public BaseItem ParentItem { get; set; }
+        private BaseItem parentItem;
+
+        public BaseItem ParentItem
+        {
+            get { return parentItem; }
+            set { parentItem = value; if (Parent is NavigationPane) ((NavigationPane)Parent).ShowPanels(); }
+        }
     }
 
     // Shows its items (image thumbnails with text) in rows, scrolling.

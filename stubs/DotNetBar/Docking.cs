@@ -122,6 +122,7 @@ namespace DevComponents.DotNetBar
                 if (item == null) continue;
                 item.Bar = this;
                 if (item.Control != null && item.Control.Parent != this) Controls.Add(item.Control);
+                if (item.Control != null) item.Control.Dock = DockStyle.Fill;
                 if (item.Visible) strip.Controls.Add(MakeTab(item));
             }
             strip.ResumeLayout(true);
@@ -153,12 +154,12 @@ namespace DevComponents.DotNetBar
             title.Text = item.Text;
             title.Margin = new Padding(4, 4, 2, 0);
             title.Click += (s, e) => { Select(item); ((IItemOwner)this).OnItemClick(item); };
-            Button close = new Button();
-            close.FlatStyle = FlatStyle.Flat;
-            close.FlatAppearance.BorderSize = 0;
-            close.Size = new Size(18, 18);
-            close.Margin = new Padding(0, 1, 1, 0);
+            Label close = new Label();
+            close.AutoSize = true;
+            close.Margin = new Padding(2, 4, 3, 0);
             close.Text = "x";
+            close.ForeColor = SystemColors.ControlDarkDark;
+            close.Cursor = Cursors.Hand;
             close.Click += (s, e) => BeginInvoke((MethodInvoker)(() => Close(item)));
             tab.Controls.Add(title);
             tab.Controls.Add(close);
@@ -194,15 +195,16 @@ namespace DevComponents.DotNetBar
                     if (items[i] is DockContainerItem && items[i].Visible) { Select((DockContainerItem)items[i]); break; }
         }
 
+        // The pages fill the room below the tab strip.
+        public override Rectangle DisplayRectangle
+        {
+            get { return new Rectangle(0, StripHeight, Width, Math.Max(0, Height - StripHeight)); }
+        }
+
         protected override void OnLayout(LayoutEventArgs e)
         {
             strip.Width = Width;
-            Rectangle page = new Rectangle(0, StripHeight, Width, Math.Max(0, Height - StripHeight));
-            foreach (BaseItem i in items)
-            {
-                DockContainerItem item = i as DockContainerItem;
-                if (item != null && item.Control != null) { item.Control.Dock = DockStyle.None; item.Control.Bounds = page; }
-            }
+            base.OnLayout(e);
         }
     }
 }

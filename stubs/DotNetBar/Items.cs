@@ -50,6 +50,7 @@ namespace DevComponents.DotNetBar
         private static void Detach(BaseItem item)
         {
             item.Parent = null;
+            item.owner = null;
             if (item.Host != null && item.Host.Parent != null) item.Host.Parent.Controls.Remove(item.Host);
         }
 
@@ -62,7 +63,7 @@ namespace DevComponents.DotNetBar
 
     public class BaseItem : System.ComponentModel.Component
     {
-        private static readonly ToolTip tips = new ToolTip();
+        internal static readonly ToolTip tips = new ToolTip();
         private string name = "", text = "", tooltip = "";
         private bool visible = true, enabled = true;
         private readonly SubItemsCollection subItems;
@@ -179,7 +180,14 @@ namespace DevComponents.DotNetBar
         public virtual bool Checked
         {
             get { return isChecked; }
-            set { if (isChecked == value) return; isChecked = value; Sync(); }
+            set
+            {
+                if (isChecked == value) return;
+                isChecked = value;
+                Sync();
+                // Checking a navigation pane button shows its panel.
+                if (value && Owner is NavigationPane) ((NavigationPane)Owner).Show(this);
+            }
         }
 
         internal override void Sync()
@@ -189,6 +197,7 @@ namespace DevComponents.DotNetBar
             bool showImage = image != null;
             bool showText = !showImage || buttonStyle == eButtonStyle.ImageAndText || imagePosition == eImagePosition.Top;
             button.Text = showText ? Text : "";
+            if (!showText && Tooltip.Length == 0) tips.SetToolTip(button, Text);
             Size img = Size.Empty;
             if (showImage)
             {
@@ -289,8 +298,14 @@ namespace DevComponents.DotNetBar
 
     public class RibbonTabItem : ButtonItem
     {
+        private RibbonPanel panel;
         internal RibbonControl Ribbon;
-        public RibbonPanel Panel { get; set; }
+
+        public RibbonPanel Panel
+        {
+            get { return panel; }
+            set { panel = value; if (Ribbon != null) Ribbon.ShowPanels(); }
+        }
 
         // Checking the tab chooses it: its panel shows, the other tabs are unchecked and its
         // Click is raised.

@@ -32,7 +32,12 @@ namespace DevComponents.DotNetBar
             strip.Location = Point.Empty;
             strip.Height = StripHeight;
             Controls.Add(strip);
-            Padding = new Padding(0, StripHeight, 0, 0);
+        }
+
+        // The panels fill the room below the tab strip.
+        public override Rectangle DisplayRectangle
+        {
+            get { return new Rectangle(0, StripHeight, Width, Math.Max(0, Height - StripHeight)); }
         }
 
         public SubItemsCollection Items { get { return items; } }
@@ -45,6 +50,13 @@ namespace DevComponents.DotNetBar
             set { titleText = value ?? ""; Form f = FindForm(); if (f != null) f.Text = titleText; }
         }
 
+        protected override void OnParentChanged(EventArgs e)
+        {
+            base.OnParentChanged(e);
+            Form f = FindForm();
+            if (f != null && titleText.Length > 0) f.Text = titleText;
+        }
+
         protected override void OnLayout(LayoutEventArgs e)
         {
             strip.Width = Width;
@@ -54,6 +66,12 @@ namespace DevComponents.DotNetBar
         protected override void OnControlAdded(ControlEventArgs e)
         {
             base.OnControlAdded(e);
+            ShowPanels();
+        }
+
+        protected override void OnCreateControl()
+        {
+            base.OnCreateControl();
             ShowPanels();
         }
 
@@ -90,7 +108,7 @@ namespace DevComponents.DotNetBar
             ShowPanels();
         }
 
-        private void ShowPanels()
+        internal void ShowPanels()
         {
             foreach (BaseItem i in items)
             {
@@ -121,7 +139,10 @@ namespace DevComponents.DotNetBar
         public event EventHandler ItemClick;
         public event MouseEventHandler DialogLauncherMouseDown;
         public event EventHandler DialogLauncherMouseLeave;
+        // Never raised: the bar does not overflow, it grows to hold its items.
+#pragma warning disable 67
         public event OverflowButtonEventHandler OverflowButtonSetup, OverflowButtonSetupComplete;
+#pragma warning restore 67
 
         public RibbonBar()
         {
