@@ -1,5 +1,5 @@
 ''' <summary>
-''' No member has 0 or 15, so an unset ActionTypes field holds an undefined value.
+''' No member has 0, so an unset ActionTypes field holds an undefined value.
 ''' </summary>
 Public Enum ActionTypes
     SendCommand = 1
@@ -16,6 +16,7 @@ Public Enum ActionTypes
     DisconnectFromDevice = 12
     ConnectToDevice = 13
     ScreenBrightness = 14
+    Delay = 15
     LogToDatabase = 16
 End Enum
 

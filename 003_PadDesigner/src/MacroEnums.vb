@@ -46,3 +46,13 @@ Public Enum DeviceTypes
     JalneRo_Processor = 99
     JalneRo_CentroC = 98
 End Enum
+
+''' <summary>
+''' clsCentroDriver.DeviceType values, in the order CreateCentroDrivers adds the drivers.
+''' </summary>
+Public Enum CentroDeviceType
+    HeatmiserMainWifi = 0
+    TexecomAlarm = 1
+    HeatmiserNeo = 2
+    Nest = 3
+End Enum

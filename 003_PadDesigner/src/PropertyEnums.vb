@@ -30,3 +30,49 @@ Public Enum UndoTypes
     Action = 2
     CommandList = 3
 End Enum
+
+''' <summary>
+''' Label DisplayTransition values, the positions of the transition list: from below, from
+''' above, from left, from right, appear.
+''' </summary>
+Public Enum TransitionTypes
+    Transition_Bottom = 0
+    Transition_Top = 1
+    Transition_Left = 2
+    Transition_Right = 3
+    Transition_Flash = 4
+End Enum
+
+''' <summary>
+''' FutronixOperationType values: 0 shows zone and scene, 1 shows channel.
+''' </summary>
+Public Enum PageObjectOperationType
+    Scene = 0
+    Channel = 1
+End Enum
+
+''' <summary>
+''' NuvoCommand values, the positions of the list FillinNuvoCommands builds.
+''' </summary>
+Public Enum NuvoCommands
+    None = 0
+    Power_On = 1
+    Power_Off = 2
+    Select_Source = 3
+    Volume_Up = 4
+    Volume_Down = 5
+    SetMuteONORTalkover = 6
+    SetMuteOFFORTalkoverOFF = 7
+    PlayOrPause = 8
+    Skip_Back = 9
+    Skip_Forward = 10
+End Enum
+
+''' <summary>
+''' LegrandMyHomeCategory values, the positions of cboWhat in frmLegrandMyHomeSetup.
+''' </summary>
+Public Enum LegrandMyHomeCategoryEnum
+    Light = 0
+    Motor = 1
+    Temperature = 2
+End Enum

@@ -8,6 +8,23 @@ Imports System.ComponentModel
 ''' Neither attribute stops code from setting a value.
 ''' </summary>
 <Serializable()> Public Class clsPageObject
+    ''' <summary>
+    ''' OpusItem values, the positions of cboOpusItem.
+    ''' </summary>
+    Public Enum OpusItemType
+        Macro = 0
+        Room = 1
+        ShadeGroup = 2
+    End Enum
+    ''' <summary>
+    ''' LegrandMyHomeCategory values as the feedback requests name them: 0 (Light in the setup
+    ''' list) asks *#1*, 1 (Motor) asks *#2* and 2 (Temperature) asks *#4*.
+    ''' </summary>
+    Public Enum MyHomeDeviceCategory
+        Automation = 0
+        Light = 1
+        Alarm = 2
+    End Enum
     Private _Image_Filename As String
     Private _Portrait_X As Integer
     Private _Portrait_Y As Integer

@@ -435,8 +435,9 @@ Public Class frmAction
     Public Sub FillInActionFields(ByVal a As clsAction)
         a.Delay = delayInput.Value
         ' Action types are 1-based and follow the order of the cboActionList items, so position 0
-        ' stores type 1. Loading an action reverses the same offset.
-        a.Type = cboActionList.SelectedIndex + 1
+        ' stores type 1, except position 14 (log to database), which stores LogToDatabase (16)
+        ' because 15 is Delay. Loading an action reverses the same mapping.
+        a.Type = If(cboActionList.SelectedIndex = 14, ActionTypes.LogToDatabase, cboActionList.SelectedIndex + 1)
         a.Command = txtCommand.Text
         a.CommandName = ""
         a.Target = ""
@@ -710,7 +711,7 @@ Public Class frmAction
         ' control visibility, clears txtCommand for several types, and resets the device and
         ' command button. Every field below must be loaded after this line or it would be
         ' overwritten.
-        cboActionList.SelectedIndex = a.Type - 1
+        cboActionList.SelectedIndex = If(a.Type = ActionTypes.LogToDatabase, 14, a.Type - 1)
         txtCommand.Text = a.Command
         ' Setting these combo texts raises their TextChanged handlers, which copy the text into
         ' txtCommand. Both carry a.Command, so txtCommand still ends up holding the stored

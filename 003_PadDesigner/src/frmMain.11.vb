@@ -10,6 +10,71 @@ Partial Public Class frmMain
 
 #Region "_________ Page Layout _________"
 
+    ''' <summary>
+    ''' A left press on the page picture starts one of the drags that PagePanel_MouseUp ends: the
+    ''' bottom right corner of a subpage resizes it, and anywhere else opens the rubber-band box,
+    ''' which draws the area of a new web view, iTunes browser or colour wheel in those modes and
+    ''' selects a group otherwise.
+    ''' </summary>
+    Private Sub PagePanel_MouseDown(sender As Object, e As MouseEventArgs)
+        Dim f As PageInfo = sender.parent.tag
+        CurrentProjectID = f.ProjectID
+        CurrentPageID = f.PageID
+        CurrentPageOrientationPortrait = f.Portrait
+
+        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
+
+        If Projects(f.ProjectID).pages(f.PageID).Subpage And e.X >= sender.width - 5 And e.Y >= sender.height - 5 Then
+            DragSubPageSizeInProgress = True
+            Exit Sub
+        End If
+
+        If ButtonItem85.Checked Or ButtonItem27.Checked Or ButtonItem151.Checked Then
+            DragWebViewOriTunesOrColorWheelInProgress = True
+        Else
+            DragGroupInProgress = True
+            ' Ctrl keeps the objects already highlighted, as Ctrl-click does on an object.
+            If (Control.ModifierKeys And Keys.Control) <> Keys.Control Then ClearObjectHighlighting(False)
+        End If
+
+        ' The box lives in the page panel, so the press point is moved from picture to panel
+        ' coordinates.
+        DragGroupStartX = sender.left + e.X
+        DragGroupStartY = sender.top + e.Y
+        Dim g As PictureBox = sender.parent.controls("GROUPOBJECTBOX")
+        g.Bounds = New Rectangle(DragGroupStartX, DragGroupStartY, 0, 0)
+        g.Visible = True
+        g.BringToFront()
+    End Sub
+
+    ''' <summary>
+    ''' The picture keeps the mouse captured while the button is down, so the moves of a drag
+    ''' started in PagePanel_MouseDown all arrive here.
+    ''' </summary>
+    Private Sub PagePanel_MouseMove(sender As Object, e As MouseEventArgs)
+        If DragSubPageSizeInProgress Then
+            sender.width = Math.Max(10, e.X)
+            sender.height = Math.Max(10, e.Y)
+            Exit Sub
+        End If
+
+        If DragGroupInProgress Or DragWebViewOriTunesOrColorWheelInProgress Then
+            Dim g As PictureBox = sender.parent.controls("GROUPOBJECTBOX")
+            Dim x As Integer = sender.left + e.X
+            Dim y As Integer = sender.top + e.Y
+            g.Bounds = New Rectangle(Math.Min(x, DragGroupStartX), Math.Min(y, DragGroupStartY), Math.Abs(x - DragGroupStartX), Math.Abs(y - DragGroupStartY))
+            Exit Sub
+        End If
+
+        ' The resize cursor shows where a press would start resizing the subpage.
+        Dim f As PageInfo = sender.parent.tag
+        If Projects(f.ProjectID).pages(f.PageID).Subpage And e.X >= sender.width - 5 And e.Y >= sender.height - 5 Then
+            sender.Cursor = Cursors.SizeNWSE
+        Else
+            sender.Cursor = Cursors.Default
+        End If
+    End Sub
+
     Private Sub PagePanel_MouseUp(sender As Object, e As MouseEventArgs)
         Dim f As PageInfo = sender.parent.tag
         CurrentProjectID = f.ProjectID

@@ -615,7 +615,7 @@ ReCheck:
 
                                 ' The thumbnail is reloaded at the reduced size rather than
                                 ' scaled from the full image that was loaded above.
-                                img = Getimage(fi.Name, fi.Directory.FullName & "\", iWidth, iHeight, , False)
+                                img = Getimage(fi.Name, fi.Directory.FullName & "\", iHeight, iWidth, , False)
 
                             End If
 

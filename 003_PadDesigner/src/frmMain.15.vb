@@ -140,6 +140,66 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    ''' <summary>
+    ''' Carries out the drag or resize that PageObject_MouseDown started; PageObject_MouseUp then
+    ''' writes the new geometry to the page objects. A drag moves every highlighted object, as
+    ''' the release stores every highlighted object.
+    ''' </summary>
+    Private Sub PageObject_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+        Dim b As Button = sender
+
+        If Not DragObjectInProgress And Not DragObjectSizeInProgress Then
+            ' The resize cursor shows where a press would start a resize.
+            If e.X >= b.Width - 5 And e.Y >= b.Height - 5 Then
+                b.Cursor = Cursors.SizeNWSE
+            Else
+                b.Cursor = Cursors.Default
+            End If
+            Exit Sub
+        End If
+        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
+
+        If DragObjectSizeInProgress Then
+            ' The pointer keeps its distance from the bottom right corner. An object that
+            ' maintains its aspect ratio takes its height from the width.
+            Dim offsetX As Integer = b.Width - DragObjectStartX
+            Dim offsetY As Integer = b.Height - DragObjectStartY
+            Dim w As Integer = Math.Max(5, e.X + offsetX)
+            Dim h As Integer = Math.Max(5, e.Y + offsetY)
+            Dim o As PageObjectInfo = b.Tag
+            Dim po As clsPageObject = Projects(o.ProjectID).pages(o.PageID).objects(o.ObjectID)
+            If po.MaintainAspectRatio And po.Width > 0 And po.Height > 0 Then h = Math.Max(5, CInt(w * po.Height / po.Width))
+            b.Size = New Size(w, h)
+            DragObjectStartX = w - offsetX
+            DragObjectStartY = h - offsetY
+            Exit Sub
+        End If
+
+        ' The first move records where the object was grabbed.
+        If DragObjectStartX = Int32.MaxValue Then
+            DragObjectStartX = e.X
+            DragObjectStartY = e.Y
+            Exit Sub
+        End If
+
+        Dim dx As Integer = e.X - DragObjectStartX
+        Dim dy As Integer = e.Y - DragObjectStartY
+        ' With snap to grid the grabbed object lands on the grid, measured from the LIMIT origin,
+        ' and the others keep their distance from it.
+        Dim grid As Integer = CInt(numGridSize.Value)
+        If chkSnapToGrid.Checked And grid > 0 Then
+            Dim limit As Control = b.Parent.Controls("LIMIT")
+            dx = CInt(Math.Round((b.Left + dx - limit.Left) / grid)) * grid + limit.Left - b.Left
+            dy = CInt(Math.Round((b.Top + dy - limit.Top) / grid)) * grid + limit.Top - b.Top
+        End If
+        If dx = 0 And dy = 0 Then Exit Sub
+
+        For Each ctrl As Control In b.Parent.Controls
+            If ctrl.Name = "BORDER" Or ctrl.Name = "LIMIT" Or ctrl.Name = "GROUPOBJECTBOX" Then Continue For
+            If CType(ctrl, Button).FlatAppearance.BorderSize > 0 Then ctrl.Location = New Point(ctrl.Left + dx, ctrl.Top + dy)
+        Next
+    End Sub
+
     Public Sub ClickEditText()
         ' A page object must have been clicked first so CurrentlySelectedButton is set.
         Dim o As PageObjectInfo = CurrentlySelectedButton.Tag

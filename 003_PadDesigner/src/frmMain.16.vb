@@ -79,6 +79,47 @@ Partial Public Class frmMain
 
 
 	''' <summary>
+	''' Arrow keys nudge the highlighted objects by one pixel, or by the grid size with snap to
+	''' grid. A button gets no KeyDown for arrow keys and the focus may already have moved to
+	''' another object, so the highlighted objects of the selected object's page are moved and
+	''' then stored through PageObject_MouseUp, as after a drag.
+	''' </summary>
+	Private Sub PageObject_KeyUp(sender As Object, e As KeyEventArgs)
+        Dim dx As Integer = 0
+        Dim dy As Integer = 0
+        Dim stepSize As Integer = 1
+        If chkSnapToGrid.Checked And numGridSize.Value > 0 Then stepSize = CInt(numGridSize.Value)
+        Select Case e.KeyCode
+            Case Keys.Left
+                dx = -stepSize
+            Case Keys.Right
+                dx = stepSize
+            Case Keys.Up
+                dy = -stepSize
+            Case Keys.Down
+                dy = stepSize
+            Case Else
+                Exit Sub
+        End Select
+        If CurrentlySelectedButton Is Nothing OrElse CurrentlySelectedButton.Parent IsNot sender.Parent Then Exit Sub
+
+        Dim moved As Boolean = False
+        For Each ctrl As Control In CurrentlySelectedButton.Parent.Controls
+            If ctrl.Name = "BORDER" Or ctrl.Name = "LIMIT" Or ctrl.Name = "GROUPOBJECTBOX" Then Continue For
+            If CType(ctrl, Button).FlatAppearance.BorderSize > 0 Then
+                ctrl.Location = New Point(ctrl.Left + dx, ctrl.Top + dy)
+                moved = True
+            End If
+        Next
+        If Not moved Then Exit Sub
+
+        TempButtonState = "MOUSEDOWN"
+        DragObjectInProgress = True
+        PageObject_MouseUp(CurrentlySelectedButton, New MouseEventArgs(Windows.Forms.MouseButtons.Left, 1, 0, 0, 0))
+        CurrentlySelectedButton.Focus()
+	End Sub
+
+	''' <summary>
 	''' Ends a drag-move or drag-resize by writing the button geometry back to the page object.
 	''' Otherwise it applies the active click-edit mode.
 	''' </summary>

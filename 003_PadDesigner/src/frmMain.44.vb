@@ -124,7 +124,7 @@ Partial Public Class frmMain
                 c = CentroDrivers(CentroDriverEquipmentPos).Components.item(i - 1)
                 ' Each added component is a Copy, so editing a device's link does not touch the
                 ' driver's own component list.
-                NewCopy = c.Copy
+                NewCopy = c.Copy(False)
                 od.CentroDriverComponents.Add(NewCopy)
             Next
         End If
@@ -251,10 +251,10 @@ Partial Public Class frmMain
         With po
             ' Only gauges, buttons, labels and colour wheels open the HDL setup. The dialog is
             ' given the page object itself.
-            If .ObjectType = clsPageObject.PageObjectType.Object_Gauge Or _
-                .ObjectType = clsPageObject.PageObjectType.Object_Button Or _
-                .ObjectType = clsPageObject.PageObjectType.Object_Label Or _
-                .ObjectType = clsPageObject.PageObjectType.Object_ColorWheel Then
+            If .ObjectType = PageObjectType.Object_Gauge Or _
+                .ObjectType = PageObjectType.Object_Button Or _
+                .ObjectType = PageObjectType.Object_Label Or _
+                .ObjectType = PageObjectType.Object_ColorWheel Then
 
                 Dim f As New frmHDLSetup
                 f.o = po

@@ -134,6 +134,13 @@ Partial Public Class frmMain
 
     End Sub
 
+    ''' <summary>
+    ''' The "new project" item of treeProjects' context menu.
+    ''' </summary>
+    Private Sub NewProject(ByVal sender As Object, ByVal e As System.EventArgs)
+        CreateNewProject()
+    End Sub
+
     Private Sub ButtonItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem2.Click
         CreateNewProject()
     End Sub

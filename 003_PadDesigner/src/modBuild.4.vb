@@ -26,7 +26,7 @@ Partial Module modBuild
                         ' group name "Lights".
                         theGroup = aAction.Target.Substring(6)
                     Else
-                        theGroup = modGeneral.GetFlagFromName(aAction.Target, p).GroupName
+                        theGroup = GetFlagFromName(aAction.Target, p).GroupName
                     End If
 
                     ' A single copy is reused for every flag in the group. Its Target and

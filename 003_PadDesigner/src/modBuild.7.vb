@@ -20,7 +20,7 @@ Partial Module modBuild
                     If c.Type = VariableType.Flag And c.AssignedVariable = f.Name Then
                         ' Components on the processor itself use network 3000. Other devices use
                         ' their own processor network ID.
-                        If d.DeviceType = modGeneral.DeviceTypes.JalneRo_Processor Then
+                        If d.DeviceType = DeviceTypes.JalneRo_Processor Then
                             Return "3000_" & c.NodeID.ToString & "_" & c.ValueID.ToString
                         Else
                             Return d.ProcessorNetworkID.ToString & "_" & c.NodeID.ToString & "_" & c.ValueID.ToString
@@ -56,7 +56,7 @@ Partial Module modBuild
                 'Check if the device has a Centro component assigned to the variable
                 For Each c As clsCentroDriverComponent In d.CentroDriverComponents
                     If c.Type = VariableType.Label And c.AssignedVariable = l.Name Then
-                        If d.DeviceType = modGeneral.DeviceTypes.JalneRo_Processor Then
+                        If d.DeviceType = DeviceTypes.JalneRo_Processor Then
                             Return "3000_" & c.NodeID.ToString & "_" & c.ValueID.ToString
                         Else
                             Return d.ProcessorNetworkID.ToString & "_" & c.NodeID.ToString & "_" & c.ValueID.ToString
@@ -89,7 +89,7 @@ Partial Module modBuild
                 'Check if the device has a Centro component assigned to the variable
                 For Each c As clsCentroDriverComponent In d.CentroDriverComponents
                     If c.Type = VariableType.Number And c.AssignedVariable = n.Name Then
-                        If d.DeviceType = modGeneral.DeviceTypes.JalneRo_Processor Then
+                        If d.DeviceType = DeviceTypes.JalneRo_Processor Then
                             Return "3000_" & c.NodeID.ToString & "_" & c.ValueID.ToString
                         Else
                             Return d.ProcessorNetworkID.ToString & "_" & c.NodeID.ToString & "_" & c.ValueID.ToString

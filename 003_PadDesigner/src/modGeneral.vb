@@ -57,6 +57,18 @@ Module modGeneral
     ''' </summary>
     Public GRAPHICSSETUNLIMITED(10) As Boolean
 
+    ''' <summary>
+    ''' Subpage link DisplayTransition values, the positions of the transition list. None (from
+    ''' below) is the default and writes no vdt attribute.
+    ''' </summary>
+    Public Enum DisplayTransitions
+        None = 0
+        SlideUp = 1
+        SlideLeft = 2
+        SlideRight = 3
+        SlideDown = 4
+    End Enum
+
     Public HOME_DIR As String
     Public PROGRAM_DIR As String
 
@@ -1815,7 +1827,7 @@ Cleanup5:
     ''' parameter order Height, Width, the reverse of ResizeImage. A missing file is replaced by
     ''' Generic_Image_Error.png from PROGRAM_DIR, and any exception retries with that image.
     ''' </summary>
-    Public Function Getimage(ByVal fileName As String, ByVal Directory As String, ByVal Height As Integer, ByVal Width As Integer, ByVal Retina As Boolean, ByVal ReturnOriginalImageSizeforWeb As Boolean) As Bitmap
+    Public Function Getimage(ByVal fileName As String, ByVal Directory As String, Optional ByVal Height As Integer = 0, Optional ByVal Width As Integer = 0, Optional ByVal Retina As Boolean = False, Optional ByVal ReturnOriginalImageSizeforWeb As Boolean = False) As Bitmap
 
         Try
 
