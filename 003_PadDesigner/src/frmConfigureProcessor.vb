@@ -9,7 +9,7 @@ Public Class frmConfigureProcessor
     Public p As clsProject
 
     Private Sub frmConfigureProcessor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Text = theDevice.Name
+        Me.Text = Me.Text & " - " & theDevice.Name
         lblIPAddress.Text = rm.GetString("IPAddress")
         btnSave.Text = rm.GetString("Save")
         txtIPAddress.Text = theDevice.IPAddress
