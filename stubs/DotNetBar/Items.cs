@@ -142,7 +142,7 @@ namespace DevComponents.DotNetBar
         internal void OnTextChanged() { if (TextChanged != null) TextChanged(this, EventArgs.Empty); }
 
         // A user's click: the item's Click, then the ItemClick of whoever shows it.
-        internal virtual void RaiseClick()
+        public virtual void RaiseClick()
         {
             if (Click != null) Click(this, EventArgs.Empty);
             if (Owner != null) Owner.OnItemClick(this);
