@@ -316,15 +316,16 @@ namespace DevComponents.DotNetBar
             {
                 bool was = base.Checked;
                 base.Checked = value;
-                if (value && !was && Ribbon != null) { Ribbon.Select(this); RaiseClick(); }
+                if (value && !was && Ribbon != null) { Ribbon.Select(this); base.RaiseClick(); }
             }
         }
 
         internal void CheckQuietly() { base.Checked = true; }
 
-        internal override void OnUserClick()
+        // A click on the tab chooses it.
+        public override void RaiseClick()
         {
-            if (Checked) RaiseClick(); else Checked = true;
+            if (Checked) base.RaiseClick(); else Checked = true;
         }
     }
 

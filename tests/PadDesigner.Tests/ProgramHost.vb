@@ -28,7 +28,11 @@ Public Module ProgramHost
         OnNext(Of PadDesigner.frmNewProjectSelection)(Sub(f) f.Close())
         Dim main As New PadDesigner.frmMain
         main.Show()
-        PumpUntil(Function() PadDesigner.modGeneral.Projects IsNot Nothing AndAlso Not main.tmrShowStartupScreen.Enabled AndAlso Not Pending.Any(Function(p) p.Key Is GetType(PadDesigner.frmNewProjectSelection)))
+        ' Start-up ends by choosing the Start tab, then opens the start-up screen or the file named
+        ' on the command line (here the test runner's own arguments).
+        PumpUntil(Function() main.ribStart.Checked AndAlso Not main.tmrShowStartupScreen.Enabled)
+        Pump()
+        Pending.Clear()
         Return main
     End Function
 
@@ -36,7 +40,7 @@ Public Module ProgramHost
     Public Sub PumpUntil(done As Func(Of Boolean), Optional seconds As Integer = 60)
         Dim limit = Now.AddSeconds(seconds)
         Do Until done()
-            If Now > limit Then Throw New TimeoutException("The program did not get there in " & seconds & " s; open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType().Name & " '" & f.Text & "'")))
+            If Now > limit Then Throw New TimeoutException("The program did not get there in " & seconds & " s; open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType().Name & " '" & f.Text & "'")) & "; messages: " & String.Join(" | ", Messages))
             Application.DoEvents()
             Threading.Thread.Sleep(10)
         Loop
