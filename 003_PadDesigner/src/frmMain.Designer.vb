@@ -1965,24 +1965,6 @@ Partial Class frmMain
         '
         Me.LabelItem9.Name = "LabelItem9"
         '
-        'ButtonItem40
-        '
-        Me.ButtonItem40.Name = "ButtonItem40"
-        '
-        'ButtonItem94
-        '
-        Me.ButtonItem94.Name = "ButtonItem94"
-        '
-        'ItemContainer32
-        '
-        Me.ItemContainer32.LayoutOrientation = DevComponents.DotNetBar.eOrientation.Vertical
-        Me.ItemContainer32.Name = "ItemContainer32"
-        Me.ItemContainer32.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.LabelItem9, Me.ButtonItem40, Me.ButtonItem94})
-        '
-        'LabelItem45
-        '
-        Me.LabelItem45.Name = "LabelItem45"
-        '
         'numObjectX
         '
         Me.numObjectX.Location = New System.Drawing.Point(0, 0)
@@ -1996,9 +1978,9 @@ Partial Class frmMain
         Me.ControlContainerItem11.Control = Me.numObjectX
         Me.ControlContainerItem11.Name = "ControlContainerItem11"
         '
-        'LabelItem65
+        'LabelItem45
         '
-        Me.LabelItem65.Name = "LabelItem65"
+        Me.LabelItem45.Name = "LabelItem45"
         '
         'numObjectY
         '
@@ -2013,11 +1995,11 @@ Partial Class frmMain
         Me.ControlContainerItem12.Control = Me.numObjectY
         Me.ControlContainerItem12.Name = "ControlContainerItem12"
         '
-        'ItemContainer114
+        'ItemContainer32
         '
-        Me.ItemContainer114.LayoutOrientation = DevComponents.DotNetBar.eOrientation.Vertical
-        Me.ItemContainer114.Name = "ItemContainer114"
-        Me.ItemContainer114.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.LabelItem45, Me.ControlContainerItem11, Me.LabelItem65, Me.ControlContainerItem12})
+        Me.ItemContainer32.LayoutOrientation = DevComponents.DotNetBar.eOrientation.Vertical
+        Me.ItemContainer32.Name = "ItemContainer32"
+        Me.ItemContainer32.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.LabelItem9, Me.ControlContainerItem11, Me.LabelItem45, Me.ControlContainerItem12})
         '
         'LabelItem30
         '
@@ -2053,11 +2035,29 @@ Partial Class frmMain
         Me.ControlContainerItem14.Control = Me.numObjectHeight
         Me.ControlContainerItem14.Name = "ControlContainerItem14"
         '
+        'ItemContainer114
+        '
+        Me.ItemContainer114.LayoutOrientation = DevComponents.DotNetBar.eOrientation.Vertical
+        Me.ItemContainer114.Name = "ItemContainer114"
+        Me.ItemContainer114.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.LabelItem30, Me.ControlContainerItem13, Me.LabelItem71, Me.ControlContainerItem14})
+        '
+        'LabelItem65
+        '
+        Me.LabelItem65.Name = "LabelItem65"
+        '
+        'ButtonItem40
+        '
+        Me.ButtonItem40.Name = "ButtonItem40"
+        '
+        'ButtonItem94
+        '
+        Me.ButtonItem94.Name = "ButtonItem94"
+        '
         'ItemContainer115
         '
         Me.ItemContainer115.LayoutOrientation = DevComponents.DotNetBar.eOrientation.Vertical
         Me.ItemContainer115.Name = "ItemContainer115"
-        Me.ItemContainer115.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.LabelItem30, Me.ControlContainerItem13, Me.LabelItem71, Me.ControlContainerItem14})
+        Me.ItemContainer115.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.LabelItem65, Me.ButtonItem40, Me.ButtonItem94})
         '
         'ItemContainer31
         '
@@ -6095,7 +6095,7 @@ Partial Class frmMain
         Me.Controls.Add(Me.DockSite4)
         Me.Controls.Add(Me.DockSite8)
         Me.Controls.Add(Me.RibbonControl1)
-        Me.MinimumSize = New System.Drawing.Size(600, 400)
+        Me.MinimumSize = New System.Drawing.Size(1024, 700)
         Me.Name = "frmMain"
         Me.PanelDockContainer1.ResumeLayout(False)
         Me.PanelDockContainer1.PerformLayout()
