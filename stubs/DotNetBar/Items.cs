@@ -196,8 +196,9 @@ namespace DevComponents.DotNetBar
             base.Sync();
             bool showImage = image != null;
             bool showText = !showImage || buttonStyle == eButtonStyle.ImageAndText || imagePosition == eImagePosition.Top;
-            button.Text = showText ? Text : "";
-            if (!showText && Tooltip.Length == 0) tips.SetToolTip(button, Text);
+            string shown = Text.Replace("<expand/>", "").TrimEnd(); // the drop-down mark is markup, not text
+            button.Text = showText ? shown : "";
+            if (!showText && Tooltip.Length == 0) tips.SetToolTip(button, shown);
             Size img = Size.Empty;
             if (showImage)
             {
@@ -208,7 +209,7 @@ namespace DevComponents.DotNetBar
             button.TextImageRelation = imagePosition == eImagePosition.Top ? TextImageRelation.ImageAboveText : TextImageRelation.ImageBeforeText;
             button.ImageAlign = imagePosition == eImagePosition.Top ? ContentAlignment.TopCenter : ContentAlignment.MiddleLeft;
             button.TextAlign = imagePosition == eImagePosition.Top ? ContentAlignment.BottomCenter : ContentAlignment.MiddleLeft;
-            Size t = showText && Text.Length > 0 ? TextRenderer.MeasureText(Text, button.Font) : Size.Empty;
+            Size t = showText && shown.Length > 0 ? TextRenderer.MeasureText(shown, button.Font) : Size.Empty;
             if (imagePosition == eImagePosition.Top && showImage)
                 button.Size = new Size(Math.Max(img.Width, t.Width) + 10, img.Height + t.Height + 10);
             else
