@@ -5506,11 +5506,13 @@ Partial Class frmMain
         '
         Me.ribProjectSettings.Name = "ribProjectSettings"
         Me.ribProjectSettings.Panel = Me.RibbonPanel1
+        Me.ribProjectSettings.Visible = False
         '
         'ribPageLayout
         '
         Me.ribPageLayout.Name = "ribPageLayout"
         Me.ribPageLayout.Panel = Me.RibbonPanel2
+        Me.ribPageLayout.Visible = False
         '
         'ribObjectProperties
         '
