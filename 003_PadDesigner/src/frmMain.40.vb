@@ -290,7 +290,7 @@ Partial Public Class frmMain
 
         If FreeSetDownloaded = False Then
             Try
-                My.Computer.Network.DownloadFile("http://www.vendor.example/files/FreeSet.zip", HOME_DIR & "Downloaded Files\FreeSet.zip", Nothing, Nothing, True, 20, True)
+                My.Computer.Network.DownloadFile("http://www.vendor.example/files/FreeSet.zip", HOME_DIR & "Downloaded Files\FreeSet.zip", Nothing, Nothing, False, 20000, True)
                 Key.SetValue("FreeSetDownloaded", True.ToString)
 
                 UnzipNewDownloadFiles()
@@ -312,7 +312,7 @@ Partial Public Class frmMain
 
         If Set1Downloaded = False Then
             Try
-                My.Computer.Network.DownloadFile("http://www.vendor.example/files/ProSet1.zip", HOME_DIR & "Downloaded Files\ProSet1.zip", Nothing, Nothing, True, 20, True)
+                My.Computer.Network.DownloadFile("http://www.vendor.example/files/ProSet1.zip", HOME_DIR & "Downloaded Files\ProSet1.zip", Nothing, Nothing, False, 20000, True)
                 Key.SetValue("Set1Downloaded", True.ToString)
 
                 UnzipNewDownloadFiles()
@@ -333,7 +333,7 @@ Partial Public Class frmMain
 
         If DeviceLibrary1Downloaded = False Then
             Try
-                My.Computer.Network.DownloadFile("http://www.vendor.example/files/DeviceLibrary1.zip", HOME_DIR & "Downloaded Files\DeviceLibrary1.zip", Nothing, Nothing, True, 20, True)
+                My.Computer.Network.DownloadFile("http://www.vendor.example/files/DeviceLibrary1.zip", HOME_DIR & "Downloaded Files\DeviceLibrary1.zip", Nothing, Nothing, False, 20000, True)
                 Key.SetValue("DeviceLibrary1Downloaded", True.ToString)
 
                 UnzipNewDownloadFiles()
