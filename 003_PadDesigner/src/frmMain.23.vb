@@ -240,7 +240,7 @@ Partial Public Class frmMain
                     ' The parent is kept before the node is removed, and the simulated click on it
                     ' refreshes the view as if the user had picked it.
                     Dim par As TreeNode = treeProjects.SelectedNode.Parent
-                    treeProjects.Nodes.Remove(treeProjects.SelectedNode)
+                    treeProjects.SelectedNode.Remove()
                     treeProjects.SelectedNode = par
                     Dim newargs As New TreeNodeMouseClickEventArgs(par, MouseButtons.Left, 1, 1, 1)
                     treeProjects_NodeMouseClick(treeProjects, newargs)

@@ -1,0 +1,316 @@
+' Pages of a project made with the program: the project tree, the page views and the page ribbon.
+Public Class PageTests
+    <Fact>
+    Public Sub NewPagesAndFoldersAreRenamedMovedAndDeletedInTheTree()
+        Dim main = StartMain()
+        Try
+            Dim p = NewProject(main)
+            main.ButtonItem14.RaiseClick()
+            EndEdit(main, "Kitchen")
+            main.ButtonItem76.RaiseClick()
+            main.ButtonItem67.RaiseClick()
+            EndEdit(main, "Upstairs")
+            Dim pages = p.Pages.Cast(Of PadDesigner.clsPage).ToList()
+            Assert.Equal({"Home", "Kitchen", "Sub-Page 1"}, pages.Select(Function(x) x.Name))
+            Assert.True(pages(2).Subpage)
+            Assert.Equal(256, pages(2).PortraitWidth)
+            Assert.Equal("Upstairs", p.PageFolders.Cast(Of PadDesigner.clsPageFolder).Single().Name)
+
+            ' A rename updates the page jumps that name the page.
+            Dim jump As New PadDesigner.clsAction With {.Type = PadDesigner.ActionTypes.PageJump, .Target = "Kitchen"}
+            pages(0).StartupActions.Add(jump)
+            main.treeProjects.SelectedNode = PageNode(main, 1, "L")
+            main.ButtonItem77.RaiseClick()
+            EndEdit(main, "Cellar")
+            Assert.Equal("Cellar", pages(1).Name)
+            Assert.Equal("Cellar", jump.Target)
+
+            ' Dragged onto the folder, the page moves into it; onto a page, it becomes a subpage link.
+            Dim folder = main.treeProjects.Nodes.Find("_P" & PadDesigner.modGeneral.CurrentProjectID & "_F1", True).Single()
+            DragNode(main, PageNode(main, 1, "L"), folder)
+            Assert.Equal("Upstairs", pages(1).PageFolder)
+            Assert.Same(folder, PageNode(main, 1, "L").Parent)
+            AnswerMessage(DialogResult.Yes)
+            DragNode(main, PageNode(main, 1, "L"), PageNode(main, 0, "L"))
+            Assert.Equal("Cellar", pages(0).SubPages.Cast(Of PadDesigner.clsSubPage).Single().Name)
+
+            ' Delete: the page goes and so do its links; the home page stays.
+            main.treeProjects.SelectedNode = PageNode(main, 1, "L")
+            AnswerMessage(DialogResult.Yes)
+            main.ButtonItem78.RaiseClick()
+            Pump()
+            Assert.True(pages(1).Deleted)
+            Assert.Empty(pages(0).SubPages)
+            Assert.Empty(main.treeProjects.Nodes.Find("L1", True))
+            main.treeProjects.SelectedNode = PageNode(main, 0, "L")
+            AnswerMessage(DialogResult.Yes)
+            main.ButtonItem78.RaiseClick()
+            Pump()
+            Assert.False(pages(0).Deleted)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub AClickOnAPageOpensItsLayoutAsATab()
+        Dim main = StartMain()
+        Try
+            Dim p = NewProject(main)
+            Dim home As PadDesigner.clsPage = p.Pages(0)
+            home.Objects.Add(New PadDesigner.clsPageObject With {.TextLabel = "Lamp", .ObjectType = PadDesigner.PageObjectType.Object_Button, .Portrait_X = 100, .Portrait_Y = 200, .Width = 80, .Height = 40, .PortraitVisible = True, .LandscapeVisible = False})
+            ClickNode(main, PageNode(main, 0, "O"))
+            ClickNode(main, PageNode(main, 0, "O"))
+            Dim tab = main.docBar.Items.Cast(Of DevComponents.DotNetBar.DockContainerItem).Single()
+            Assert.True(CType(tab.Tag, PadDesigner.PageInfo).Portrait)
+            Assert.Equal(New Drawing.Size(768, 1024), tab.Control.Controls("BORDER").Size)
+            Dim lamp = tab.Control.Controls.OfType(Of PadDesigner.clsButton).Single()
+            Assert.Equal(New Drawing.Rectangle(100, 200, 80, 40), lamp.Bounds)
+            Assert.Equal({"user", "project"}, main.treeObjects.Nodes.Cast(Of TreeNode).Select(Function(n) n.Name))
+            Assert.Equal(0, PadDesigner.modGeneral.CurrentPageID)
+
+            ClickNode(main, PageNode(main, 0, "A"))
+            Assert.Equal(2, main.docBar.Items.Count)
+            Dim landscape = main.docBar.SelectedDockContainerItem
+            Assert.False(CType(landscape.Tag, PadDesigner.PageInfo).Portrait)
+            Assert.Equal(New Drawing.Size(1024, 768), landscape.Control.Controls("BORDER").Size)
+            Assert.Empty(landscape.Control.Controls.OfType(Of PadDesigner.clsButton))
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PagesAreCopiedAndPastedAndLaidOutInTheOtherOrientation()
+        Dim main = StartMain()
+        Try
+            Dim p = NewProject(main)
+            Dim home As PadDesigner.clsPage = p.Pages(0)
+            Dim lamp As New PadDesigner.clsPageObject With {.TextLabel = "Lamp", .ObjectType = PadDesigner.PageObjectType.Object_Button, .Portrait_X = 100, .Portrait_Y = 200, .Width = 80, .Height = 40, .PortraitVisible = True, .LandscapeVisible = False}
+            home.Objects.Add(lamp)
+            main.treeProjects.SelectedNode = PageNode(main, 0, "L")
+            main.treeProjects.Focus()
+            Pump()
+            main.btnCopy.RaiseClick()
+            main.ButtonItem46.RaiseClick()
+            EndEdit(main, "Hall")
+            Dim hall As PadDesigner.clsPage = p.Pages(1)
+            Assert.Equal("Hall", hall.Name)
+            Assert.Equal("Lamp", hall.Objects.Cast(Of PadDesigner.clsPageObject).Single().TextLabel)
+            Assert.NotSame(lamp, hall.Objects(0))
+
+            ' All objects (ButtonItem24), then the whole page with its size and colour (ButtonItem118).
+            ClickNode(main, PageNode(main, 0, "O"))
+            AnswerMessage(DialogResult.Yes)
+            main.ButtonItem24.RaiseClick()
+            Assert.True(lamp.LandscapeVisible)
+            Assert.Equal(100, lamp.Landscape_X)
+            home.Portrait_BackgroundColor = Drawing.Color.Navy
+            lamp.Portrait_Y = 300
+            AnswerMessage(DialogResult.Yes)
+            main.ButtonItem118.RaiseClick()
+            Assert.Equal(300, lamp.Landscape_Y)
+            Assert.Equal(Drawing.Color.Navy, home.Landscape_BackgroundColor)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ThePageBackgroundAndGridAreSetFromTheRibbon()
+        Dim main = StartMain()
+        Try
+            Dim p = NewProject(main)
+            Dim home As PadDesigner.clsPage = p.Pages(0)
+            Dim image = Path.Combine(Path.GetDirectoryName(p.Filename), "sky.png")
+            Using b As New Drawing.Bitmap(300, 200)
+                b.Save(image)
+            End Using
+            ClickNode(main, PageNode(main, 0, "O"))
+            Dim border = main.docBar.SelectedDockContainerItem.Control.Controls("BORDER")
+            main.colorPageBackground.SelectedColor = Drawing.Color.Red
+            Assert.Equal(Drawing.Color.Red, home.Portrait_BackgroundColor)
+            Assert.Equal(Drawing.Color.Red, border.BackColor)
+
+            AcceptFileDialog(main.OpenFileDialog1, image)
+            main.ButtonItem21.RaiseClick()
+            Assert.Equal("sky.png", home.Portrait_Image_Filename)
+            Assert.True(File.Exists(p.Filename & "_Files/sky.png"))
+            Assert.Equal(300, border.BackgroundImage.Width)
+            AnswerMessage(DialogResult.Yes)
+            main.ButtonItem25.RaiseClick()
+            Assert.Equal("", home.Portrait_Image_Filename)
+            Assert.Null(border.BackgroundImage)
+            OnNext(Of PadDesigner.frmImageSelect)(Sub(f)
+                                                      f.listImages.Items(0).Selected = True
+                                                      f.btnSave.PerformClick()
+                                                  End Sub)
+            File.Copy(image, PadDesigner.modGeneral.HOME_DIR & "Background Images/sky.png", True)
+            main.ButtonItem103.RaiseClick()
+            Assert.Equal("sky.png", home.Portrait_Image_Filename)
+
+            main.btnGrid.RaiseClick()
+            Assert.True(main.btnGrid.Checked)
+            main.numGridSize.Value = 25
+            main.colourGrid.SelectedColor = Drawing.Color.Lime
+            main.chkSnapToGrid.Checked = Not home.GridSnap
+            Assert.Equal(25, home.GridSize)
+            Assert.Equal(Drawing.Color.Lime, home.GridColor)
+            Assert.Equal(main.chkSnapToGrid.Checked, home.GridSnap)
+            Assert.Equal(Drawing.Color.Lime.ToArgb(), CType(border.BackgroundImage, Drawing.Bitmap).GetPixel(25, 25).ToArgb())
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ASubpageTakesItsSizeScrollingAndTheSizeOfItsImage()
+        Dim main = StartMain()
+        Try
+            Dim p = NewProject(main)
+            main.ButtonItem76.RaiseClick()
+            EndEdit(main, "Popup")
+            Dim popup As PadDesigner.clsPage = p.Pages(1)
+            ClickNode(main, PageNode(main, 1, "O"))
+            main.chkScrollingSubpage.Checked = True
+            main.txtSubpageWidth.Text = "200"
+            main.txtSubpageHeight.Text = "300"
+            main.txtScrollWidth.Text = "150"
+            main.txtSCrollHeight.Text = "250"
+            main.ButtonItem117.RaiseClick()
+            Assert.True(popup.ScrollingSubpage)
+            Assert.Equal({200, 300, 150, 250}, {popup.PortraitWidth, popup.PortraitHeight, popup.ScrollingPortraitWidth, popup.ScrollingPortraitHeight})
+            Assert.Equal(New Drawing.Size(200, 300), main.docBar.SelectedDockContainerItem.Control.Controls("LIMIT").Size)
+
+            ' Too large a scroll area is refused.
+            main.txtScrollWidth.Text = "500"
+            main.ButtonItem117.RaiseClick()
+            Assert.Equal(150, popup.ScrollingPortraitWidth)
+
+            Using b As New Drawing.Bitmap(120, 90)
+                b.Save(p.Filename.Replace("\", "/") & "_Files/card.png")
+            End Using
+            popup.Portrait_Image_Filename = "card.png"
+            main.btnSubPageImageOriginal.RaiseClick()
+            Assert.Equal({120, 90}, {popup.PortraitWidth, popup.PortraitHeight})
+            Assert.Equal(New Drawing.Size(120, 90), main.docBar.SelectedDockContainerItem.Control.Controls("BORDER").Size)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StartUpActionsAndSubpageLinksAreSetUp()
+        Dim main = StartMain()
+        Try
+            Dim p = NewProject(main)
+            Dim home As PadDesigner.clsPage = p.Pages(0)
+            ClickNode(main, PageNode(main, 0, "O"))
+            OnNext(Of PadDesigner.frmAction)(Sub(f)
+                                                 Raise(f, "OnActivated", EventArgs.Empty)
+                                                 f.cboActionList.SelectedIndex = 5
+                                                 f.cboPages.SelectedIndex = 1
+                                                 f.Button4.PerformClick()
+                                                 f.btnSave.PerformClick()
+                                             End Sub)
+            main.ButtonItem72.RaiseClick()
+            Dim jump = home.StartupActions.Cast(Of PadDesigner.clsAction).Single()
+            Assert.Equal(PadDesigner.ActionTypes.PageJump, jump.Type)
+            Assert.Equal("Home", jump.Target)
+
+            ' A link to a second page, through the tree.
+            main.ButtonItem14.RaiseClick()
+            EndEdit(main, "Menu")
+            AnswerMessage(DialogResult.Yes)
+            DragNode(main, PageNode(main, 1, "L"), PageNode(main, 0, "L"))
+            Dim link = home.SubPages.Cast(Of PadDesigner.clsSubPage).Single()
+            Dim linkNode = PageNode(main, 0, "Q")
+            ClickNode(main, linkNode)
+            Assert.True(main.ribSubPageProperties.Visible)
+            p.Flags.Add(New PadDesigner.clsFlagVariable With {.Name = "Night", .ProcessorID = 1, .GroupName = p.FlagGroups(0).Name})
+            OnNext(Of PadDesigner.frmFlagSetup)(Sub(f)
+                                                    Raise(f, "OnActivated", EventArgs.Empty)
+                                                    f.treeFlags.SelectedNode = f.treeFlags.Nodes(0).Nodes(0)
+                                                    f.btnExit.PerformClick()
+                                                End Sub)
+            main.butSubPageTransitionFlag.RaiseClick()
+            Assert.Equal("Night", link.DisplayFlag)
+            main.cboSubPageTransition.SelectedIndex = 2
+            Assert.Equal(2, link.DisplayTransition)
+            OnNext(Of PadDesigner.frmDisplayAdvanced)(Sub(f)
+                                                          f.Close()
+                                                      End Sub)
+            main.ButtonItem68.RaiseClick()
+            AnswerMessage(DialogResult.Yes)
+            main.ButtonItem42.RaiseClick()
+            Assert.True(link.Deleted)
+            Assert.Null(linkNode.TreeView)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+End Class
+
+' The steps the page and page-object tests share.
+Public Module Pages
+    ''' <summary>A blank tablet project made through the start screen, open in the main window.</summary>
+    Public Function NewProject(main As PadDesigner.frmMain) As PadDesigner.clsProject
+        Dim folder = Path.Combine(Path.GetTempPath(), "pages" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(folder)
+        OnNext(Of PadDesigner.frmNewProjectSelection)(Sub(f)
+                                                           f.CreateNewProject("Demo", folder, 768, 1024)
+                                                           f.Close()
+                                                       End Sub)
+        main.ButtonItem2.RaiseClick()
+        PumpUntil(Function() PadDesigner.modGeneral.Projects.Cast(Of PadDesigner.clsProject)().Any(Function(x) x.Filename.StartsWith(folder)))
+        Return PadDesigner.modGeneral.Projects(PadDesigner.modGeneral.CurrentProjectID)
+    End Function
+
+    ''' <summary>The node of the page at index i: "L" the page, "O" portrait, "A" landscape.</summary>
+    Public Function PageNode(main As PadDesigner.frmMain, i As Integer, kind As String) As TreeNode
+        Dim project = main.treeProjects.Nodes("P" & PadDesigner.modGeneral.CurrentProjectID)
+        Return project.Nodes.Find(kind & i, True).Single()
+    End Function
+
+    ''' <summary>A click on a node of the tree, as the tree raises it.</summary>
+    Public Sub ClickNode(main As PadDesigner.frmMain, n As TreeNode, Optional button As MouseButtons = MouseButtons.Left)
+        Raise(main.treeProjects, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(n, button, 1, 0, 0))
+        Pump()
+    End Sub
+
+    ''' <summary>Types the text into the node being edited and ends the edit.</summary>
+    Public Sub EndEdit(main As PadDesigner.frmMain, text As String)
+        Pump()
+        Dim box = main.treeProjects.Controls.OfType(Of TextBox)().Single(Function(t) t.Visible)
+        box.Text = text
+        main.treeProjects.SelectedNode.EndEdit(False)
+        Pump()
+    End Sub
+
+    ''' <summary>Drags the node over the target and drops it there, as the tree raises it.</summary>
+    Public Sub DragNode(main As PadDesigner.frmMain, node As TreeNode, target As TreeNode)
+        Dim at = main.treeProjects.PointToScreen(New Drawing.Point(target.Bounds.X + 5, target.Bounds.Y + target.Bounds.Height \ 2))
+        Dim data As New DataObject(node)
+        Raise(main.treeProjects, "OnDragOver", New DragEventArgs(data, 0, at.X, at.Y, DragDropEffects.Copy, DragDropEffects.None))
+        Raise(main.treeProjects, "OnDragDrop", New DragEventArgs(data, 0, at.X, at.Y, DragDropEffects.Copy, DragDropEffects.Copy))
+        Pump()
+    End Sub
+
+    ''' <summary>The dialog, when it next shows (Mono's DialogForm), is given the file name and accepted.</summary>
+    Public Sub AcceptFileDialog(dialog As FileDialog, file As String)
+        Dim field = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim f = CType(field("form"), Form)
+                               If f Is Nothing OrElse Not f.Visible Then Return
+                               t.Dispose()
+                               CType(field("fileNameComboBox"), ComboBox).Text = file
+                               f.AcceptButton.PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
+
+    ''' <summary>Calls a control's protected On... method, as the control does on the event.</summary>
+    Public Sub Raise(c As Control, method As String, e As EventArgs)
+        c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+    End Sub
+End Module
