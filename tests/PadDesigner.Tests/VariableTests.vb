@@ -1,0 +1,124 @@
+' Flags, labels and numbers of a project made with the program, through their setup dialogs.
+Public Class VariableTests
+    Friend Shared Function NewProject(main As PadDesigner.frmMain, name As String) As PadDesigner.clsProject
+        Dim folder = Path.Combine(Environment.GetEnvironmentVariable("HOME"), name)
+        If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        Directory.CreateDirectory(folder)
+        OnNext(Of PadDesigner.frmNewProjectSelection)(Sub(f)
+                                                          f.CreateNewProject(name, folder, 768, 1024)
+                                                          f.Close()
+                                                      End Sub)
+        main.ButtonItem2.RaiseClick()
+        Return PadDesigner.modGeneral.Projects(PadDesigner.modGeneral.CurrentProjectID)
+    End Function
+
+    ''' <summary>
+    ''' Works the next dialog of type T from its own modal loop, where the message boxes its handlers
+    ''' raise are answered, after the set-up its Activated handler does (no window manager activates
+    ''' it here). open shows it; a failure inside is thrown here.
+    ''' </summary>
+    Friend Shared Sub InDialog(Of T As Form)(open As Action, act As Action(Of T))
+        Dim failure As Exception = Nothing
+        OnNext(Of T)(Sub(f) f.BeginInvoke(Sub()
+                                              Try
+                                                  Raise(f, "OnActivated", EventArgs.Empty)
+                                                  act(f)
+                                              Catch ex As Exception
+                                                  failure = ex
+                                                  f.Close()
+                                              End Try
+                                          End Sub))
+        open()
+        If failure IsNot Nothing Then Throw New Exception(GetType(T).Name, failure)
+    End Sub
+
+    Friend Shared Sub Raise(c As Object, method As String, ParamArray args As Object())
+        c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, args)
+    End Sub
+
+    ''' <summary>Types name into the node label being edited and ends the edit.</summary>
+    Friend Shared Sub EndEdit(tree As TreeView, name As String)
+        tree.Controls.OfType(Of TextBox)().Single(Function(b) b.Visible).Text = name
+        tree.SelectedNode.EndEdit(False)
+    End Sub
+
+    ''' <summary>Drags node onto target as the mouse would: over it, then dropped.</summary>
+    Friend Shared Sub Drag(tree As TreeView, node As TreeNode, target As TreeNode)
+        Dim at = tree.PointToScreen(New Drawing.Point(target.Bounds.X + 5, target.Bounds.Y + 5))
+        Dim e As New DragEventArgs(New DataObject(node), 0, at.X, at.Y, DragDropEffects.Copy, DragDropEffects.None)
+        Raise(tree, "OnDragOver", e)
+        If e.Effect <> DragDropEffects.None Then Raise(tree, "OnDragDrop", e)
+    End Sub
+
+    Private Shared Function Names(items As ArrayList) As String
+        Return String.Join(",", items.Cast(Of Object).Select(Function(i) i.Name & "@" & i.GroupName))
+    End Function
+
+    <Fact>
+    Public Sub FlagsAreAddedRenamedMovedPickedAndKeptWhileInUse()
+        Dim main = StartMain()
+        Try
+            Dim p = NewProject(main, "Flags")
+            InDialog(Of PadDesigner.frmFlagSetup)(AddressOf main.ButtonItem35.RaiseClick,
+                Sub(f)
+                    Dim tree = f.treeFlags
+                    f.Button3.PerformClick()
+                    EndEdit(tree, "Rooms")
+                    tree.SelectedNode = tree.Nodes(0)
+                    f.Button2.PerformClick()
+                    EndEdit(tree, "Lamp")
+                    f.Button2.PerformClick()
+                    EndEdit(tree, "Fan")
+                    f.Button2.PerformClick()
+                    EndEdit(tree, "")
+                    Drag(tree, tree.Nodes(0).Nodes(1), tree.Nodes(1))
+                    f.btnExit.PerformClick()
+                End Sub)
+            Assert.Equal("Lamp@General,Fan@Rooms,Flag 0@General", Names(p.Flags))
+            Assert.Equal("General,Rooms", String.Join(",", p.FlagGroups.Cast(Of PadDesigner.clsFlagGroup).Select(Function(g) g.Name)))
+
+            ' A start-up action sets the flag picked from the flag dialog.
+            InDialog(Of PadDesigner.frmAction)(AddressOf main.ButtonItem70.RaiseClick,
+                Sub(f)
+                    f.cboActionList.SelectedIndex = 1
+                    InDialog(Of PadDesigner.frmFlagSetup)(AddressOf f.butFlags.PerformClick,
+                        Sub(s)
+                            s.treeFlags.SelectedNode = s.treeFlags.Nodes(0).Nodes(0)
+                            s.btnExit.PerformClick()
+                        End Sub)
+                    f.Button4.PerformClick()
+                    f.btnSave.PerformClick()
+                End Sub)
+            Dim a As PadDesigner.clsAction = p.StartupActions(0)
+            Assert.Equal("Lamp", a.Target)
+
+            ' Renaming follows into the action; the flag in use is kept, the unused one goes.
+            InDialog(Of PadDesigner.frmFlagSetup)(AddressOf main.ButtonItem35.RaiseClick,
+                Sub(f)
+                    Dim tree = f.treeFlags
+                    tree.SelectedNode = tree.Nodes(0).Nodes(0)
+                    f.Button4.PerformClick()
+                    EndEdit(tree, "Light")
+                    AnswerMessage(DialogResult.Yes)
+                    f.Button1.PerformClick()
+                    tree.SelectedNode = tree.Nodes(0).Nodes(1)
+                    AnswerMessage(DialogResult.Yes)
+                    f.Button1.PerformClick()
+                    f.btnExit.PerformClick()
+                End Sub)
+            Assert.Equal("Light", a.Target)
+            Assert.Contains("Cannot remove - in use within the project startup actions.", Messages)
+            Assert.Equal("Light@General,Fan@Rooms", Names(p.Flags))
+
+            main.ButtonItem4.RaiseClick()
+            main.Dispose()
+            main = StartMain()
+            main.OpenProjectFile(p.Filename)
+            Dim p2 As PadDesigner.clsProject = PadDesigner.modGeneral.Projects(0)
+            Assert.Equal("Light@General,Fan@Rooms", Names(p2.Flags))
+            Assert.Equal("Light", CType(p2.StartupActions(0), PadDesigner.clsAction).Target)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+End Class
