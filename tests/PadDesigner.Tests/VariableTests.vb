@@ -121,4 +121,102 @@ Public Class VariableTests
             main.Dispose()
         End Try
     End Sub
+    <Fact>
+    Public Sub LabelsKeepDefaultValuesProcessorLinksAndTheirUse()
+        Dim main = StartMain()
+        Try
+            Dim p = NewProject(main, "Labels")
+            InDialog(Of PadDesigner.frmLabelSetup)(AddressOf main.ButtonItem140.RaiseClick,
+                Sub(f)
+                    Dim tree = f.treeLabels
+                    tree.CheckBoxes = True   ' as with a processor in the project
+                    f.Button3.PerformClick()
+                    EndEdit(tree, "Texts")
+                    tree.SelectedNode = tree.Nodes(0)
+                    f.Button2.PerformClick()
+                    EndEdit(tree, "Title")
+                    f.txtDefaultValue.Text = "Welcome"
+                    f.Button2.PerformClick()
+                    EndEdit(tree, "Status")
+                    f.Button2.PerformClick()
+                    EndEdit(tree, "")
+                    Drag(tree, tree.Nodes(0).Nodes(1), tree.Nodes(1))
+                    tree.Nodes(0).Checked = True
+                    tree.Nodes(0).Nodes(1).Checked = False
+                    f.btnExit.PerformClick()
+                End Sub)
+            Assert.Equal("Title@General,Status@Texts,Label 0@General", Names(p.Labels))
+            Dim title As PadDesigner.clsTextVariable = p.Labels(0)
+            Assert.Equal("Welcome", title.DefaultValue)
+            Assert.True(title.ProcessorLink)
+            Assert.False(CType(p.Labels(2), PadDesigner.clsTextVariable).ProcessorLink)
+
+            ' A start-up action sets the label chosen in the action dialog.
+            InDialog(Of PadDesigner.frmAction)(AddressOf main.ButtonItem70.RaiseClick,
+                Sub(f)
+                    f.cboActionList.SelectedIndex = 2
+                    f.cboLabels.SelectedItem = "Title"
+                    f.cboLabelData.Text = "#CURRENTTIME"
+                    f.Button4.PerformClick()
+                    f.btnSave.PerformClick()
+                End Sub)
+            Dim a As PadDesigner.clsAction = p.StartupActions(0)
+            Assert.Equal(PadDesigner.ActionTypes.SendVirtualLabelCommand, a.Type)
+
+            InDialog(Of PadDesigner.frmLabelSetup)(AddressOf main.ButtonItem140.RaiseClick,
+                Sub(f)
+                    Dim tree = f.treeLabels
+                    tree.SelectedNode = tree.Nodes(0).Nodes(0)
+                    f.Button4.PerformClick()
+                    EndEdit(tree, "Heading")
+                    AnswerMessage(DialogResult.Yes)
+                    f.Button1.PerformClick()
+                    f.btnExit.PerformClick()
+                End Sub)
+            Assert.Equal("Heading", a.Target)
+            Assert.Contains("Cannot remove - in use within the project startup actions.", Messages)
+            Assert.Equal("Heading@General,Status@Texts,Label 0@General", Names(p.Labels))
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NumbersKeepTheirRangeAndDefaultAndAreDuplicated()
+        Dim main = StartMain()
+        Try
+            Dim p = NewProject(main, "Numbers")
+            InDialog(Of PadDesigner.frmNumberSetup)(AddressOf main.ButtonItem141.RaiseClick,
+                Sub(f)
+                    Dim tree = f.treeNumbers
+                    f.Button2.PerformClick()
+                    EndEdit(tree, "Volume")
+                    f.txtMinimum.Text = "-10"
+                    f.txtMaximum.Text = "50"
+                    f.txtDefault.Text = "60"
+                    f.Button6.PerformClick()
+                    f.txtDefault.Text = "5"
+                    f.Button6.PerformClick()
+                    f.Button8.PerformClick()
+                    EndEdit(tree, "Bass")
+                    f.Button2.PerformClick()
+                    EndEdit(tree, "")
+                    AnswerMessage(DialogResult.Yes)
+                    f.Button1.PerformClick()
+                    f.btnExit.PerformClick()
+                End Sub)
+            Assert.Contains("The default value must be between the minimum and maximum values.", Messages)
+            Assert.Equal("Volume@General,Bass@General", Names(p.Numbers))
+            For Each n As PadDesigner.clsNumberVariable In p.Numbers
+                Assert.Equal({-10.0, 50.0, 5.0}, {n.MinimumValue, n.MaximumValue, n.DefaultValue})
+            Next
+
+            ' Picked in a caller's number selection.
+            Dim pick As New PadDesigner.frmNumberSetup With {.p = p, .NumberSelection = True, .SelectedNumber = "Bass", .DefaultSelection = "None"}
+            InDialog(Of PadDesigner.frmNumberSetup)(Sub() pick.ShowDialog(), Sub(f) f.btnExit.PerformClick())
+            Assert.Equal("Bass", pick.SelectedNumber)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
 End Class
