@@ -50,6 +50,19 @@ Public Class VariableTests
         If e.Effect <> DragDropEffects.None Then Raise(tree, "OnDragDrop", e)
     End Sub
 
+    ''' <summary>The next file dialog (Mono shows it as a CommonDialog+DialogForm) is accepted with the
+    ''' file name the test gave the dialog.</summary>
+    Friend Shared Sub AcceptFileDialog()
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "DialogForm")
+                               If f Is Nothing Then Return
+                               t.Dispose()
+                               f.AcceptButton.PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
+
     Private Shared Function Names(items As ArrayList) As String
         Return String.Join(",", items.Cast(Of Object).Select(Function(i) i.Name & "@" & i.GroupName))
     End Function
@@ -215,6 +228,72 @@ Public Class VariableTests
             Dim pick As New PadDesigner.frmNumberSetup With {.p = p, .NumberSelection = True, .SelectedNumber = "Bass", .DefaultSelection = "None"}
             InDialog(Of PadDesigner.frmNumberSetup)(Sub() pick.ShowDialog(), Sub(f) f.btnExit.PerformClick())
             Assert.Equal("Bass", pick.SelectedNumber)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub NumberRangesAreAddedExportedImportedAndAutoAssigned()
+        Dim main = StartMain()
+        Try
+            Dim p = NewProject(main, "Ranges")
+            Dim tv As New PadDesigner.clsDevice With {.Name = "TV"}
+            tv.Commands.Add(New PadDesigner.clsCommand With {.Name = "VOL LOW", .Group = "Volume", .Command = "V1"})
+            tv.Commands.Add(New PadDesigner.clsCommand With {.Name = "VOL HIGH", .Group = "Volume", .Command = "V9"})
+            p.Devices.Add(tv)
+            Dim file = Path.Combine(Path.GetDirectoryName(p.Filename), "ranges.dc3")
+            Dim n As PadDesigner.clsNumberVariable = Nothing
+            InDialog(Of PadDesigner.frmNumberSetup)(AddressOf main.ButtonItem141.RaiseClick,
+                Sub(f)
+                    f.Button2.PerformClick()
+                    EndEdit(f.treeNumbers, "Level")
+                    n = p.Numbers(0)
+                    InDialog(Of PadDesigner.frmNumberCustomActions)(AddressOf f.Button7.PerformClick,
+                        Sub(c)
+                            c.numMinimum.Value = 0 : c.numMaximum.Value = 10 : c.txtComment.Text = "Low" : c.txtAutoAssignFilter.Text = "LOW"
+                            c.cmdAdd.PerformClick()
+                            c.numMinimum.Value = 20 : c.numMaximum.Value = 5
+                            c.cmdAdd.PerformClick()
+                            c.numMinimum.Value = 11 : c.numMaximum.Value = 100 : c.txtComment.Text = "Loud" : c.txtAutoAssignFilter.Text = "HIGH"
+                            c.cmdAdd.PerformClick()
+                            c.listActions.Items(0).Selected = True
+                            c.txtComment.Text = "Quiet"
+                            c.cmdUpdate.PerformClick()
+                            ' The range's own actions.
+                            InDialog(Of PadDesigner.frmAction)(Sub() Raise(c.listActions, "OnDoubleClick", EventArgs.Empty),
+                                Sub(a)
+                                    a.cboActionList.SelectedIndex = 8
+                                    a.Button4.PerformClick()
+                                    a.btnSave.PerformClick()
+                                End Sub)
+                            c.SaveFileDialog1.FileName = file
+                            AcceptFileDialog()
+                            c.cmdExport.PerformClick()
+                            c.listActions.Items(1).Selected = True
+                            AnswerMessage(DialogResult.Yes)
+                            c.cmdRemove.PerformClick()
+                            c.OpenFileDialog1.FileName = file
+                            AcceptFileDialog()
+                            AnswerMessage(DialogResult.Yes)
+                            AnswerMessage(DialogResult.Yes)
+                            c.cmdImport.PerformClick()
+                            ' Auto-assign is a pro feature (its button is hidden): its sub, as the button calls it.
+                            OnNext(Of PadDesigner.frmSelectDeviceCommandFolder)(Sub(s)
+                                                                                     Raise(s, "OnActivated", EventArgs.Empty)
+                                                                                     s.btnSave.PerformClick()
+                                                                                 End Sub)
+                            c.AutoAssignCommandsToCustomNumberActions()
+                            c.Close()
+                        End Sub)
+                    f.btnExit.PerformClick()
+                End Sub)
+            Assert.Contains("The minimum value cannot be greater than the maximum value.", Messages)
+            Assert.Contains("Entries imported: 2, entries overwritten: 1", Messages)
+            Assert.Equal("0-10 Quiet 2,11-100 Loud 1", String.Join(",", n.CustomActions.Cast(Of PadDesigner.clsNumberCustomAction).Select(Function(c) c.Minimum & "-" & c.Maximum & " " & c.Notes & " " & c.Actions.Count)))
+            Dim low As PadDesigner.clsNumberCustomAction = n.CustomActions(0)
+            Assert.Equal(PadDesigner.ActionTypes.DisableAutoLock, CType(low.Actions(0), PadDesigner.clsAction).Type)
+            Dim assigned As PadDesigner.clsAction = CType(n.CustomActions(1), PadDesigner.clsNumberCustomAction).Actions(0)
+            Assert.Equal({"TV", "VOL HIGH"}, {assigned.Target, assigned.CommandName})
         Finally
             main.Dispose()
         End Try
