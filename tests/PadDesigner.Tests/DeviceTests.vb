@@ -32,6 +32,94 @@ Public Class DeviceTests
             main.Dispose()
         End Try
     End Sub
+
+    ' Saving a device is a pro feature: its ribbon bar stays hidden, and the test clicks the item behind it.
+    <Fact>
+    Public Sub SavedDeviceIsOfferedUnderAddDeviceAndAddsACopy()
+        Dim main = StartMain()
+        Dim file = PadDesigner.modGeneral.HOME_DIR & "Devices/Projector" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".dcd"
+        Try
+            Dim p = OpenNewProject(main)
+            main.ButtonItem17.RaiseClick()
+            Dim d As PadDesigner.clsDevice = p.Devices(0)
+            d.IPAddress = "10.0.0.5"
+            d.Commands.Add(New PadDesigner.clsCommand With {.Name = "Power", .Command = "PWR", .Group = "Commands"})
+            Assert.False(main.RibbonBar42.Visible)
+            AnswerFileDialog(file)
+            main.ButtonItem32.RaiseClick()
+            Pump()
+            Assert.True(IO.File.Exists(file))
+
+            Dim item = main.ButtonItem17.SubItems.Cast(Of DevComponents.DotNetBar.ButtonItem)().Single(Function(i) i.Text = Path.GetFileNameWithoutExtension(file))
+            item.RaiseClick()
+            Pump()
+            Dim copy As PadDesigner.clsDevice = p.Devices(1)
+            Assert.Equal("Device 2", copy.Name)
+            Assert.Equal("PWR", copy.Commands.Cast(Of PadDesigner.clsCommand)().Single().Command)
+            Assert.Equal("", copy.IPAddress)   ' the address is the old site's, so it is not carried over
+            Assert.Equal(1001, copy.ProcessorNetworkID)
+        Finally
+            main.Dispose()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    ' Processors are behind the processor feature check (ButtonItem131 stays hidden): the test adds
+    ' them as the handlers of ButtonItem131 and ButtonItem148 do.
+    <Fact>
+    Public Sub ProcessorAndCentroCComeWithTheirRelaysAndPortFolders()
+        Dim main = StartMain()
+        Try
+            Dim p = OpenNewProject(main)
+            Assert.False(main.ButtonItem131.Visible)
+            main.AddJalneRoProcessor(PadDesigner.DeviceTypes.JalneRo_Processor)
+            main.AddJalneRoProcessor(PadDesigner.DeviceTypes.JalneRo_CentroC)
+            Dim proc As PadDesigner.clsDevice = p.Devices(0), centro As PadDesigner.clsDevice = p.Devices(1)
+            Assert.Equal({5000, 7500}, {proc.Port, centro.Port})
+            Assert.Equal(4 + 16 + 1, proc.CommandGroups.Count)
+            Assert.Equal(16 + 1, centro.CommandGroups.Count)
+            Assert.Equal("R3C", proc.Commands.Cast(Of PadDesigner.clsCommand)().Single(Function(c) c.Name = "Relay 3 Close").Command)
+            Assert.Equal("$RO 12", centro.Commands.Cast(Of PadDesigner.clsCommand)().Last().Command)
+            Assert.True(main.ribDeviceProperties.Checked)
+
+            main.treeProjects.SelectedNode = main.treeProjects.Nodes.Find("D0", True).Single()
+            Assert.True(main.ribProcessorProperties.Checked)
+            AnswerMessage(DialogResult.Yes)
+            main.ButtonItem135.RaiseClick()
+            Pump()
+            Assert.True(proc.Deleted)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DeleteIsRefusedWhileAButtonSendsItsCommands()
+        Dim main = StartMain()
+        Try
+            Dim p = OpenNewProject(main)
+            main.ButtonItem17.RaiseClick()
+            Dim d As PadDesigner.clsDevice = p.Devices(0)
+            Dim button = main.CreatePageObject(10, 10, "", 100, 50, p.Filename, "Power", True)
+            button.Actions(0).Add(New PadDesigner.clsAction With {.Type = PadDesigner.ActionTypes.SendCommand, .Target = d.Name, .CommandName = "Power"})
+            DirectCast(p.Pages(0), PadDesigner.clsPage).Objects.Add(button)
+
+            AnswerMessage(DialogResult.Yes)
+            main.ButtonItem62.RaiseClick()
+            Pump()
+            Assert.False(d.Deleted)
+            Assert.StartsWith(PadDesigner.modGeneral.rm.GetString("String814"), Messages.Last())
+
+            button.Actions(0).Clear()
+            AnswerMessage(DialogResult.Yes)
+            main.ButtonItem62.RaiseClick()
+            Pump()
+            Assert.True(d.Deleted)
+            Assert.Empty(main.treeProjects.Nodes.Find("D0", True))
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
 End Class
 
 ' Steps the device, command and feedback tests share.
@@ -51,11 +139,12 @@ Public Module DeviceSteps
 
     ''' <summary>The next form to open is a file dialog: the file name is typed into it and accepted.</summary>
     Public Sub AnswerFileDialog(fileName As String)
-        OnNext(Of Form)(Sub(f)
-                            Dim box = f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                            box.Text = fileName
-                            DirectCast(f.AcceptButton, Button).PerformClick()
-                        End Sub)
+        Dim fill As Action(Of Form) = Sub(f)
+                                          f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                                          DirectCast(f.AcceptButton, Button).PerformClick()
+                                      End Sub
+        Dim dialogForm = GetType(Form).Assembly.GetType("System.Windows.Forms.CommonDialog+DialogForm")
+        GetType(ProgramHost).GetMethod("OnNext").MakeGenericMethod(dialogForm).Invoke(Nothing, {fill})
     End Sub
 
     ''' <summary>The form becomes the active window, as a window manager makes it when it opens.</summary>
