@@ -123,7 +123,9 @@ Public Class frmTransfer
             Button1.Visible = True
             ' The cleanup always keeps these two files by name.
             If File.Exists(p.Filename & "_Files\Generic_Image_Error.png") = False Then
-                picError.Image.Save(p.Filename & "_Files\Generic_Image_Error.png") 'copy this error image to the project _Files folder
+                Using fs As New FileStream(p.Filename & "_Files\Generic_Image_Error.png", FileMode.Create) ' through a stream, so the path is mapped as in the other file calls
+                    picError.Image.Save(fs, Drawing.Imaging.ImageFormat.Png) 'copy this error image to the project _Files folder
+                End Using
             End If
             If File.Exists(p.Filename & "_Files\defaultsound.wav") = False Then
                 File.Copy(PROGRAM_DIR & "\defaultsound.wav", p.Filename & "_Files\defaultsound.wav")
