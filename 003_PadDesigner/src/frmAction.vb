@@ -813,7 +813,8 @@ Public Class frmAction
         btnSave.Text = rm.GetString("Done")
 
         ' Items are appended without clearing, which is why this runs only once, from the first
-        ' activation. Their order defines the action type numbers (position plus one). It also
+        ' activation. Their order defines the action type numbers (position plus one, but 16 for
+        ' the last, log to database, as FillInActionFields maps it). It also
         ' defines the case numbers used in cboActionList_SelectedIndexChanged and in the Add and
         ' Update checks.
         cboActionList.Items.Add(rm.GetString("String988"))
@@ -830,6 +831,7 @@ Public Class frmAction
         cboActionList.Items.Add(rm.GetString("String999"))
         cboActionList.Items.Add(rm.GetString("String1000"))
         cboActionList.Items.Add(rm.GetString("String1001"))
+        cboActionList.Items.Add(rm.GetString("String1002"))
 
         cboActionClass.Items.Clear()
         ' The order must follow ActionClassTypes from SwipeUp onward, because positions are turned
@@ -1063,6 +1065,7 @@ Public Class frmAction
                 butCommand.Visible = False
                 butDatabaseLogTypes.Left = cboCommandDevice.Left
                 butDatabaseLogTypes.Visible = True
+                butFlags.Visible = False
                 cboPages.Visible = False
                 cboDeviceCommands.Visible = False
                 cboLabels.Visible = False
