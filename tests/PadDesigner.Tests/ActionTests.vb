@@ -109,4 +109,48 @@ Public Class ActionTests
             main.Dispose()
         End Try
     End Sub
+    <Fact>
+    Public Sub PageLoadAndButtonActionsGoIntoTheirOwnLists()
+        Dim main = StartMain()
+        Try
+            Dim p = ProjectToAct(main, "Buttons")
+            Dim home As clsPage = p.Pages(0)
+            Dim portrait = main.treeProjects.Nodes("P" & PadDesigner.modGeneral.CurrentProjectID).Nodes.Find("O0", True).Single()
+            VariableTests.Raise(main.treeProjects, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(portrait, MouseButtons.Left, 1, 0, 0))
+            VariableTests.InDialog(Of frmAction)(AddressOf main.ButtonItem72.RaiseClick,
+                Sub(f)
+                    f.cboActionList.SelectedIndex = 7
+                    f.cboNumberData.Text = "[+]"
+                    f.chkRepeat.Checked = True
+                    f.numRepeat.Value = 5
+                    f.Button4.PerformClick()
+                    f.btnSave.PerformClick()
+                End Sub)
+            Assert.Equal(5.0, CType(home.StartupActions(0), clsAction).RepeatSeconds)
+
+            ' A button placed on the page, as a drop from the object bar places it, then clicked.
+            main.ButtonItem9.RaiseClick()
+            Dim o = main.CreatePageObject(10, 10, "", 100, 50, p.Filename, "Go", True)
+            o.PortraitVisible = True
+            home.Objects.Add(o)
+            Dim b = main.AddObjectToPanel(main.docBar.SelectedDockContainerItem.Control, o, True, home.Objects.Count - 1, 10, 10, PadDesigner.modGeneral.CurrentProjectID, 0, True)
+            VariableTests.Raise(b, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+            VariableTests.Raise(b, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+            For Each item In {main.btnPushActions, main.btnReleaseActions, main.btnGestureActions}
+                VariableTests.InDialog(Of frmAction)(AddressOf item.RaiseClick,
+                    Sub(f)
+                        If f.cboActionClass.Visible Then f.cboActionClass.SelectedIndex = 1
+                        f.cboActionList.SelectedIndex = 5
+                        f.Button4.PerformClick()
+                        f.btnSave.PerformClick()
+                    End Sub)
+            Next
+            Assert.Equal({1, 1, 0, 1}, {o.Actions(1).Count, o.Actions(0).Count, o.Actions(2).Count, o.Actions(3).Count})
+            Assert.Equal({ActionClassTypes.Press, ActionClassTypes.Release, ActionClassTypes.SwipeDown},
+                         {CType(o.Actions(1)(0), clsAction).ActionClassType, CType(o.Actions(0)(0), clsAction).ActionClassType, CType(o.Actions(3)(0), clsAction).ActionClassType})
+            Assert.StartsWith("1 ", main.btnGestureActions.Text)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
 End Class
