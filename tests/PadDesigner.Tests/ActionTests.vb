@@ -153,4 +153,77 @@ Public Class ActionTests
             main.Dispose()
         End Try
     End Sub
+    <Fact>
+    Public Sub LogTypesAndDatabaseSettingsAreKeptInTheProject()
+        Dim main = StartMain()
+        Try
+            Dim p = VariableTests.NewProject(main, "Logging")
+            VariableTests.InDialog(Of frmDatabaseLogTypes)(AddressOf main.ButtonItem126.RaiseClick,
+                Sub(f)
+                    Dim tree = f.treeFlags
+                    f.Button3.PerformClick()
+                    VariableTests.EndEdit(tree, "Doors")
+                    tree.SelectedNode = tree.Nodes(0)
+                    f.Button2.PerformClick()
+                    VariableTests.EndEdit(tree, "Entry")
+                    f.Button2.PerformClick()
+                    VariableTests.EndEdit(tree, "Leave")
+                    f.Button2.PerformClick()
+                    VariableTests.EndEdit(tree, "")
+                    VariableTests.Drag(tree, tree.Nodes(0).Nodes(1), tree.Nodes(1))
+                    f.btnExit.PerformClick()
+                End Sub)
+            Assert.Equal("Entry@General,Leave@Doors,New Type 0@General", String.Join(",", p.DatabaseLogTypes.Cast(Of clsDatabaseLogType).Select(Function(t) t.Name & "@" & t.GroupName)))
+
+            ' Picked for a start-up action, then renamed and kept while in use.
+            VariableTests.InDialog(Of frmAction)(AddressOf main.ButtonItem70.RaiseClick,
+                Sub(f)
+                    f.cboActionList.SelectedIndex = 14
+                    VariableTests.InDialog(Of frmDatabaseLogTypes)(AddressOf f.butDatabaseLogTypes.PerformClick,
+                        Sub(s)
+                            s.treeFlags.SelectedNode = s.treeFlags.Nodes(1).Nodes(0)
+                            s.btnExit.PerformClick()
+                        End Sub)
+                    f.Button4.PerformClick()
+                    f.btnSave.PerformClick()
+                End Sub)
+            Dim a As clsAction = p.StartupActions(0)
+            Assert.Equal({"LogToDatabase", "Leave"}, {a.Type.ToString(), a.Target})
+            VariableTests.InDialog(Of frmDatabaseLogTypes)(AddressOf main.ButtonItem126.RaiseClick,
+                Sub(f)
+                    Dim tree = f.treeFlags
+                    tree.SelectedNode = tree.Nodes(1).Nodes(0)
+                    f.Button4.PerformClick()
+                    VariableTests.EndEdit(tree, "Exit")
+                    AnswerMessage(DialogResult.Yes)
+                    f.Button1.PerformClick()
+                    f.btnExit.PerformClick()
+                End Sub)
+            Assert.Equal("Exit", a.Target)
+            Assert.Contains("Cannot remove - log type is currently in use in an action when the app starts", Messages)
+
+            VariableTests.InDialog(Of frmDatabaseSettings)(AddressOf main.ButtonItem127.RaiseClick,
+                Sub(f)
+                    f.txtDatabaseName.Text = "panel"
+                    f.txtDatabaseUsername.Text = "logger"
+                    f.txtLogScriptLocation.Text = "http://127.0.0.1/log.php"
+                    f.chkEnable.Checked = True
+                    f.Button1.PerformClick()
+                    f.txtDatabasePassword.Text = "secret"
+                    f.Button1.PerformClick()
+                End Sub)
+            Assert.Contains("You must enter a value for each field", Messages)
+
+            main.ButtonItem4.RaiseClick()
+            main.Dispose()
+            main = StartMain()
+            main.OpenProjectFile(p.Filename)
+            Dim p2 As clsProject = PadDesigner.modGeneral.Projects(0)
+            Assert.Equal({"panel", "logger", "secret", "http://127.0.0.1/log.php"}, {p2.DatabaseName, p2.DatabaseUsername, p2.DatabasePassword, p2.DatabaseLogScriptLocation})
+            Assert.True(p2.DatabaseLoggingEnabled)
+            Assert.Equal("Entry,Exit,New Type 0", String.Join(",", p2.DatabaseLogTypes.Cast(Of clsDatabaseLogType).Select(Function(t) t.Name)))
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
 End Class
