@@ -454,7 +454,7 @@ Public Class frmLabelSetup
                 For Each a As clsAction In pg.StartupActions
                     If a.Type = ActionTypes.SendVirtualLabelCommand Then
                         If a.Target = NodeLabelName Then
-                            MessageBox.Show(rm.GetString("String671") & " " & p.Name, rm.GetString("StringERROR"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                            MessageBox.Show(rm.GetString("String671") & " " & pg.Name, rm.GetString("StringERROR"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                             Exit Sub
                         End If
                     End If

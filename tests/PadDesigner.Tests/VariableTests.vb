@@ -164,8 +164,10 @@ Public Class VariableTests
             Assert.True(title.ProcessorLink)
             Assert.False(CType(p.Labels(2), PadDesigner.clsTextVariable).ProcessorLink)
 
-            ' A start-up action sets the label chosen in the action dialog.
-            InDialog(Of PadDesigner.frmAction)(AddressOf main.ButtonItem70.RaiseClick,
+            ' The home page's load action sets the label chosen in the action dialog.
+            Dim portrait = main.treeProjects.Nodes("P" & PadDesigner.modGeneral.CurrentProjectID).Nodes.Find("O0", True).Single()
+            Raise(main.treeProjects, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(portrait, MouseButtons.Left, 1, 0, 0))
+            InDialog(Of PadDesigner.frmAction)(AddressOf main.ButtonItem72.RaiseClick,
                 Sub(f)
                     f.cboActionList.SelectedIndex = 2
                     f.cboLabels.SelectedItem = "Title"
@@ -173,7 +175,7 @@ Public Class VariableTests
                     f.Button4.PerformClick()
                     f.btnSave.PerformClick()
                 End Sub)
-            Dim a As PadDesigner.clsAction = p.StartupActions(0)
+            Dim a As PadDesigner.clsAction = CType(p.Pages(0), PadDesigner.clsPage).StartupActions(0)
             Assert.Equal(PadDesigner.ActionTypes.SendVirtualLabelCommand, a.Type)
 
             InDialog(Of PadDesigner.frmLabelSetup)(AddressOf main.ButtonItem140.RaiseClick,
@@ -187,7 +189,7 @@ Public Class VariableTests
                     f.btnExit.PerformClick()
                 End Sub)
             Assert.Equal("Heading", a.Target)
-            Assert.Contains("Cannot remove - in use within the project startup actions.", Messages)
+            Assert.Contains("Cannot remove - in use within the startup actions of page Home", Messages)
             Assert.Equal("Heading@General,Status@Texts,Label 0@General", Names(p.Labels))
         Finally
             main.Dispose()
