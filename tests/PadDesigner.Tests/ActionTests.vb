@@ -1,4 +1,3 @@
-Imports PadDesigner
 ' The action lists of a project, its pages and buttons, edited with frmAction; database logging.
 Public Class ActionTests
     ''' <summary>A project with a device, a flag, a label, a number and a log type to aim actions at.</summary>

@@ -1,5 +1,6 @@
 ' Flags, labels and numbers of a project made with the program, through their setup dialogs.
 Public Class VariableTests
+    ''' <summary>A blank tablet project made by the start-up screen in a fresh folder, open in the main window.</summary>
     Friend Shared Function NewProject(main As PadDesigner.frmMain, name As String) As PadDesigner.clsProject
         Dim folder = Path.Combine(Environment.GetEnvironmentVariable("HOME"), name)
         If Directory.Exists(folder) Then Directory.Delete(folder, True)
