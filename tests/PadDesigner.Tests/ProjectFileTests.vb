@@ -43,6 +43,12 @@ Public Class ProjectFileTests
         Return b
     End Function
 
+    Private Shared Function Read(file As String) As clsProject
+        Using s = IO.File.OpenRead(file)
+            Return CType(New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(s), clsProject)
+        End Using
+    End Function
+
     Private Shared Function Zip(entries As IEnumerable(Of KeyValuePair(Of String, Byte()))) As Byte()
         Using z As New Ionic.Zip.ZipFile, ms As New MemoryStream
             For Each e In entries
@@ -99,5 +105,201 @@ Public Class ProjectFileTests
                 program.WaitForExit()
             End Try
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewBlankPhoneProjectIsWrittenAndOpenedWithItsHomePage()
+        Dim file = Path.Combine(Folder, "Phone.pad")
+        Dim main = StartMain()
+        Try
+            OnNext(Of frmNewProjectSelection)(Sub(f)
+                                                  f.btnBlankiPhone.RaiseClick()
+                                                  f.btniPhone6.RaiseClick()
+                                                  f.SaveFileDialog1.FileName = file
+                                                  AcceptNextFileDialog()
+                                                  f.Button2.PerformClick()
+                                              End Sub)
+            main.ButtonItem41.RaiseClick()
+            Dim p = Read(file)
+            Assert.Equal({375, 667}, {p.Width, p.Height})
+            Assert.True(Directory.Exists(file & "_Files"))
+            Dim node = main.treeProjects.Nodes("P" & CurrentProjectID)
+            Assert.Equal("Phone", node.Text)
+            Assert.Equal("Home", node.Nodes("_P" & CurrentProjectID & "_Pages").Nodes(0).Text)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NewProjectFromATemplateZipTakesItsPagesAndFiles()
+        Dim template As New clsProject With {.Filename = "Kitchen.pad"}
+        template.Pages.Add(New clsPage With {.Name = "Lights"})
+        SaveProjectToFile(template, False, Path.Combine(Folder, "Kitchen.pad"))
+        Dim file = Path.Combine(Folder, "MyKitchen.pad")
+        Dim main = StartMain()
+        Try
+            If Directory.Exists(HOME_DIR & "Templates\Kitchen") Then Directory.Delete(HOME_DIR & "Templates\Kitchen", True)
+            IO.File.WriteAllBytes(HOME_DIR & "Templates\Kitchen.zip", Zip({New KeyValuePair(Of String, Byte())("Kitchen.pad", IO.File.ReadAllBytes(Path.Combine(Folder, "Kitchen.pad"))), New KeyValuePair(Of String, Byte())("Kitchen.pad_Files/lamp.png", {7})}))
+            OnNext(Of frmNewProjectSelection)(Sub(f)
+                                                  ' The templates are listed when the dialog is activated, which no
+                                                  ' window manager does under Xvfb.
+                                                  GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
+                                                  f.ItemPanel1.Items.Cast(Of DevComponents.DotNetBar.ButtonItem)().Single(Function(b) b.Text = "Kitchen").RaiseClick()
+                                                  f.SaveFileDialog1.FileName = file
+                                                  AcceptNextFileDialog()
+                                                  f.Button2.PerformClick()
+                                              End Sub)
+            main.treeProjects.ContextMenu.MenuItems(0).PerformClick()
+            Dim p As clsProject = Projects(CurrentProjectID)
+            Assert.Equal("MyKitchen", p.Name)
+            Assert.Equal("Lights", p.Pages(0).Name)
+            Assert.Equal({7}, IO.File.ReadAllBytes(file & "_Files/lamp.png"))
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesThePadAndItsSoapCopyAndTheTimerABackup()
+        Dim file = Path.Combine(Folder, "Saved.pad")
+        Dim main = StartMain()
+        Try
+            Dim p = NewBlankProject(main, file)
+            main.ButtonItem14.RaiseClick()
+            ButtonOn(p.Pages(1))
+            main.ButtonItem4.RaiseClick()
+            Assert.Equal(384, Read(file).Pages(1).Objects(0).Portrait_X)
+            Assert.Contains("Page 1", IO.File.ReadAllText(file & ".pd7"))
+            Assert.Equal(file, main.btnRecent1.Tag.Replace("\", "/"))
+            ' Five minutes on, the timer writes the backup beside the file.
+            main.ButtonItem14.RaiseClick()
+            GetType(frmMain).GetField("AutoSaveBackupTime", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(main, Now.AddMinutes(-5))
+            main.tmrSaveBackup.Interval = 50
+            PumpUntil(Function() IO.File.Exists(file & ".bak"))
+            Assert.Equal(3, Read(file & ".bak").Pages.Count)
+            Assert.Equal(2, Read(file).Pages.Count)
+            ' Save all saves it and drops the backup.
+            main.ButtonItem63.RaiseClick()
+            Assert.Equal(3, Read(file).Pages.Count)
+            Assert.False(IO.File.Exists(file & ".bak"))
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ASavedProjectOpensAgainFromTheRecentFilesWithItsPagesAndObjects()
+        Dim file = Path.Combine(Folder, "Again.pad")
+        Dim main = StartMain()
+        Try
+            Dim p = NewBlankProject(main, file)
+            main.ButtonItem14.RaiseClick()
+            ButtonOn(p.Pages(1))
+            main.ButtonItem4.RaiseClick()
+            AnswerMessage(DialogResult.No)
+            main.ButtonItem7.RaiseClick()
+            Assert.Equal(0, main.treeProjects.Nodes.Count)
+            main.btnRecent1.RaiseClick()
+            Dim again As clsProject = Projects(CurrentProjectID)
+            Assert.Equal({"Home", "Page 1"}, again.Pages.Cast(Of clsPage).Select(Function(g) g.Name))
+            Assert.Equal(192, again.Pages(1).Objects(0).Width)
+            Assert.True(IO.File.Exists(file & Now.ToString("yyyyMMdd")))
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OpenRefusesAnOpenProjectANewerVersionAndOtherFilesAndOffersTheBackup()
+        Dim newer = Path.Combine(Folder, "Newer.pad"), other = Path.Combine(Folder, "notes.txt"), crashed = Path.Combine(Folder, "Crashed.pad")
+        Using s = IO.File.Create(newer)
+            Dim n As New clsProject With {.Filename = newer, .Version = CURRENT_VERSION + 1}
+            n.Pages.Add(New clsPage With {.Name = "Home"})
+            Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(s, n)
+        End Using
+        IO.File.WriteAllText(other, "notes")
+        Dim c As New clsProject With {.Filename = crashed}
+        c.Pages.Add(New clsPage With {.Name = "Home"})
+        SaveProjectToFile(c, False, crashed)
+        c.Pages.Add(New clsPage With {.Name = "Later"})
+        SaveProjectToFile(c, True, crashed)
+        Dim main = StartMain()
+        Try
+            NewBlankProject(main, Path.Combine(Folder, "Open.pad"))
+            main.btnRecent1.RaiseClick()
+            For Each file In {newer, other}
+                main.OpenFileDialog2.FileName = file
+                AcceptNextFileDialog()
+                main.ButtonItem3.RaiseClick()
+            Next
+            Assert.Equal(1, Projects.Count)
+            Assert.Equal({"This project is already open.", "This project was saved with a newer version of the software. Please update the software to open it."}, Messages)
+            Assert.False(IO.File.Exists(other & Now.ToString("yyyyMMdd")))
+            AnswerMessage(DialogResult.Yes)
+            main.OpenFileDialog2.FileName = crashed
+            AcceptNextFileDialog()
+            main.ButtonItem43.RaiseClick()
+            Assert.StartsWith("An automatic backup of this project was found", Messages.Last())
+            Assert.Equal(2, CType(Projects(CurrentProjectID), clsProject).Pages.Count)
+            Assert.False(IO.File.Exists(crashed & ".sav"))
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CopyAtAnotherSizeScalesPagesAndObjects()
+        Dim file = Path.Combine(Folder, "Big.pad")
+        Dim main = StartMain()
+        Try
+            Dim p = NewBlankProject(main, file)
+            ButtonOn(p.Pages(0))
+            OnNext(Of frmNewProject)(Sub(f)
+                                         f.FolderBrowserDialog1.SelectedPath = Folder
+                                         AcceptNextFileDialog()
+                                         f.Button1.PerformClick()
+                                         f.cboSize.SelectedIndex = 1
+                                         f.txtName.Text = "Small"
+                                         f.Button2.PerformClick()
+                                     End Sub)
+            main.ButtonItem20.RaiseClick()
+            Dim small = Read(Path.Combine(Folder, "Small.pad"))
+            Assert.Equal({320, 480}, {small.Width, small.Height})
+            Dim b As clsPageObject = small.Pages(0).Objects(0)
+            Assert.Equal({160, 240, 80, 120}, {b.Portrait_X, b.Portrait_Y, b.Width, b.Height})
+            Assert.Equal("Small", CType(Projects(CurrentProjectID), clsProject).Name)
+            Assert.Equal(768, Read(file).Width)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CloseAsksToSaveAndExitWritesTheWindowToTheRegistry()
+        Dim file = Path.Combine(Folder, "Closed.pad"), left = Path.Combine(Folder, "Left.pad")
+        Dim main = StartMain()
+        Try
+            NewBlankProject(main, file)
+            main.ButtonItem14.RaiseClick()
+            AnswerMessage(DialogResult.Yes)
+            main.ButtonItem7.RaiseClick()
+            Assert.Equal("Closed - do you want to save the project before closing it?", Messages.Last())
+            Assert.Equal(2, Read(file).Pages.Count)
+            Assert.Equal(0, main.treeProjects.Nodes.Count)
+            NewBlankProject(main, left)
+            main.SaveProject(CurrentProjectID, True)
+            main.Width = 1111
+            AnswerMessage(DialogResult.Yes)
+            AnswerMessage(DialogResult.No)
+            main.ButtonItem13.RaiseClick()
+            Assert.Equal({"Are you sure you want to exit?", "Do you want to save your projects before exiting?"}, Messages.Skip(1))
+            Assert.False(IO.File.Exists(left & ".bak"))
+            Dim key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\JalneRo\\PadDesigner")
+            Assert.Equal("1111", key.GetValue("MainWindowWidth"))
+            Assert.Equal(HOME_DIR & "Images", key.GetValue("DefaultImageFolder"))
+        Finally
+            main.Dispose()
+        End Try
     End Sub
 End Class
