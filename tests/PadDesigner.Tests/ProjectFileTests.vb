@@ -26,6 +26,12 @@ Public Class ProjectFileTests
         t.Start()
     End Sub
 
+    ''' <summary>Activates a dialog as a window manager would (none runs under Xvfb): the new-project
+    ''' dialog lists its templates and recent projects then.</summary>
+    Friend Shared Sub Activate(f As Form)
+        GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>A blank tablet project made with File, New, opened in the main window.</summary>
     Friend Shared Function NewBlankProject(main As PadDesigner.frmMain, file As String) As clsProject
         OnNext(Of frmNewProjectSelection)(Sub(f)
@@ -60,8 +66,12 @@ Public Class ProjectFileTests
     End Function
 
     <Fact>
-    Public Sub StartUpChecksTheVersionAndUnpacksTheFirstRunDownloads()
+    Public Sub StartUpChecksTheVersionUnpacksTheFirstRunDownloadsAndFillsTheMenus()
         Dim sets = New Dictionary(Of String, String) From {{"FreeSet", "Images/Free Graphics Set/free.txt"}, {"ProSet1", "Images/Pro Set 1/pro.txt"}, {"DeviceLibrary1", "Devices/library.txt"}}
+        Dim recent = Path.Combine(Folder, "Recent.pad")
+        SaveProjectToFile(New clsProject With {.Filename = recent}, False, recent)
+        Directory.CreateDirectory("/JalneRo Resources/Devices")
+        File.WriteAllText("/JalneRo Resources/Devices/Amp.dcd", "")
         Using web As New WebStandIn, key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\\JalneRo\\PadDesigner")
             web.Serve("democontrol/currentversion.txt", Text.Encoding.ASCII.GetBytes("2.5"))
             For Each s In sets
@@ -71,7 +81,7 @@ Public Class ProjectFileTests
             For Each v In {"FreeSetDownloaded", "Set1Downloaded", "DeviceLibrary1Downloaded"}
                 key.DeleteValue(v, False)
             Next
-            key.Flush()
+            key.SetValue("RecentFile1", recent)
             Dim main = StartMain()
             Try
                 Assert.Contains("A newer version of this software is available (2.5) - would you like to download it now?", Messages)
@@ -81,6 +91,17 @@ Public Class ProjectFileTests
                 Next
                 Assert.Empty(Directory.GetFiles(HOME_DIR & "Downloaded Files"))
                 Assert.Equal("True", Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\JalneRo\\PadDesigner").GetValue("DeviceLibrary1Downloaded"))
+                Assert.False(PRO_VERSION OrElse TRIAL_VERSION OrElse JALNERO_PROCESSOR_ENABLED)
+                Assert.Contains("Amp", main.ButtonItem17.SubItems.Cast(Of DevComponents.DotNetBar.BaseItem).Select(Function(b) b.Text))
+                Assert.Equal(recent, main.btnRecent1.Tag)
+                ' The start-up screen (here after the test runner's own arguments) offers the recent projects.
+                OnNext(Of frmNewProjectSelection)(Sub(f)
+                                                      Activate(f)
+                                                      f.btnRecent.SubItems(0).RaiseClick()
+                                                  End Sub)
+                main.tmrShowStartupScreen.Enabled = True
+                PumpUntil(Function() Projects.Count = 1)
+                Assert.Equal("Recent", CType(Projects(0), clsProject).Name)
             Finally
                 main.Dispose()
             End Try
@@ -142,9 +163,7 @@ Public Class ProjectFileTests
             If Directory.Exists(HOME_DIR & "Templates\Kitchen") Then Directory.Delete(HOME_DIR & "Templates\Kitchen", True)
             IO.File.WriteAllBytes(HOME_DIR & "Templates\Kitchen.zip", Zip({New KeyValuePair(Of String, Byte())("Kitchen.pad", IO.File.ReadAllBytes(Path.Combine(Folder, "Kitchen.pad"))), New KeyValuePair(Of String, Byte())("Kitchen.pad_Files/lamp.png", {7})}))
             OnNext(Of frmNewProjectSelection)(Sub(f)
-                                                  ' The templates are listed when the dialog is activated, which no
-                                                  ' window manager does under Xvfb.
-                                                  GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
+                                                  Activate(f)
                                                   f.ItemPanel1.Items.Cast(Of DevComponents.DotNetBar.ButtonItem)().Single(Function(b) b.Text = "Kitchen").RaiseClick()
                                                   f.SaveFileDialog1.FileName = file
                                                   AcceptNextFileDialog()
