@@ -26,6 +26,12 @@ Public Class ProjectFileTests
         t.Start()
     End Sub
 
+    ''' <summary>Activates a dialog as a window manager would (none runs under Xvfb): the new-project
+    ''' dialog lists its templates and recent projects then.</summary>
+    Friend Shared Sub Activate(f As Form)
+        GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>A blank tablet project made with File, New, opened in the main window.</summary>
     Friend Shared Function NewBlankProject(main As PadDesigner.frmMain, file As String) As clsProject
         OnNext(Of frmNewProjectSelection)(Sub(f)
@@ -43,6 +49,12 @@ Public Class ProjectFileTests
         Return b
     End Function
 
+    Private Shared Function Read(file As String) As clsProject
+        Using s = IO.File.OpenRead(file)
+            Return CType(New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(s), clsProject)
+        End Using
+    End Function
+
     Private Shared Function Zip(entries As IEnumerable(Of KeyValuePair(Of String, Byte()))) As Byte()
         Using z As New Ionic.Zip.ZipFile, ms As New MemoryStream
             For Each e In entries
@@ -54,8 +66,12 @@ Public Class ProjectFileTests
     End Function
 
     <Fact>
-    Public Sub StartUpChecksTheVersionAndUnpacksTheFirstRunDownloads()
+    Public Sub StartUpChecksTheVersionUnpacksTheFirstRunDownloadsAndFillsTheMenus()
         Dim sets = New Dictionary(Of String, String) From {{"FreeSet", "Images/Free Graphics Set/free.txt"}, {"ProSet1", "Images/Pro Set 1/pro.txt"}, {"DeviceLibrary1", "Devices/library.txt"}}
+        Dim recent = Path.Combine(Folder, "Recent.pad")
+        SaveProjectToFile(New clsProject With {.Filename = recent}, False, recent)
+        Directory.CreateDirectory("/JalneRo Resources/Devices")
+        File.WriteAllText("/JalneRo Resources/Devices/Amp.dcd", "")
         Using web As New WebStandIn, key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\\JalneRo\\PadDesigner")
             web.Serve("democontrol/currentversion.txt", Text.Encoding.ASCII.GetBytes("2.5"))
             For Each s In sets
@@ -65,7 +81,7 @@ Public Class ProjectFileTests
             For Each v In {"FreeSetDownloaded", "Set1Downloaded", "DeviceLibrary1Downloaded"}
                 key.DeleteValue(v, False)
             Next
-            key.Flush()
+            key.SetValue("RecentFile1", recent)
             Dim main = StartMain()
             Try
                 Assert.Contains("A newer version of this software is available (2.5) - would you like to download it now?", Messages)
@@ -75,6 +91,17 @@ Public Class ProjectFileTests
                 Next
                 Assert.Empty(Directory.GetFiles(HOME_DIR & "Downloaded Files"))
                 Assert.Equal("True", Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\JalneRo\\PadDesigner").GetValue("DeviceLibrary1Downloaded"))
+                Assert.False(PRO_VERSION OrElse TRIAL_VERSION OrElse JALNERO_PROCESSOR_ENABLED)
+                Assert.Contains("Amp", main.ButtonItem17.SubItems.Cast(Of DevComponents.DotNetBar.BaseItem).Select(Function(b) b.Text))
+                Assert.Equal(recent, main.btnRecent1.Tag)
+                ' The start-up screen (here after the test runner's own arguments) offers the recent projects.
+                OnNext(Of frmNewProjectSelection)(Sub(f)
+                                                      Activate(f)
+                                                      f.btnRecent.SubItems(0).RaiseClick()
+                                                  End Sub)
+                main.tmrShowStartupScreen.Enabled = True
+                PumpUntil(Function() Projects.Count = 1)
+                Assert.Equal("Recent", CType(Projects(0), clsProject).Name)
             Finally
                 main.Dispose()
             End Try
@@ -99,5 +126,199 @@ Public Class ProjectFileTests
                 program.WaitForExit()
             End Try
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewBlankPhoneProjectIsWrittenAndOpenedWithItsHomePage()
+        Dim file = Path.Combine(Folder, "Phone.pad")
+        Dim main = StartMain()
+        Try
+            OnNext(Of frmNewProjectSelection)(Sub(f)
+                                                  f.btnBlankiPhone.RaiseClick()
+                                                  f.btniPhone6.RaiseClick()
+                                                  f.SaveFileDialog1.FileName = file
+                                                  AcceptNextFileDialog()
+                                                  f.Button2.PerformClick()
+                                              End Sub)
+            main.ButtonItem41.RaiseClick()
+            Dim p = Read(file)
+            Assert.Equal({375, 667}, {p.Width, p.Height})
+            Assert.True(Directory.Exists(file & "_Files"))
+            Dim node = main.treeProjects.Nodes("P" & CurrentProjectID)
+            Assert.Equal("Phone", node.Text)
+            Assert.Equal("Home", node.Nodes("_P" & CurrentProjectID & "_Pages").Nodes(0).Text)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NewProjectFromATemplateZipTakesItsPagesAndFiles()
+        Dim template As New clsProject With {.Filename = "Kitchen.pad"}
+        template.Pages.Add(New clsPage With {.Name = "Lights"})
+        SaveProjectToFile(template, False, Path.Combine(Folder, "Kitchen.pad"))
+        Dim file = Path.Combine(Folder, "MyKitchen.pad")
+        Dim main = StartMain()
+        Try
+            If Directory.Exists(HOME_DIR & "Templates\Kitchen") Then Directory.Delete(HOME_DIR & "Templates\Kitchen", True)
+            IO.File.WriteAllBytes(HOME_DIR & "Templates\Kitchen.zip", Zip({New KeyValuePair(Of String, Byte())("Kitchen.pad", IO.File.ReadAllBytes(Path.Combine(Folder, "Kitchen.pad"))), New KeyValuePair(Of String, Byte())("Kitchen.pad_Files/lamp.png", {7})}))
+            OnNext(Of frmNewProjectSelection)(Sub(f)
+                                                  Activate(f)
+                                                  f.ItemPanel1.Items.Cast(Of DevComponents.DotNetBar.ButtonItem)().Single(Function(b) b.Text = "Kitchen").RaiseClick()
+                                                  f.SaveFileDialog1.FileName = file
+                                                  AcceptNextFileDialog()
+                                                  f.Button2.PerformClick()
+                                              End Sub)
+            main.treeProjects.ContextMenu.MenuItems(0).PerformClick()
+            Dim p As clsProject = Projects(CurrentProjectID)
+            Assert.Equal("MyKitchen", p.Name)
+            Assert.Equal("Lights", p.Pages(0).Name)
+            Assert.Equal({7}, IO.File.ReadAllBytes(file & "_Files/lamp.png"))
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesThePadAndItsSoapCopyAndTheTimerABackup()
+        Dim file = Path.Combine(Folder, "Saved.pad")
+        Dim main = StartMain()
+        Try
+            Dim p = NewBlankProject(main, file)
+            main.ButtonItem14.RaiseClick()
+            ButtonOn(p.Pages(1))
+            main.ButtonItem4.RaiseClick()
+            Assert.Equal(384, Read(file).Pages(1).Objects(0).Portrait_X)
+            Assert.Contains("Page 1", IO.File.ReadAllText(file & ".pd7"))
+            Assert.Equal(file, main.btnRecent1.Tag.Replace("\", "/"))
+            ' Five minutes on, the timer writes the backup beside the file.
+            main.ButtonItem14.RaiseClick()
+            GetType(frmMain).GetField("AutoSaveBackupTime", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(main, Now.AddMinutes(-5))
+            main.tmrSaveBackup.Interval = 50
+            PumpUntil(Function() IO.File.Exists(file & ".bak"))
+            Assert.Equal(3, Read(file & ".bak").Pages.Count)
+            Assert.Equal(2, Read(file).Pages.Count)
+            ' Save all saves it and drops the backup.
+            main.ButtonItem63.RaiseClick()
+            Assert.Equal(3, Read(file).Pages.Count)
+            Assert.False(IO.File.Exists(file & ".bak"))
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ASavedProjectOpensAgainFromTheRecentFilesWithItsPagesAndObjects()
+        Dim file = Path.Combine(Folder, "Again.pad")
+        Dim main = StartMain()
+        Try
+            Dim p = NewBlankProject(main, file)
+            main.ButtonItem14.RaiseClick()
+            ButtonOn(p.Pages(1))
+            main.ButtonItem4.RaiseClick()
+            AnswerMessage(DialogResult.No)
+            main.ButtonItem7.RaiseClick()
+            Assert.Equal(0, main.treeProjects.Nodes.Count)
+            main.btnRecent1.RaiseClick()
+            Dim again As clsProject = Projects(CurrentProjectID)
+            Assert.Equal({"Home", "Page 1"}, again.Pages.Cast(Of clsPage).Select(Function(g) g.Name))
+            Assert.Equal(192, again.Pages(1).Objects(0).Width)
+            Assert.True(IO.File.Exists(file & Now.ToString("yyyyMMdd")))
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OpenRefusesAnOpenProjectANewerVersionAndOtherFilesAndOffersTheBackup()
+        Dim newer = Path.Combine(Folder, "Newer.pad"), other = Path.Combine(Folder, "notes.txt"), crashed = Path.Combine(Folder, "Crashed.pad")
+        Using s = IO.File.Create(newer)
+            Dim n As New clsProject With {.Filename = newer, .Version = CURRENT_VERSION + 1}
+            n.Pages.Add(New clsPage With {.Name = "Home"})
+            Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(s, n)
+        End Using
+        IO.File.WriteAllText(other, "notes")
+        Dim c As New clsProject With {.Filename = crashed}
+        c.Pages.Add(New clsPage With {.Name = "Home"})
+        SaveProjectToFile(c, False, crashed)
+        c.Pages.Add(New clsPage With {.Name = "Later"})
+        SaveProjectToFile(c, True, crashed)
+        Dim main = StartMain()
+        Try
+            NewBlankProject(main, Path.Combine(Folder, "Open.pad"))
+            main.btnRecent1.RaiseClick()
+            For Each file In {newer, other}
+                main.OpenFileDialog2.FileName = file
+                AcceptNextFileDialog()
+                main.ButtonItem3.RaiseClick()
+            Next
+            Assert.Equal(1, Projects.Count)
+            Assert.Equal({"This project is already open.", "This project was saved with a newer version of the software. Please update the software to open it."}, Messages)
+            Assert.False(IO.File.Exists(other & Now.ToString("yyyyMMdd")))
+            AnswerMessage(DialogResult.Yes)
+            main.OpenFileDialog2.FileName = crashed
+            AcceptNextFileDialog()
+            main.ButtonItem43.RaiseClick()
+            Assert.StartsWith("An automatic backup of this project was found", Messages.Last())
+            Assert.Equal(2, CType(Projects(CurrentProjectID), clsProject).Pages.Count)
+            Assert.False(IO.File.Exists(crashed & ".sav"))
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CopyAtAnotherSizeScalesPagesAndObjects()
+        Dim file = Path.Combine(Folder, "Big.pad")
+        Dim main = StartMain()
+        Try
+            Dim p = NewBlankProject(main, file)
+            ButtonOn(p.Pages(0))
+            OnNext(Of frmNewProject)(Sub(f)
+                                         f.FolderBrowserDialog1.SelectedPath = Folder
+                                         AcceptNextFileDialog()
+                                         f.Button1.PerformClick()
+                                         f.cboSize.SelectedIndex = 1
+                                         f.txtName.Text = "Small"
+                                         f.Button2.PerformClick()
+                                     End Sub)
+            main.ButtonItem20.RaiseClick()
+            Dim small = Read(Path.Combine(Folder, "Small.pad"))
+            Assert.Equal({320, 480}, {small.Width, small.Height})
+            Dim b As clsPageObject = small.Pages(0).Objects(0)
+            Assert.Equal({160, 240, 80, 120}, {b.Portrait_X, b.Portrait_Y, b.Width, b.Height})
+            Assert.Equal("Small", CType(Projects(CurrentProjectID), clsProject).Name)
+            Assert.Equal(768, Read(file).Width)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CloseAsksToSaveAndExitWritesTheWindowToTheRegistry()
+        Dim file = Path.Combine(Folder, "Closed.pad"), left = Path.Combine(Folder, "Left.pad")
+        Dim main = StartMain()
+        Try
+            NewBlankProject(main, file)
+            main.ButtonItem14.RaiseClick()
+            AnswerMessage(DialogResult.Yes)
+            main.ButtonItem7.RaiseClick()
+            Assert.Equal("Closed - do you want to save the project before closing it?", Messages.Last())
+            Assert.Equal(2, Read(file).Pages.Count)
+            Assert.Equal(0, main.treeProjects.Nodes.Count)
+            NewBlankProject(main, left)
+            main.SaveProject(CurrentProjectID, True)
+            main.Width = 1111
+            AnswerMessage(DialogResult.Yes)
+            AnswerMessage(DialogResult.No)
+            main.ButtonItem13.RaiseClick()
+            Assert.Equal({"Are you sure you want to exit?", "Do you want to save your projects before exiting?"}, Messages.Skip(1))
+            Assert.False(IO.File.Exists(left & ".bak"))
+            Dim key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\JalneRo\\PadDesigner")
+            Assert.Equal("1111", key.GetValue("MainWindowWidth"))
+            Assert.Equal(HOME_DIR & "Images", key.GetValue("DefaultImageFolder"))
+        Finally
+            main.Dispose()
+        End Try
     End Sub
 End Class
