@@ -309,6 +309,64 @@ Public Module Pages
         t.Start()
     End Sub
 
+    ''' <summary>Puts a plain image of the given size into an image set folder of the program's Images.</summary>
+    Public Sub ImageSet(folder As String, name As String, width As Integer, height As Integer)
+        Dim dir = (PadDesigner.modGeneral.HOME_DIR & "Images/" & folder).Replace("\", "/")
+        Directory.CreateDirectory(dir)
+        Using b As New Drawing.Bitmap(width, height)
+            Using g = Drawing.Graphics.FromImage(b)
+                g.Clear(Drawing.Color.SteelBlue)
+            End Using
+            b.Save(dir & "/" & name)
+        End Using
+    End Sub
+
+    ''' <summary>A click on the image set folder of that name in the image browser's tree.</summary>
+    Public Sub OpenImageFolder(main As PadDesigner.frmMain, name As String)
+        Dim folder = main.treeObjects.Nodes("user").Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = name)
+        main.treeObjects.SelectedNode = folder
+        Raise(main.treeObjects, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(folder, MouseButtons.Left, 1, 0, 0))
+    End Sub
+
+    ''' <summary>The mouse rests on the image of that name in the image browser.</summary>
+    Public Sub Hover(main As PadDesigner.frmMain, name As String)
+        Raise(main.ItemPanelImages.Controls.Cast(Of Control).Single(Function(c) c.Text = name), "OnMouseHover", EventArgs.Empty)
+        Pump()
+    End Sub
+
+    ''' <summary>Drags the palette's preview so that its top left comes to x, y on the open page, and drops it.</summary>
+    Public Sub DropPreview(main As PadDesigner.frmMain, x As Integer, y As Integer)
+        Dim preview = main.butPreview
+        Raise(preview, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Cursor.Position = main.docBar.SelectedDockContainerItem.Control.PointToScreen(New Drawing.Point(x + preview.Width \ 2, y + preview.Height \ 2))
+        Raise(preview, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 6, 6, 0))
+        Raise(preview, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 6, 6, 0))
+        Pump()
+    End Sub
+
+    ''' <summary>The control that shows the page object at index i on the open page.</summary>
+    Public Function ObjectButton(main As PadDesigner.frmMain, i As Integer) As PadDesigner.clsButton
+        Return main.docBar.SelectedDockContainerItem.Control.Controls.OfType(Of PadDesigner.clsButton).Single(Function(b) CType(b.Tag, PadDesigner.PageObjectInfo).ObjectID = i)
+    End Function
+
+    ''' <summary>The controls of type T anywhere inside c.</summary>
+    Public Function Inside(Of T As Control)(c As Control) As IEnumerable(Of T)
+        Return c.Controls.OfType(Of T).Concat(c.Controls.Cast(Of Control).SelectMany(Function(x) Inside(Of T)(x)))
+    End Function
+
+    ''' <summary>The next InputBox with that title is answered with the text.</summary>
+    Public Sub AnswerInputBox(title As String, text As String)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.Text = title)
+                               If f Is Nothing Then Return
+                               t.Dispose()
+                               Inside(Of TextBox)(f).Single().Text = text
+                               f.AcceptButton.PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
+
     ''' <summary>Calls a control's protected On... method, as the control does on the event.</summary>
     Public Sub Raise(c As Control, method As String, e As EventArgs)
         c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
