@@ -90,4 +90,122 @@ Public Class PageObjectTests
             main.Dispose()
         End Try
     End Sub
+    ''' <summary>A page with three buttons, open in portrait.</summary>
+    Private Shared Function ThreeButtons(main As PadDesigner.frmMain) As PadDesigner.clsPage
+        Dim p = NewProject(main)
+        Dim home As PadDesigner.clsPage = p.Pages(0)
+        For Each r In {New Drawing.Rectangle(20, 20, 100, 50), New Drawing.Rectangle(200, 60, 60, 30), New Drawing.Rectangle(60, 200, 80, 40)}
+            home.Objects.Add(New PadDesigner.clsPageObject With {.ObjectType = PadDesigner.PageObjectType.Object_Button, .Portrait_X = r.X, .Portrait_Y = r.Y, .Width = r.Width, .Height = r.Height, .PortraitVisible = True, .LandscapeVisible = False})
+        Next
+        ClickNode(main, PageNode(main, 0, "O"))
+        Return home
+    End Function
+
+    ''' <summary>A press, moves and a release of the left button on the control, at points inside it.</summary>
+    Private Shared Sub Drag(c As Control, ParamArray points As Drawing.Point())
+        Raise(c, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, points(0).X, points(0).Y, 0))
+        For Each pt In points.Skip(1)
+            Raise(c, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, pt.X, pt.Y, 0))
+        Next
+        Raise(c, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, points.Last().X, points.Last().Y, 0))
+        Pump()
+    End Sub
+
+    Private Shared Function Selected(main As PadDesigner.frmMain) As Integer()
+        Return main.docBar.SelectedDockContainerItem.Control.Controls.OfType(Of PadDesigner.clsButton).Where(Function(b) b.FlatAppearance.BorderSize > 0).Select(Function(b) CType(b.Tag, PadDesigner.PageObjectInfo).ObjectID).OrderBy(Function(i) i).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub ObjectsAreSelectedMovedResizedAndDeletedWithTheMouseAndKeysAndUndone()
+        Dim main = StartMain()
+        Try
+            Dim home = ThreeButtons(main)
+            Dim a As PadDesigner.clsPageObject = home.Objects(0)
+            Drag(ObjectButton(main, 0), New Drawing.Point(10, 10))
+            Assert.Equal({0}, Selected(main))
+            Assert.True(main.ribObjectProperties.Visible)
+            Assert.Same(a, main.AdvPropertyGrid1.SelectedObject)
+
+            Drag(ObjectButton(main, 0), New Drawing.Point(10, 10), New Drawing.Point(11, 11), New Drawing.Point(41, 31))
+            Assert.Equal({50, 40}, {a.Portrait_X, a.Portrait_Y})
+            Assert.Equal(New Drawing.Point(50, 40), ObjectButton(main, 0).Location)
+            Drag(ObjectButton(main, 0), New Drawing.Point(98, 48), New Drawing.Point(118, 58))
+            Assert.Equal({120, 60}, {a.Width, a.Height})
+            Raise(ObjectButton(main, 0), "OnKeyUp", New KeyEventArgs(Keys.Right))
+            Raise(ObjectButton(main, 0), "OnKeyUp", New KeyEventArgs(Keys.Down))
+            Assert.Equal({51, 41}, {a.Portrait_X, a.Portrait_Y})
+            Assert.Equal(51, CInt(main.numObjectX.Value))
+
+            ' The box drawn on the page selects what lies inside it; Select All takes every object.
+            Drag(main.docBar.SelectedDockContainerItem.Control.Controls("BORDER"), New Drawing.Point(150, 0), New Drawing.Point(300, 300))
+            Assert.Equal({1}, Selected(main))
+            main.ButtonItem75.RaiseClick()
+            Assert.Equal({0, 1, 2}, Selected(main))
+
+            ' Del on one object, the Delete button on the selection; Undo brings the page back.
+            Drag(main.docBar.SelectedDockContainerItem.Control.Controls("BORDER"), New Drawing.Point(400, 300))
+            Assert.Empty(Selected(main))
+            Drag(ObjectButton(main, 2), New Drawing.Point(5, 5))
+            AnswerMessage(DialogResult.Yes)
+            Raise(ObjectButton(main, 2), "OnKeyDown", New KeyEventArgs(Keys.Delete))
+            Assert.False(home.Objects(2).PortraitVisible)
+            Assert.False(ObjectButton(main, 2).Visible)
+            Drag(ObjectButton(main, 1), New Drawing.Point(5, 5))
+            AnswerMessage(DialogResult.Yes)
+            main.ButtonItem59.RaiseClick()
+            Assert.False(home.Objects(1).PortraitVisible)
+            AnswerMessage(DialogResult.Yes)
+            main.btnUndo.RaiseClick()
+            Dim undone As PadDesigner.clsPage = PadDesigner.modGeneral.Projects(PadDesigner.modGeneral.CurrentProjectID).Pages(0)
+            Assert.True(undone.Objects(1).PortraitVisible)
+            Assert.False(undone.Objects(2).PortraitVisible)
+            Assert.True(ObjectButton(main, 1).Visible)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SelectedObjectsAreAlignedSpacedSizedAndLayered()
+        Dim main = StartMain()
+        Try
+            Dim home = ThreeButtons(main)
+            Dim o = home.Objects.Cast(Of PadDesigner.clsPageObject).ToList()
+            Dim xs = Function() o.Select(Function(x) x.Portrait_X).ToArray()
+            Dim ys = Function() o.Select(Function(x) x.Portrait_Y).ToArray()
+            main.ButtonItem75.RaiseClick()
+            main.ButtonItem53.RaiseClick()
+            Assert.Equal({20, 20, 20}, xs())
+            main.ButtonItem55.RaiseClick()
+            Assert.Equal({20, 60, 40}, xs())
+            main.ButtonItem54.RaiseClick()
+            Assert.Equal({30, 50, 40}, xs())
+            main.ButtonItem50.RaiseClick()
+            Assert.Equal({20, 20, 20}, ys())
+            main.ButtonItem52.RaiseClick()
+            Assert.Equal({20, 40, 30}, ys())
+            main.ButtonItem51.RaiseClick()
+            Assert.Equal({25, 35, 30}, ys())
+            For Each x In o.Zip({0, 100, 300}, Function(obj, v) New With {obj, v})
+                x.obj.Portrait_Y = x.v
+                ObjectButton(main, o.IndexOf(x.obj)).Top = x.v
+            Next
+            main.ButtonItem56.RaiseClick()
+            Assert.Equal({0, 158, 300}, ys())
+            main.ButtonItem73.RaiseClick()
+            Assert.True(o.All(Function(x) x.Width = 60 And x.Height = 30))
+            main.ButtonItem74.RaiseClick()
+            Assert.True(o.All(Function(x) x.Width = 60 And x.Height = 30))
+
+            Drag(ObjectButton(main, 0), New Drawing.Point(5, 5))
+            main.ButtonItem94.RaiseClick()
+            Assert.Same(o(0), home.Objects(2))
+            Drag(ObjectButton(main, 2), New Drawing.Point(5, 5))
+            main.ButtonItem40.RaiseClick()
+            Dim layered As PadDesigner.clsPage = PadDesigner.modGeneral.Projects(PadDesigner.modGeneral.CurrentProjectID).Pages(0)
+            Assert.Equal(o(0).Portrait_Y, layered.Objects(0).Portrait_Y)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
 End Class
