@@ -208,4 +208,155 @@ Public Class PageObjectTests
             main.Dispose()
         End Try
     End Sub
+    ''' <summary>The project as the program last saved it.</summary>
+    Private Shared Function Saved(p As PadDesigner.clsProject) As PadDesigner.clsProject
+        Using f = File.OpenRead(p.Filename)
+            Return CType(New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(f), PadDesigner.clsProject)
+        End Using
+    End Function
+
+    ''' <summary>The next flag window picks the project's first flag.</summary>
+    Private Shared Sub PickFirstFlag()
+        OnNext(Of PadDesigner.frmFlagSetup)(Sub(f)
+                                                Raise(f, "OnActivated", EventArgs.Empty)
+                                                f.treeFlags.SelectedNode = f.treeFlags.Nodes(0).Nodes(0)
+                                                f.btnExit.PerformClick()
+                                            End Sub)
+    End Sub
+
+    ''' <summary>The next action window gets a jump to the home page, and is saved.</summary>
+    Private Shared Sub AddPageJump()
+        OnNext(Of PadDesigner.frmAction)(Sub(f)
+                                             Raise(f, "OnActivated", EventArgs.Empty)
+                                             f.cboActionList.SelectedIndex = 5
+                                             f.cboPages.SelectedIndex = 1
+                                             f.Button4.PerformClick()
+                                             f.btnSave.PerformClick()
+                                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RibbonPropertiesAreKeptInTheObjectAndSaved()
+        Dim main = StartMain()
+        Try
+            Dim home = ThreeButtons(main)
+            Dim p As PadDesigner.clsProject = PadDesigner.modGeneral.Projects(PadDesigner.modGeneral.CurrentProjectID)
+            p.Flags.Add(New PadDesigner.clsFlagVariable With {.Name = "Night", .ProcessorID = 1, .GroupName = p.FlagGroups(0).Name})
+            Dim a As PadDesigner.clsPageObject = home.Objects(0)
+            Drag(ObjectButton(main, 0), New Drawing.Point(5, 5))
+            main.numObjectX.Value = 33
+            main.numObjectY.Value = 44
+            main.numObjectWidth.Value = 90
+            main.numObjectHeight.Value = 45
+            Assert.Equal(New Drawing.Rectangle(33, 44, 90, 45), ObjectButton(main, 0).Bounds)
+            main.txtTextLabel.Text = "Lights"
+            Assert.Equal("Lights", ObjectButton(main, 0).Text)
+            main.cboFont.Text = "Verdana"
+            main.numFontSize.Value = 20
+            main.colorText.SelectedColor = Drawing.Color.Red
+            Assert.Equal(Drawing.Color.Red, ObjectButton(main, 0).ForeColor)
+            main.btnAlignRight.RaiseClick()
+            main.chkDisableButton.Checked = True
+            main.chkPushHighlight.Checked = Not a.PushHighlight
+            main.chkDisableDarken.Checked = True
+            PickFirstFlag()
+            main.butFlags.RaiseClick()
+            PickFirstFlag()
+            main.butFlagSelected.RaiseClick()
+            PickFirstFlag()
+            main.butDependentFlag.RaiseClick()
+            main.cboDependentFlagValue.SelectedIndex = 1
+            AddPageJump()
+            main.btnPushActions.RaiseClick()
+            AddPageJump()
+            main.btnReleaseActions.RaiseClick()
+            AddPageJump()
+            main.btnGestureActions.RaiseClick()
+            Assert.StartsWith("1 ", main.btnPushActions.Text)
+
+            main.ButtonItem63.RaiseClick()
+            Dim s As PadDesigner.clsPageObject = Saved(p).Pages(0).Objects(0)
+            Assert.Equal({33, 44, 90, 45}, {s.Portrait_X, s.Portrait_Y, s.Width, s.Height})
+            Assert.Equal({"Lights", "Night", "Night", "Night"}, {s.TextLabel, s.DisplayFlag, s.SelectedFlag, s.ActionEnableFlag})
+            Assert.Equal({3, 20}, {s.TextFont, s.TextSize})
+            Assert.Equal(Drawing.Color.Red.ToArgb(), s.TextColor.ToArgb())
+            Assert.Equal(PadDesigner.PageObjectAlignment.Align_Right, s.TextAlignment)
+            Assert.Equal({True, a.PushHighlight, True, False}, {s.DisableButton, s.PushHighlight, s.DisableHighlightDarken, s.ActionEnableFlagValue})
+            Assert.Equal({1, 1, 1}, {s.Actions(1).Count, s.Actions(0).Count, s.Actions(2).Count})
+            Assert.Equal("Home", CType(s.Actions(1)(0), PadDesigner.clsAction).Target)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub ImagesAndTheGaugeSliderColourWheelAndWebViewFieldsAreKept()
+        Dim main = StartMain()
+        Try
+            Dim home = ThreeButtons(main)
+            Dim p As PadDesigner.clsProject = PadDesigner.modGeneral.Projects(PadDesigner.modGeneral.CurrentProjectID)
+            p.Numbers.Add(New PadDesigner.clsNumberVariable With {.Name = "Volume"})
+            p.Labels.Add(New PadDesigner.clsTextVariable With {.Name = "Status"})
+            ImageSet("Knobs", "knob.png", 64, 48)
+            ImageSet("Knobs", "knob_on.png", 32, 24)
+            Dim knobs = (PadDesigner.modGeneral.HOME_DIR & "Images/Knobs/").Replace("\", "/")
+            Dim a As PadDesigner.clsPageObject = home.Objects(0)
+            Drag(ObjectButton(main, 0), New Drawing.Point(5, 5))
+
+            AcceptFileDialog(main.OpenFileDialog1, knobs & "knob.png")
+            main.ButtonItem18.RaiseClick()
+            AcceptFileDialog(main.OpenFileDialog1, knobs & "knob_on.png")
+            main.ButtonItem19.RaiseClick()
+            Assert.Equal({"knob.png", "knob_on.png"}, {a.Image_Filename, a.SelectedImage_Filename})
+            Assert.True(File.Exists(p.Filename & "_Files/knob_on.png"))
+            Assert.True(main.btnShowSelectedState.Checked)
+            main.btnImageOriginalSize.RaiseClick()
+            Assert.Equal({32, 24}, {a.Width, a.Height})
+            main.btnShowSelectedState.RaiseClick()
+            main.btnImageOriginalSize.RaiseClick()
+            Assert.Equal({64, 48}, {a.Width, a.Height})
+            Dim pick = Sub(name As String)
+                           OnNext(Of PadDesigner.frmImageSelect)(Sub(f)
+                                                                     f.listImages.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = name).Selected = True
+                                                                     f.btnSave.PerformClick()
+                                                                 End Sub)
+                       End Sub
+            pick("knob_on.png")
+            main.ButtonItem101.RaiseClick()
+            pick("knob.png")
+            main.ButtonItem102.RaiseClick()
+            Assert.Equal({"knob_on.png", "knob.png"}, {a.Image_Filename, a.SelectedImage_Filename})
+            Dim stretch = a.Autosize
+            main.btnStretchImage.RaiseClick()
+            main.btnMaintainAspectRatio.RaiseClick()
+            Assert.Equal({Not stretch, True}, {a.Autosize, a.MaintainAspectRatio})
+
+            ' The gauge, slider, colour wheel and web view fields of the ribbon.
+            main.cboGaugeNumber.SelectedItem = "Volume"
+            main.chkHorizontalGauge.Checked = True
+            main.numGaugeMinOffset.Value = 7
+            main.chkFlipImageVertically.Checked = True
+            main.cboSlideNumberX.SelectedItem = "Volume"
+            main.cboSlideNumberY.SelectedItem = "Volume"
+            main.chkSlideFlipXY.Checked = True
+            main.chkSlideFlipXValue.Checked = True
+            main.chkSlideFlipYValue.Checked = True
+            main.chkSlideConstantActions.Checked = True
+            main.cboColorWheelRed.SelectedItem = "Volume"
+            main.cboColorWheelGreen.SelectedItem = "Volume"
+            main.cboColorWheelBlue.SelectedItem = "Volume"
+            main.txtWebViewAddress.Text = "http://www.vendor.example/panel"
+            main.chkWebViewRefreshPageLoad.Checked = True
+            main.chkLocalWebViewFile.Checked = True
+            main.chkWebViewDisbaleUI.Checked = True
+            main.cboWebViewLabel.SelectedItem = "Status"
+            main.ButtonItem63.RaiseClick()
+            Dim s As PadDesigner.clsPageObject = Saved(p).Pages(0).Objects(0)
+            Assert.Equal({"Volume", "Volume", "Volume", "Volume", "Volume", "Volume", "Status", "http://www.vendor.example/panel"},
+                         {s.NumberVariable, s.SlideNumberX, s.SlideNumberY, s.ColorWheelRedNumber, s.ColorWheelGreenNumber, s.ColorWheelBlueNumber, s.WebViewLabelVariable, s.WebViewAddress})
+            Assert.Equal(7, s.GaugeMinDisplayOffset)
+            Assert.True({s.HorizontalGauge, s.FlipImageVertically, s.SlideFlipXY, s.SlideFlipXValue, s.SlideFlipYValue, s.GaugeConstantActions, s.WebViewPageLoadRefresh, s.WebViewLocalFile, s.WebViewDisableUI}.All(Function(x) x))
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
 End Class
