@@ -51,7 +51,7 @@ Partial Public Class frmCommands
         End If
         ' Snapshot the command list before any command is changed.
         Undo.UndoType = UndoTypes.CommandList
-        Undo.UndoObject = Device.Commands.Clone()
+        Undo.UndoObject = New ArrayList((From c As clsCommand In Device.Commands Select c.Copy()).ToArray())
         Undo.UndoDateTime = Now()
         Undo.UndoDescription = rm.GetString("String928")
         i = 0
@@ -255,7 +255,7 @@ Partial Public Class frmCommands
         End If
 
         Undo.UndoType = UndoTypes.CommandList
-        Undo.UndoObject = Device.Commands.Clone()
+        Undo.UndoObject = New ArrayList((From c As clsCommand In Device.Commands Select c.Copy()).ToArray())
         Undo.UndoDateTime = Now()
         Undo.UndoDescription = rm.GetString("String895")
         If NumSelected > 0 Then

@@ -392,7 +392,7 @@ Partial Public Class frmCommands
 
         With Undo
             .UndoType = UndoTypes.CommandList
-            .UndoObject = Device.Commands.Clone
+            .UndoObject = New ArrayList((From c As clsCommand In Device.Commands Select c.Copy()).ToArray())
             .UndoDateTime = Now
             .UndoDescription = rm.GetString("String950")
         End With
@@ -429,7 +429,7 @@ Partial Public Class frmCommands
     Private Sub Button6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         With Undo
             .UndoType = UndoTypes.CommandList
-            .UndoObject = Device.Commands.Clone
+            .UndoObject = New ArrayList((From c As clsCommand In Device.Commands Select c.Copy()).ToArray())
             .UndoDateTime = Now
             .UndoDescription = rm.GetString("String950")
         End With
@@ -612,7 +612,7 @@ Partial Public Class frmCommands
 
         With Undo
             .UndoType = UndoTypes.CommandList
-            .UndoObject = Device.Commands.Clone
+            .UndoObject = New ArrayList((From c As clsCommand In Device.Commands Select c.Copy()).ToArray())
             .UndoDateTime = Now
             .UndoDescription = rm.GetString("String863")
         End With

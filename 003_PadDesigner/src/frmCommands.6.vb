@@ -8,7 +8,7 @@ Partial Public Class frmCommands
         Undo.UndoType = UndoTypes.CommandList
         ' The snapshot is taken before any download, so undo restores the command list as it was
         ' before this import, even if the import fails partway.
-        Undo.UndoObject = Device.Commands.Clone
+        Undo.UndoObject = New ArrayList((From c As clsCommand In Device.Commands Select c.Copy()).ToArray())
         Undo.UndoDateTime = Now
         Undo.UndoDescription = rm.GetString("String861")
 
@@ -471,7 +471,7 @@ Partial Public Class frmCommands
         'Add device to undo list
         Undo.UndoType = UndoTypes.CommandList
         ' The snapshot is taken before either import path runs.
-        Undo.UndoObject = Device.Commands.Clone
+        Undo.UndoObject = New ArrayList((From c As clsCommand In Device.Commands Select c.Copy()).ToArray())
         Undo.UndoDateTime = Now
         Undo.UndoDescription = rm.GetString("String956")
 

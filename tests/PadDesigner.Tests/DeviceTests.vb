@@ -124,6 +124,8 @@ End Class
 
 ' Steps the device, command and feedback tests share.
 Public Module DeviceSteps
+    Private ReadOnly Handled As New HashSet(Of Form)
+
     ''' <summary>A blank tablet project made through the start screen, open in the main window.</summary>
     Public Function OpenNewProject(main As PadDesigner.frmMain) As PadDesigner.clsProject
         Dim folder = Path.Combine(Path.GetTempPath(), "devices" & Guid.NewGuid().ToString("N").Substring(0, 8))
@@ -137,14 +139,58 @@ Public Module DeviceSteps
         Return PadDesigner.modGeneral.Projects(PadDesigner.modGeneral.CurrentProjectID)
     End Function
 
-    ''' <summary>The next form to open is a file dialog: the file name is typed into it and accepted.</summary>
+    ''' <summary>
+    ''' Hands the next form that opens and matches to act, from a timer of its own: so act can open
+    ''' further dialogs and message boxes, which ProgramHost and other watchers answer meanwhile.
+    ''' </summary>
+    Public Sub WhenOpen(match As Func(Of Form, Boolean), act As Action(Of Form))
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso Not Handled.Contains(x) AndAlso match(x))
+                               If f Is Nothing Then Return
+                               t.Dispose()
+                               Handled.Add(f)
+                               act(f)
+                           End Sub
+        t.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Runs open (which shows a dialog of type T), works the dialog with act once it is shown and
+    ''' active, closes it, and passes on what act threw.
+    ''' </summary>
+    Public Sub InDialog(Of T As Form)(open As Action, act As Action(Of T))
+        Dim failure As Exception = Nothing, ran = False
+        WhenOpen(Function(f) TypeOf f Is T, Sub(f)
+                                                Try
+                                                    Activate(f)
+                                                    act(DirectCast(f, T))
+                                                Catch ex As Exception
+                                                    failure = ex
+                                                Finally
+                                                    ran = True
+                                                    f.Close()
+                                                End Try
+                                            End Sub)
+        open()
+        If failure IsNot Nothing Then Throw New Exception("In " & GetType(T).Name & ": " & failure.Message, failure)
+        Assert.True(ran, GetType(T).Name & " did not open")
+    End Sub
+
+    ''' <summary>The next file dialog to open gets the file name typed in and accepted.</summary>
     Public Sub AnswerFileDialog(fileName As String)
-        Dim fill As Action(Of Form) = Sub(f)
-                                          f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
-                                          DirectCast(f.AcceptButton, Button).PerformClick()
-                                      End Sub
-        Dim dialogForm = GetType(Form).Assembly.GetType("System.Windows.Forms.CommonDialog+DialogForm")
-        GetType(ProgramHost).GetMethod("OnNext").MakeGenericMethod(dialogForm).Invoke(Nothing, {fill})
+        WhenOpen(Function(f) f.GetType().Name = "DialogForm", Sub(f)
+                                                                   f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                                                                   DirectCast(f.AcceptButton, Button).PerformClick()
+                                                               End Sub)
+    End Sub
+
+    ''' <summary>The next input box to open gets the text typed in and accepted.</summary>
+    Public Sub AnswerInputBox(text As String)
+        WhenOpen(Function(f) f.GetType() Is GetType(Form), Sub(f)
+                                                               f.Controls.OfType(Of TextBox)().Single().Text = text
+                                                               DirectCast(f.AcceptButton, Button).PerformClick()
+                                                           End Sub)
     End Sub
 
     ''' <summary>The form becomes the active window, as a window manager makes it when it opens.</summary>

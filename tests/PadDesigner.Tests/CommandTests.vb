@@ -1,0 +1,82 @@
+' The command manager (frmCommands) of a device, opened from the device ribbon.
+Public Class CommandTests
+    <Fact>
+    Public Sub CommandsAndFoldersAreAddedEditedReplacedUndoneAndRemoved()
+        Dim main = StartMain()
+        Try
+            Dim p = OpenNewProject(main)
+            main.ButtonItem17.RaiseClick()
+            Dim d As PadDesigner.clsDevice = p.Devices(0)
+            InDialog(Of PadDesigner.frmCommands)(Sub() main.ButtonItem34.RaiseClick(),
+                Sub(f)
+                    Assert.Equal("Device 1", f.lblDevice.Text)
+                    AddCommand(f, "Power", "PWR ON")
+                    f.Button3.PerformClick()
+                    EndTreeEdit(f.treeCommand, "Lounge")
+                    Assert.Equal({"Commands", "Lounge"}, d.CommandGroups.Cast(Of PadDesigner.clsCommandGroup)().Select(Function(g) g.Name))
+                    AddCommand(f, "Volume", "VOL 10")
+                    Assert.Equal("Lounge", Cmd(d, "Volume").Group)
+
+                    ' Edit and rename the selected command.
+                    f.treeCommand.SelectedNode = CmdNode(f, "Power")
+                    Assert.Equal("PWR ON", f.txtData.Text)
+                    f.txtName.Text = "Power On"
+                    f.txtData.Text = "PWR 1"
+                    f.cmdUpdateCommand.PerformClick()
+                    Assert.Equal("PWR 1", Cmd(d, "Power On").Command)
+
+                    ' Find and replace in the checked commands, then undo it.
+                    CmdNode(f, "Volume").Checked = True
+                    AnswerMessage(DialogResult.Yes)
+                    AnswerInputBox("10")
+                    AnswerInputBox("20")
+                    AnswerMessage(DialogResult.Yes)
+                    f.Button2.PerformClick()
+                    Assert.Equal("VOL 20", Cmd(d, "Volume").Command)
+                    AnswerMessage(DialogResult.Yes)
+                    RaiseOn(f, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Z))
+                    Assert.Equal("VOL 10", Cmd(d, "Volume").Command)
+
+                    ' Remove the command, then its emptied folder.
+                    CmdNode(f, "Volume").Checked = False
+                    f.treeCommand.SelectedNode = CmdNode(f, "Volume")
+                    AnswerMessage(DialogResult.Yes)
+                    f.Button1.PerformClick()
+                    f.treeCommand.SelectedNode = f.treeCommand.Nodes(1)
+                    AnswerMessage(DialogResult.Yes)
+                    f.Button1.PerformClick()
+                End Sub)
+            Assert.Equal({"Power On"}, d.Commands.Cast(Of PadDesigner.clsCommand)().Select(Function(c) c.Name))
+            Assert.Single(d.CommandGroups)
+            ' The device's tree shows its folders and commands, and the ribbon their count.
+            Dim node = main.treeProjects.Nodes.Find("D0", True).Single()
+            Assert.Equal("Power On", node.Nodes(0).Nodes(0).Text)
+            Assert.Equal("C", node.Nodes(0).Nodes(0).Tag)
+            Assert.EndsWith(" 1", main.LabelItem11.Text)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    Private Shared Function Cmd(d As PadDesigner.clsDevice, name As String) As PadDesigner.clsCommand
+        Return d.Commands.Cast(Of PadDesigner.clsCommand)().Single(Function(c) c.Name = name)
+    End Function
+
+    Private Shared Function CmdNode(f As PadDesigner.frmCommands, name As String) As TreeNode
+        Return f.treeCommand.Nodes.Cast(Of TreeNode)().SelectMany(Function(g) g.Nodes.Cast(Of TreeNode)()).Single(Function(n) n.Text = name)
+    End Function
+
+    Private Shared Sub AddCommand(f As PadDesigner.frmCommands, name As String, data As String)
+        f.txtName.Text = name
+        f.txtData.Text = data
+        f.Button4.PerformClick()
+    End Sub
+
+    ''' <summary>Types the text into the tree node being edited and ends the edit.</summary>
+    Private Shared Sub EndTreeEdit(tree As TreeView, text As String)
+        Pump()
+        tree.Controls.OfType(Of TextBox)().Single(Function(t) t.Visible).Text = text
+        tree.SelectedNode.EndEdit(False)
+        Pump()
+    End Sub
+End Class
