@@ -309,6 +309,7 @@ Partial Public Class frmMain
         SetCommandWindowDefaults(c)
         c.Default_Dir = HOME_DIR & "Commands"
         c.Device = dev
+        c.ProjectID = CurrentProjectID
         c.ShowDialog()
         c.Dispose()
         LabelItem11.Text = rm.GetString("String512") & " " & dev.Commands.Count.ToString

@@ -186,6 +186,7 @@ NAMECHECK:
         Dim frm As New frmCommands
         SetCommandWindowDefaults(frm)
         frm.Device = d
+        frm.ProjectID = CurrentProjectID
         frm.Default_Dir = HOME_DIR + "Commands"
         frm.ShowDialog()
         frm.Dispose()

@@ -58,6 +58,36 @@ Public Class CommandTests
         End Try
     End Sub
 
+    ' With another project opened first, the open project is not the first in the list.
+    <Fact>
+    Public Sub RenameAndRemoveLookAtTheButtonsOfTheOpenProject()
+        Dim main = StartMain()
+        Try
+            OpenNewProject(main)
+            Dim p = OpenNewProject(main)
+            main.ButtonItem17.RaiseClick()
+            Dim d As PadDesigner.clsDevice = p.Devices(0)
+            d.Commands.Add(New PadDesigner.clsCommand With {.Name = "Power", .Command = "PWR", .Group = "Commands"})
+            Dim action As New PadDesigner.clsAction With {.Type = PadDesigner.ActionTypes.SendCommand, .Target = d.Name, .CommandName = "Power"}
+            Dim button = main.CreatePageObject(10, 10, "", 100, 50, p.Filename, "Power", True)
+            button.Actions(1).Add(action)
+            DirectCast(p.Pages(0), PadDesigner.clsPage).Objects.Add(button)
+            InDialog(Of PadDesigner.frmCommands)(Sub() main.ButtonItem34.RaiseClick(),
+                Sub(f)
+                    f.treeCommand.SelectedNode = CmdNode(f, "Power")
+                    f.txtName.Text = "Power On"
+                    f.cmdUpdateCommand.PerformClick()
+                    Assert.Equal("Power On", action.CommandName)
+                    AnswerMessage(DialogResult.Yes)
+                    f.Button1.PerformClick()
+                    Assert.Equal(PadDesigner.modGeneral.rm.GetString("String912") & " Home", Messages.Last())
+                End Sub)
+            Assert.Single(d.Commands)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
     Private Shared Function Cmd(d As PadDesigner.clsDevice, name As String) As PadDesigner.clsCommand
         Return d.Commands.Cast(Of PadDesigner.clsCommand)().Single(Function(c) c.Name = name)
     End Function
