@@ -117,7 +117,7 @@ Partial Public Class frmMain
         cboOpusItem.Items.Clear()
         cboOpusItem.Items.Add(rm.GetString("String1024"))
         cboOpusItem.Items.Add(rm.GetString("String1025"))
-        cboOpusItem.Items.Add(rm.GetString("String1025"))
+        cboOpusItem.Items.Add(rm.GetString("String1026"))
         ' Index 0 is valid here because the items were just added.
         cboOpusItem.SelectedIndex = 0
 
