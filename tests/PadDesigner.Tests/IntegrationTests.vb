@@ -469,4 +469,49 @@ Public Class IntegrationTests
             main.Dispose()
         End Try
     End Sub
+    <Fact>
+    Public Sub UIWizardRebuildsThePagesFromItsTemplate()
+        Dim main = StartMain()
+        Dim home = modGeneral.HOME_DIR
+        Try
+            Dim p = NewProject(main, DeviceTypes.Generic_Device)
+            main.ButtonItem96.RaiseClick()   ' no template graphics yet: refused
+            Assert.Equal("No wizard templates were found.", Messages.Last())
+            ' The template's graphics, where the graphics set download unpacks them.
+            Dim png = Path.Combine(Path.GetDirectoryName(p.Filename), "t.png")
+            Using bmp As New Drawing.Bitmap(60, 40)
+                bmp.Save(png)
+            End Using
+            For Each f In {"Background Images\blue-tunnel-landscape-main-S1", "Background Images\blue-tunnel-portrait-main-S1", "Images\Pro Set 1\logo\Jalnero-logo-dark-portrait(400x200)",
+                           "Images\Pro Set 1\activity icons\home-large-o", "Images\Pro Set 1\activity icons\lights-large-o", "Images\Pro Set 1\activity icons\security-large-o",
+                           "Images\Pro Set 1\source icons\tv-large-o", "Images\Pro Set 1\simple buttons\large-button-o",
+                           "Images\Pro Set 1\panels\curved\landscape\main-panel-curved-landscape-S1", "Images\Pro Set 1\panels\curved\portrait\centre-panel-portrait-S1"}
+                Directory.CreateDirectory(Path.GetDirectoryName(home & f))
+                If f.Contains("logo") Then File.Copy(png, home & f & ".png", True)
+                For Each name In If(f.EndsWith("-o"), {f & "ff-S1", f & "n-S1"}, {f})
+                    clsEncryption.EncryptFile(png, home & name & ".dci")
+                Next
+            Next
+            AnswerMessage(DialogResult.Yes)   ' replace the pages
+            Fill(Of frmUIWizard)(Sub(f)
+                                     f.numMaximumZones.Value = 1   ' pulls the current zones down with it
+                                     f.numCurrentSources.Value = 3
+                                     f.Button2.PerformClick()
+                                 End Sub)
+            main.ButtonItem96.RaiseClick()
+            Assert.Equal({"Home", "Zone", "Source:1", "Source:2", "Source:3", "Source:4", "Source:5", "Source:6", "Source:7", "Source:8", "Source Select", "Main", "Menu"},
+                         p.Pages.Cast(Of clsPage)().Select(Function(x) x.Name))
+            Assert.Equal(1, CType(p.Pages(1), clsPage).Objects.Cast(Of clsPageObject)().Count(Function(x) x.ObjectType = PageObjectType.Object_Button))
+            Dim xml = Build()
+            Assert.Contains("name=""Main""", xml)
+            Assert.Contains("title=""Source: 3""", xml)
+            Assert.Contains("Main", Node(main, "_P" & modGeneral.CurrentProjectID & "_Pages").Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+        Finally
+            main.Dispose()
+            If Directory.Exists(home & "Images\Pro Set 1") Then Directory.Delete(home & "Images\Pro Set 1", True)
+            For Each f In Directory.GetFiles(home & "Background Images", "blue-tunnel-*")
+                File.Delete(f)
+            Next
+        End Try
+    End Sub
 End Class
