@@ -185,14 +185,6 @@ Public Module DeviceSteps
                                                                End Sub)
     End Sub
 
-    ''' <summary>The next input box to open gets the text typed in and accepted.</summary>
-    Public Sub AnswerInputBox(text As String)
-        WhenOpen(Function(f) f.GetType() Is GetType(Form), Sub(f)
-                                                               f.Controls.OfType(Of TextBox)().Single().Text = text
-                                                               DirectCast(f.AcceptButton, Button).PerformClick()
-                                                           End Sub)
-    End Sub
-
     ''' <summary>The form becomes the active window, as a window manager makes it when it opens.</summary>
     Public Sub Activate(f As Form)
         RaiseOn(f, "OnActivated", EventArgs.Empty)

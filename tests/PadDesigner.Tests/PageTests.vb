@@ -355,6 +355,14 @@ Public Module Pages
     End Function
 
     ''' <summary>The next InputBox with that title is answered with the text.</summary>
+    ''' <summary>The next input box to open gets the text typed in and accepted.</summary>
+    Public Sub AnswerInputBox(text As String)
+        WhenOpen(Function(f) f.GetType() Is GetType(Form), Sub(f)
+                                                               f.Controls.OfType(Of TextBox)().Single().Text = text
+                                                               DirectCast(f.AcceptButton, Button).PerformClick()
+                                                           End Sub)
+    End Sub
+
     Public Sub AnswerInputBox(title As String, text As String)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
