@@ -274,7 +274,7 @@ Partial Public Class frmMain
 
         ' Lutron may not be combined with any other controller link. The box is unchecked again
         ' and nothing is stored.
-        If (o.CrestronLink Or  o.RakoLink Or o.MarineMagicEyeLink Or o.LegoolusLink Or  o.NuvoLink Or o.OpusLink Or o.SystemlineControllerLink Or o.SystemlineMusicServerLink Or o.LegrandMyHomeLink Or o.CBusLightingLink) And chkLutron.Checked Then
+        If (o.CrestronLink Or  o.RakoLink Or o.MarineMagicEyeLink Or o.LegoolusLink Or  o.NuvoLink Or o.OpusLink Or o.SystemlineControllerLink Or o.SystemlineMusicServerLink Or o.LegrandMyHomeLink Or o.CBusLightingLink Or o.ArtnetLink Or o.FutronixLink Or o.HDLLink) And chkLutron.Checked Then
             chkLutron.Checked = False
             MessageBox.Show(rm.GetString("String1070"), rm.GetString("StringERROR"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub

@@ -18,7 +18,7 @@ Partial Public Class frmMain
         ' Unchecking at the next line raises this handler again with Checked False. That nested
         ' run writes False to SystemlineMusicServerLink and disables the related controls before
         ' the message is shown.
-        If chkSystemlineMusicServer.Checked And (CurrentObject.ArtnetLink Or CurrentObject.FutronixLink Or CurrentObject.HDLLink Or CurrentObject.CrestronLink Or CurrentObject.OpusLink Or CurrentObject.LutronLink Or CurrentObject.RakoLink Or CurrentObject.MarineMagicEyeLink Or CurrentObject.SystemlineControllerLink Or CurrentObject.NuvoLink Or CurrentObject.LegoolusLink Or CurrentObject.LegrandMyHomeLink) = True Then
+        If chkSystemlineMusicServer.Checked And (CurrentObject.ArtnetLink Or CurrentObject.FutronixLink Or CurrentObject.HDLLink Or CurrentObject.CrestronLink Or CurrentObject.OpusLink Or CurrentObject.LutronLink Or CurrentObject.RakoLink Or CurrentObject.MarineMagicEyeLink Or CurrentObject.SystemlineControllerLink Or CurrentObject.NuvoLink Or CurrentObject.LegoolusLink Or CurrentObject.LegrandMyHomeLink Or CurrentObject.CBusLightingLink) = True Then
             chkSystemlineMusicServer.Checked = False
             MessageBox.Show(rm.GetString("String1070"), rm.GetString("StringERROR"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub

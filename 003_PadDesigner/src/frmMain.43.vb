@@ -188,7 +188,7 @@ Partial Public Class frmMain
 
         ' A Futronix link cannot be combined with any other lighting or control link on the same
         ' object. The check runs only when the box is being ticked.
-        If chkFutronix.Checked AndAlso (p.CBusLightingLink Or p.CrestronLink Or p.OpusLink Or p.LutronLink Or p.RakoLink Or p.SystemlineControllerLink Or p.LegrandMyHomeLink Or p.MarineMagicEyeLink Or p.NuvoLink Or p.SystemlineMusicServerLink Or p.LegoolusLink Or p.HDLLink) Then
+        If chkFutronix.Checked AndAlso (p.CBusLightingLink Or p.CrestronLink Or p.OpusLink Or p.LutronLink Or p.RakoLink Or p.SystemlineControllerLink Or p.LegrandMyHomeLink Or p.MarineMagicEyeLink Or p.NuvoLink Or p.SystemlineMusicServerLink Or p.LegoolusLink Or p.HDLLink Or p.ArtnetLink) Then
             ' Setting Checked back to False raises CheckedChanged again. That nested call fails
             ' this test, so it stores FutronixLink = False and disables the Futronix controls
             ' before this call exits.

@@ -116,6 +116,28 @@ Public Class IntegrationTests
         End Try
     End Sub
 
+    ' An object takes one link: with any link on, ticking any other is refused.
+    <Fact>
+    Public Sub AnObjectTakesOneLinkOnly()
+        Dim main = StartMain()
+        Try
+            NewProject(main, DeviceTypes.Generic_Device)
+            PlaceObjects(main, False)
+            Dim boxes = {main.chkCrestron, main.chkLutron, main.chkRako, main.chkMarineMagicEye, main.chkLegoolus, main.chkNuvo, main.chkOpus,
+                         main.chkSystemlineController, main.chkSystemlineMusicServer, main.chkLegrand, main.chkCBusLighting, main.chkFutronix, main.chkHDL, main.chkArtnet}
+            For Each a In boxes
+                a.Checked = True
+                For Each b In boxes.Where(Function(x) x IsNot a)
+                    b.Checked = True
+                    Assert.False(b.Checked, a.Name & " then " & b.Name)
+                Next
+                a.Checked = False
+            Next
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Lutron()
         Dim main = StartMain()
