@@ -313,16 +313,24 @@ Public Class IntegrationTests
         Dim main = StartMain()
         Try
             NewProject(main, DeviceTypes.Futronix_Lighting)
-            PlaceObjects(main, False)
+            PlaceObjects(main, False, False)
             main.chkFutronix.Checked = True
             main.cboFutronixDevice.SelectedIndex = 0
             main.numFutronixAddress.Value = 2
-            main.cboFutronixFunction.SelectedIndex = 0
+            main.cboFutronixFunction.SelectedIndex = 0   ' a scene
             main.numFutronixParam1.Value = 1
             main.cboFutronixScene.SelectedIndex = 3
+            ClickObject(main, 1)
+            main.chkFutronix.Checked = True
+            main.cboFutronixDevice.SelectedIndex = 0
+            main.numFutronixAddress.Value = 2
+            main.cboFutronixFunction.SelectedIndex = 1   ' a channel
+            main.numFutronixParam1.Value = 20
             Dim xml = Build()
             Assert.Contains("ftxadd=""3"" ftxparam1=""1"" ftxparam2=""3"" ftxparam3=""0"" ftxtype=""0""", xml)
+            Assert.Contains("ftxadd=""3"" ftxparam1=""20"" ftxparam2=""0"" ftxparam3=""0"" ftxtype=""1""", xml)
             Assert.Contains("cmd=""#0203FB:""", xml)
+            Assert.Contains("cmd=""#2201DD:""", xml)
         Finally
             main.Dispose()
         End Try
@@ -482,8 +490,9 @@ Public Class IntegrationTests
                                           f.Button5.PerformClick()
                                           f.btnExit.PerformClick()
                                       End Sub)
+            Dim before = Messages.Count
             main.ButtonItem44.RaiseClick()
-            Assert.Contains(modGeneral.rm.GetString("String644"), Messages)
+            Assert.Equal(modGeneral.rm.GetString("String644"), Messages(before))
             Dim xml = Build()
             Assert.Contains("pebble=""1""", xml)
             Assert.Contains("'title':'Lights'", xml)
@@ -491,6 +500,7 @@ Public Class IntegrationTests
             main.Dispose()
         End Try
     End Sub
+
     <Fact>
     Public Sub UIWizardRebuildsThePagesFromItsTemplate()
         Dim main = StartMain()
