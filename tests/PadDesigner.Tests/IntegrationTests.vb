@@ -116,6 +116,28 @@ Public Class IntegrationTests
         End Try
     End Sub
 
+    ' An object takes one link: with any link on, ticking any other is refused.
+    <Fact>
+    Public Sub AnObjectTakesOneLinkOnly()
+        Dim main = StartMain()
+        Try
+            NewProject(main, DeviceTypes.Generic_Device)
+            PlaceObjects(main, False)
+            Dim boxes = {main.chkCrestron, main.chkLutron, main.chkRako, main.chkMarineMagicEye, main.chkLegoolus, main.chkNuvo, main.chkOpus,
+                         main.chkSystemlineController, main.chkSystemlineMusicServer, main.chkLegrand, main.chkCBusLighting, main.chkFutronix, main.chkHDL, main.chkArtnet}
+            For Each a In boxes
+                a.Checked = True
+                For Each b In boxes.Where(Function(x) x IsNot a)
+                    b.Checked = True
+                    Assert.False(b.Checked, a.Name & " then " & b.Name)
+                Next
+                a.Checked = False
+            Next
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Lutron()
         Dim main = StartMain()
@@ -291,16 +313,24 @@ Public Class IntegrationTests
         Dim main = StartMain()
         Try
             NewProject(main, DeviceTypes.Futronix_Lighting)
-            PlaceObjects(main, False)
+            PlaceObjects(main, False, False)
             main.chkFutronix.Checked = True
             main.cboFutronixDevice.SelectedIndex = 0
             main.numFutronixAddress.Value = 2
-            main.cboFutronixFunction.SelectedIndex = 0
+            main.cboFutronixFunction.SelectedIndex = 0   ' a scene
             main.numFutronixParam1.Value = 1
             main.cboFutronixScene.SelectedIndex = 3
+            ClickObject(main, 1)
+            main.chkFutronix.Checked = True
+            main.cboFutronixDevice.SelectedIndex = 0
+            main.numFutronixAddress.Value = 2
+            main.cboFutronixFunction.SelectedIndex = 1   ' a channel
+            main.numFutronixParam1.Value = 20
             Dim xml = Build()
             Assert.Contains("ftxadd=""3"" ftxparam1=""1"" ftxparam2=""3"" ftxparam3=""0"" ftxtype=""0""", xml)
+            Assert.Contains("ftxadd=""3"" ftxparam1=""20"" ftxparam2=""0"" ftxparam3=""0"" ftxtype=""1""", xml)
             Assert.Contains("cmd=""#0203FB:""", xml)
+            Assert.Contains("cmd=""#2201DD:""", xml)
         Finally
             main.Dispose()
         End Try
@@ -460,8 +490,9 @@ Public Class IntegrationTests
                                           f.Button5.PerformClick()
                                           f.btnExit.PerformClick()
                                       End Sub)
+            Dim before = Messages.Count
             main.ButtonItem44.RaiseClick()
-            Assert.Contains(modGeneral.rm.GetString("String644"), Messages)
+            Assert.Equal(modGeneral.rm.GetString("String644"), Messages(before))
             Dim xml = Build()
             Assert.Contains("pebble=""1""", xml)
             Assert.Contains("'title':'Lights'", xml)
@@ -469,6 +500,7 @@ Public Class IntegrationTests
             main.Dispose()
         End Try
     End Sub
+
     <Fact>
     Public Sub UIWizardRebuildsThePagesFromItsTemplate()
         Dim main = StartMain()
