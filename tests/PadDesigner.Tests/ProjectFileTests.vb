@@ -43,11 +43,9 @@ Public Class ProjectFileTests
         Return Projects(CurrentProjectID)
     End Function
 
-    Private Shared Function ButtonOn(page As clsPage) As clsPageObject
-        Dim b As New clsPageObject With {.TextLabel = "Button1", .Portrait_X = 384, .Portrait_Y = 512, .Width = 192, .Height = 256, .PortraitVisible = True}
-        page.Objects.Add(b)
-        Return b
-    End Function
+    Private Shared Sub ButtonOn(page As clsPage)
+        page.Objects.Add(New clsPageObject With {.Portrait_X = 384, .Portrait_Y = 512, .Width = 192, .Height = 256, .PortraitVisible = True})
+    End Sub
 
     Private Shared Function Read(file As String) As clsProject
         Using s = IO.File.OpenRead(file)
@@ -118,7 +116,8 @@ Public Class ProjectFileTests
         Dim values = Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".mono/registry/CurrentUser/software/jalnero/paddesigner/values.xml")
         Using program = Process.Start(New ProcessStartInfo("mono", """" & exe & """ """ & file & """") With {.UseShellExecute = False})
             Try
-                ' Opening ends by putting the file first in the recent files.
+                ' Nothing answers the version check or the downloads; opening ends by putting the
+                ' file first in the recent files.
                 PumpUntil(Function() IO.File.Exists(values) AndAlso IO.File.ReadAllText(values).Contains(file))
                 Assert.True(IO.File.Exists(file & Now.ToString("yyyyMMdd")))
             Finally
