@@ -359,4 +359,42 @@ Public Class PageObjectTests
             main.Dispose()
         End Try
     End Sub
+    <Fact>
+    Public Sub ASelectionIsSavedAsABuildingBlockAndPlacedAgainBehindTheProCheck()
+        Dim main = StartMain()
+        Try
+            Dim home = ThreeButtons(main)
+            Dim p As PadDesigner.clsProject = PadDesigner.modGeneral.Projects(PadDesigner.modGeneral.CurrentProjectID)
+            ImageSet("Knobs", "knob.png", 64, 48)
+            File.Copy((PadDesigner.modGeneral.HOME_DIR & "Images/Knobs/knob.png").Replace("\", "/"), p.Filename & "_Files/knob.png", True)
+            home.Objects(1).Image_Filename = "knob.png"
+            Assert.False(main.RibbonBar48.Visible)
+            Drag(main.docBar.SelectedDockContainerItem.Control.Controls("BORDER"), New Drawing.Point(10, 10), New Drawing.Point(300, 100))
+            Assert.Equal({0, 1}, Selected(main))
+            Dim block = (PadDesigner.modGeneral.HOME_DIR & "Building Blocks/pair.dcg").Replace("\", "/")
+            File.Delete(block)
+            AcceptFileDialog(main.SaveFileDialog1, block)
+            main.ButtonItem120.RaiseClick()
+            Using zip = Ionic.Zip.ZipFile.Read(block)
+                Assert.Equal({"_DATA.dat", "_IMAGE.dci", "knob.png"}, zip.EntryFileNames.OrderBy(Function(n) n, StringComparer.Ordinal))
+            End Using
+
+            ' Placed again from the palette, on a new page.
+            main.ButtonItem14.RaiseClick()
+            EndEdit(main, "Copy")
+            ClickNode(main, PageNode(main, 1, "O"))
+            File.Delete(p.Filename & "_Files/knob.png")
+            main.ButtonItem119.RaiseClick()
+            Hover(main, "pair.dcg")
+            AnswerMessage(DialogResult.Yes)
+            DropPreview(main, 100, 100)
+            Dim copy As PadDesigner.clsPage = p.Pages(1)
+            Assert.Equal(2, copy.Objects.Count)
+            Assert.InRange(copy.Objects.Cast(Of PadDesigner.clsPageObject).Min(Function(o) o.Portrait_X), 97, 103)
+            Assert.InRange(copy.Objects.Cast(Of PadDesigner.clsPageObject).Min(Function(o) o.Portrait_Y), 97, 103)
+            Assert.True(File.Exists(p.Filename & "_Files/knob.png"))
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
 End Class
