@@ -58,6 +58,49 @@ Public Class CommandTests
         End Try
     End Sub
 
+    ' Export writes .dc1 (the tab separated .txt export is for pro, trial and debug builds only and
+    ' is not offered here); .dc1, .txt and .xml files import into the selected folder. The .xml
+    ' import's button is hidden in the form's design, so the test raises its click.
+    <Fact>
+    Public Sub CommandsExportToDc1AndImportFromDc1TxtAndXml()
+        Dim main = StartMain()
+        Dim folder = Path.Combine(Path.GetTempPath(), "cmdfiles" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(folder)
+        Try
+            Dim p = OpenNewProject(main)
+            main.ButtonItem17.RaiseClick()
+            Dim d As PadDesigner.clsDevice = p.Devices(0)
+            d.Commands.Add(New PadDesigner.clsCommand With {.Name = "Power", .Command = "PWR", .Group = "Commands"})
+            d.Commands.Add(New PadDesigner.clsCommand With {.Name = "Input", .Command = "IN 1", .Group = "Commands"})
+            IO.File.WriteAllText(Path.Combine(folder, "codes.txt"), "[Mute]" & vbTab & "MUTE" & vbCrLf & "no command here" & vbCrLf)
+            IO.File.WriteAllText(Path.Combine(folder, "codes.xml"), "<Codes><Code name=""Tv On"">0000 006D 0000 0002 0015 0040 0015 0BB8</Code></Codes>")
+            InDialog(Of PadDesigner.frmCommands)(Sub() main.ButtonItem34.RaiseClick(),
+                Sub(f)
+                    AnswerMessage(DialogResult.Yes)
+                    AnswerFileDialog(Path.Combine(folder, "tv.dc1"))
+                    f.Button9.PerformClick()
+                    Cmd(d, "Power").Command = "changed"
+
+                    AnswerFileDialog(Path.Combine(folder, "tv.dc1"))
+                    AnswerMessage(DialogResult.Yes)
+                    AnswerMessage(DialogResult.Yes)   ' overwrite the two commands of the same name
+                    f.Button12.PerformClick()
+                    AnswerFileDialog(Path.Combine(folder, "codes.txt"))
+                    AnswerMessage(DialogResult.Yes)
+                    f.Button6.PerformClick()
+                    AnswerFileDialog(Path.Combine(folder, "codes.xml"))
+                    AnswerMessage(DialogResult.Yes)
+                    RaiseOn(f.Button7, "OnClick", EventArgs.Empty)
+                End Sub)
+            Assert.Equal({"Power=PWR", "Input=IN 1", "Mute=MUTE", "Tv On=sendir,1:1,1,38000,1,1,21,64,21,3000"},
+                         d.Commands.Cast(Of PadDesigner.clsCommand)().Select(Function(c) c.Name & "=" & c.Command))
+            Assert.True(d.Commands.Cast(Of PadDesigner.clsCommand)().All(Function(c) c.Group = "Commands"))
+        Finally
+            main.Dispose()
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
     ' With another project opened first, the open project is not the first in the list.
     <Fact>
     Public Sub RenameAndRemoveLookAtTheButtonsOfTheOpenProject()

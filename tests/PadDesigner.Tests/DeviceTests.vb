@@ -149,7 +149,9 @@ Public Module DeviceSteps
                                Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso Not Handled.Contains(x) AndAlso match(x))
                                If f Is Nothing Then Return
                                t.Dispose()
+                               ' A file dialog shows the same form each time: it counts as new once hidden.
                                Handled.Add(f)
+                               AddHandler f.VisibleChanged, Sub() If Not f.Visible Then Handled.Remove(f)
                                act(f)
                            End Sub
         t.Start()
