@@ -25,7 +25,9 @@ Public Class frmProcessorUpload
 			FirstTime = False
 			'Create a generic error image
 			If File.Exists(p.Filename & "_Files\Generic_Image_Error.png") = False Then
-				picError.Image.Save(p.Filename & "_Files\Generic_Image_Error.png")
+				Using fs As New FileStream(p.Filename & "_Files\Generic_Image_Error.png", FileMode.Create) ' through a stream, so the path is mapped as in the other file calls
+					picError.Image.Save(fs, Drawing.Imaging.ImageFormat.Png)
+				End Using
 			End If
 			If File.Exists(p.Filename & "_Files\defaultsound.wav") = False Then
 				File.Copy(PROGRAM_DIR & "\defaultsound.wav", p.Filename & "_Files\defaultsound.wav")
