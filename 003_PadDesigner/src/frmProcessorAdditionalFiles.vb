@@ -125,7 +125,7 @@ Public Class frmProcessorAdditionalFiles
             Return
         End If
 
-        sshClient.ChangeDirectory("/opt/valvanex/http/files")
+        sshClient.ChangeDirectory("/opt/helpermonkeys/http/files")
         Dim filesUploaded As Integer = 0
 
         ' divide up the 90% of the progress bar evenly into the files we have

@@ -1,15 +1,16 @@
 ' The processor jobs (issue 12). The processor items show only when JALNERO_PROCESSOR_ENABLED is on;
-' the tests begin behind that check: the processor is added as ButtonItem131's handler does, and the
+' the tests begin behind that check: the processor is added as ButtonItem131's handler does, the
 ' forms are opened as the ribbon handlers open them. The device is a stand-in on this machine: sshd
-' on 127.0.0.1:22 (tests/processor-standin.sh, started before the tests) and the PLN port 5000
-' (stubs/Processor/pln_standin.py, started by the test with the values it answers).
+' on 127.0.0.1:22 with the folders it is uploaded into (tests/processor-standin.sh, started before
+' the tests) and its PLN port 5000 (stubs/Processor/pln_standin.py, started here with the values it
+' answers).
 Public Class ProcessorTests
     Private Const Device As String = "/opt/helpermonkeys/"
 
     ''' <summary>The PLN stand-in on 127.0.0.1:5000; Record holds the lines it received.</summary>
     Private Class PlnStandIn
         Implements IDisposable
-        Public ReadOnly RecordFile As String = Path.GetTempFileName()
+        Private ReadOnly RecordFile As String = Path.GetTempFileName()
         Private ReadOnly Server As Process
 
         Public Sub New(ParamArray values As String())
@@ -40,69 +41,82 @@ Public Class ProcessorTests
         End Sub
     End Class
 
-    ' Xvfb has no window manager, so no window is ever activated: the forms that set themselves up
-    ' in Activated get that event as a window manager would give it.
-    Private Shared Sub Activate(f As Form)
-        GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
-    End Sub
-
-    ' A new project with a processor, selected as AddJalneRoProcessor leaves it.
+    ' A new project with a processor (selected, as AddJalneRoProcessor leaves it), its address, key
+    ' and SSH password set as a user sets them (ButtonItem128), and the device's login to match.
     Private Shared Function StartWithProcessor(ByRef proc As PadDesigner.clsDevice) As PadDesigner.frmMain
         Dim main = StartMain()
         PadDesigner.modGeneral.PROGRAM_DIR = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"   ' the program's own folder
-        Dim dir = Path.Combine(Path.GetTempPath(), "proc-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        OnNext(Of PadDesigner.frmNewProjectSelection)(Sub(f)
-                                                           f.CreateNewProject("Home", dir, 1024, 768)
-                                                           f.Close()
-                                                       End Sub)
-        main.ButtonItem2.RaiseClick()
-        PumpUntil(Function() PadDesigner.modGeneral.CurrentProjectID >= 0)
+        VariableTests.NewProject(main, "Processor")
         main.AddJalneRoProcessor(PadDesigner.DeviceTypes.JalneRo_Processor)
-        Pump()
         proc = main.AdvPropertyGrid1.SelectedObject
-        Return main
-    End Function
-
-    ' The processor's address, key and SSH password as a user sets them (ButtonItem128), and the
-    ' device's login password set to match.
-    Private Shared Sub Configure(main As PadDesigner.frmMain)
-        OnNext(Of PadDesigner.frmConfigureProcessor)(Sub(f)
-                                                          f.txtIPAddress.Text = "127.0.0.1"
-                                                          f.txtProcessorKey.Text = "KEY-1"
-                                                          f.txtSSHPassword.Text = "pw"
-                                                          f.btnSave.PerformClick()
-                                                      End Sub)
-        main.ButtonItem128.RaiseClick()
-        Pump()
+        VariableTests.InDialog(Of PadDesigner.frmConfigureProcessor)(AddressOf main.ButtonItem128.RaiseClick,
+            Sub(f)
+                f.txtIPAddress.Text = "127.0.0.1"
+                f.txtProcessorKey.Text = "KEY-1"
+                f.txtSSHPassword.Text = "pw"
+                f.btnSave.PerformClick()
+            End Sub)
         Dim chpasswd = Process.Start(New ProcessStartInfo("chpasswd") With {.UseShellExecute = False, .RedirectStandardInput = True})
         chpasswd.StandardInput.WriteLine("centro:" & PadDesigner.modGeneral.GetCentroPWD(False) & "pw")
         chpasswd.StandardInput.Close()
         chpasswd.WaitForExit()
+        Return main
+    End Function
+
+    ' Schedules (ButtonItem133): a daily macro on weekdays at 07:30 and a manual one.
+    Private Shared Sub AddSchedules(main As PadDesigner.frmMain, Optional more As Action(Of PadDesigner.frmProcessorSchedules) = Nothing)
+        VariableTests.InDialog(Of PadDesigner.frmProcessorSchedules)(AddressOf main.ButtonItem133.RaiseClick,
+            Sub(f)
+                f.txtName.Text = "Morning"
+                f.cboMacroType.SelectedIndex = PadDesigner.MacroTypes.Daily
+                f.dtTime.Value = Today.AddHours(7.5)
+                f.chkSaturday.Checked = False
+                f.chkSunday.Checked = False
+                f.cmdAdd.PerformClick()
+                f.txtName.Text = "Scene"
+                f.cboMacroType.SelectedIndex = PadDesigner.MacroTypes.Manually
+                f.cmdAdd.PerformClick()
+                If more IsNot Nothing Then more(f)
+                f.Close()
+            End Sub)
     End Sub
 
-    ' As ButtonItem136's handler does: save the project, then the upload dialog. The upload runs its
-    ' own message boxes, so it is started after the watcher has returned.
-    Private Shared Sub Upload(main As PadDesigner.frmMain, fill As Action(Of PadDesigner.frmProcessorUpload))
+    ' A new device of the given type on the processor's network, selected.
+    Private Shared Function LinkedDevice(main As PadDesigner.frmMain, proc As PadDesigner.clsDevice, type As PadDesigner.DeviceTypes) As PadDesigner.clsDevice
+        main.AddNewDevice("")
+        main.cboDeviceType.SelectedIndex = type
+        Dim d As PadDesigner.clsDevice = main.AdvPropertyGrid1.SelectedObject
+        d.IndirectProcessorLink = True
+        d.IndirectProcessor = proc.Name
+        Return d
+    End Function
+
+    ' In a driver link dialog: the selected component linked to the project's flag "Heating".
+    Private Shared Sub PickFlag(list As ListView)
+        Dim p As PadDesigner.clsProject = PadDesigner.modGeneral.Projects(PadDesigner.modGeneral.CurrentProjectID)
+        If p.Flags.Count = 0 Then p.Flags.Add(New PadDesigner.clsFlagVariable With {.Name = "Heating", .GroupName = "General", .ProcessorLink = True, .ProcessorID = 1})
+        VariableTests.InDialog(Of PadDesigner.frmFlagSetup)(Sub() VariableTests.Raise(list, "OnDoubleClick", EventArgs.Empty),
+            Sub(f)
+                f.treeFlags.SelectedNode = f.treeFlags.Nodes(0).Nodes(0)
+                f.btnExit.PerformClick()
+            End Sub)
+    End Sub
+
+    ' As ButtonItem136's handler does: the project saved, then the upload dialog, worked by act.
+    Private Shared Sub OpenUpload(main As PadDesigner.frmMain, act As Action(Of PadDesigner.frmProcessorUpload))
         main.SaveProject(PadDesigner.modGeneral.CurrentProjectID, True)
-        Dim failure As Exception = Nothing
-        OnNext(Of PadDesigner.frmProcessorUpload)(Sub(f) f.BeginInvoke(New MethodInvoker(
-            Sub()
-                Try
-                    Activate(f)
-                    fill(f)
-                    f.Button1.PerformClick()
-                Catch ex As Exception
-                    failure = ex
-                Finally
-                    f.Close()
-                End Try
-            End Sub)))
-        Dim u As New PadDesigner.frmProcessorUpload
-        u.p = PadDesigner.modGeneral.Projects(PadDesigner.modGeneral.CurrentProjectID)
-        u.ShowDialog()
-        u.Dispose()
-        If failure IsNot Nothing Then Throw New Exception("The upload failed", failure)
+        Dim f As New PadDesigner.frmProcessorUpload
+        f.p = PadDesigner.modGeneral.Projects(PadDesigner.modGeneral.CurrentProjectID)
+        VariableTests.InDialog(Of PadDesigner.frmProcessorUpload)(AddressOf f.ShowDialog, act)
+        f.Dispose()
+    End Sub
+
+    Private Shared Sub Upload(main As PadDesigner.frmMain, Optional fill As Action(Of PadDesigner.frmProcessorUpload) = Nothing)
+        OpenUpload(main, Sub(u)
+                             If fill IsNot Nothing Then fill(u)
+                             u.Button1.PerformClick()
+                             u.Close()
+                         End Sub)
     End Sub
 
     <Fact>
@@ -110,11 +124,32 @@ Public Class ProcessorTests
         Dim proc As PadDesigner.clsDevice = Nothing
         Dim main = StartWithProcessor(proc)
         Try
-            Configure(main)
-            Assert.Equal("127.0.0.1", proc.IPAddress)
-            Assert.Equal("KEY-1", proc.ProcessorKey)
-            Assert.Equal("pw", proc.ProcessorSSHPassword)
+            Assert.Equal({"127.0.0.1", "KEY-1", "pw"}, {proc.IPAddress, proc.ProcessorKey, proc.ProcessorSSHPassword})
             Assert.Equal("127.0.0.1", main.txtProcessorIPAddress.Text)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SchedulesAreKeptAndTestRunsTheMacroOverPln()
+        Dim proc As PadDesigner.clsDevice = Nothing
+        Dim main = StartWithProcessor(proc)
+        Try
+            Using pln As New PlnStandIn()
+                AnswerMessage(DialogResult.Yes)
+                AddSchedules(main, Sub(f)
+                                       f.lstSchedules.Items(1).Selected = True
+                                       f.btnTestCommand.PerformClick()
+                                   End Sub)
+                ' The manual macro is numbered after the timed ones.
+                Assert.Contains("{2} {{""msg"": { ""type"": ""MM_ACTUATOR_REQUEST"", ""key"": ""30_0_2"", ""value_type"" :  ""VAL_STRING"", ""value"" : ""run"", ""dst"":""centro_lua""}}}", pln.Record)
+            End Using
+            Assert.Equal(PadDesigner.modGeneral.rm.GetString("String961"), Messages.Last())
+            Dim m As PadDesigner.clsTimedMacro = proc.TimedMacros(0)
+            Assert.Equal({"Morning", "MTWTF--", "JFMAMJJASOND", "07:30"}, {m.Name, m.AllowedDays, m.AllowedMonths, m.MacroTime.ToString("HH:mm")})
+            Assert.Equal(PadDesigner.MacroTypes.Daily, m.MacroType)
+            Assert.Equal("Scene", CType(proc.TimedMacros(1), PadDesigner.clsTimedMacro).Name)
         Finally
             main.Dispose()
         End Try
@@ -125,23 +160,170 @@ Public Class ProcessorTests
         Dim proc As PadDesigner.clsDevice = Nothing
         Dim main = StartWithProcessor(proc)
         Try
-            Configure(main)
-            Dim m As New PadDesigner.clsTimedMacro With {.Name = "Morning", .MacroType = PadDesigner.MacroTypes.Daily, .MacroTime = New Date(2020, 1, 1, 7, 30, 0)}
-            proc.TimedMacros.Add(m)
+            AddSchedules(main)
+            ' Two devices on the processor's network: a thermostat with a driver link (as
+            ' btnHeatmiserModule's handler does), and one sent a command when it connects.
+            LinkedDevice(main, proc, PadDesigner.DeviceTypes.Heatmiser_Wifi)
+            VariableTests.InDialog(Of PadDesigner.frmCentroDriverLinks)(Sub() main.ConfigureCentroDriverComponents(0),
+                Sub(f)
+                    f.lstComponents.Items(0).Selected = True
+                    PickFlag(f.lstComponents)
+                    f.btnSave.PerformClick()
+                End Sub)
+            LinkedDevice(main, proc, PadDesigner.DeviceTypes.Generic_Device)
+            main.txtIPAddress.Text = "192.168.1.20"
+            main.txtInitialCommand.Text = "PWR"
             File.Delete(Device & "helpermonkeys.conf")
             File.WriteAllText(Device & "mongoose_acc.txt", "")
             Using pln As New PlnStandIn("0_0_7=" & PadDesigner.modGeneral.CURRENT_PROCESSOR_FIRMWARE_VERSION)
                 Upload(main, Sub(f) f.chkEnableWebServer.Checked = True)
-                Assert.Contains("""key"": ""0_0_7""", pln.Record)
+                Assert.Contains("""type"": ""MM_DATA_REQUEST"", ""key"": ""0_0_7""", pln.Record)
+                Assert.Contains("""key"": ""10_10370_0"", ""value_type"" :  ""VAL_STRING"", ""value"" : ""1""", pln.Record)
                 Assert.Contains("""key"": ""10_10370_1""", pln.Record)
+                Assert.Contains("\""datevalue\"": \""07-30-00\""", pln.Record)
             End Using
-            Assert.Contains("* LICENSEKEY KEY-1", File.ReadAllText(Device & "helpermonkeys.conf"))
-            Assert.Contains("""30_0_1""", File.ReadAllText(Device & "projectmacros.conf"))
+            Assert.Equal(PadDesigner.modGeneral.rm.GetString("String535"), Messages.Last())
+            Dim conf = File.ReadAllText(Device & "helpermonkeys.conf")
+            Assert.Contains("* LICENSEKEY KEY-1", conf)
+            Assert.Contains("COM1 baudrate B9600" & vbLf & "COM1 ttymode 8N1", conf)
+            Assert.Contains("device_1001 luafile heatmiser.lua", conf)
+            Assert.Contains("device_1002 host 192.168.1.20", conf)
+            Assert.Contains("device_1002 luafile device_1002.lua", conf)
+            Assert.Contains("sndIO(""PWR\\x0D\\x0A"")", File.ReadAllText(Device & "lua/device_1002.lua"))
+            Assert.Contains("""id"": ""30_0_2""", File.ReadAllText(Device & "projectmacros.conf"))
             Assert.True(File.Exists(Device & "http/ui/graphs/config.json"))
             Assert.Contains("page1.html", File.ReadAllText(Device & "http/ui/index.html"))
+            Assert.True(File.Exists(Device & "http/ui/files/Processor.dc7"))
             Assert.True(File.Exists(Device & "backup/project.bak"))
             Assert.False(File.Exists(Device & "mongoose_acc.txt"))
-            Assert.Equal(PadDesigner.modGeneral.rm.GetString("String535"), Messages.Last())
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UploadIsRefusedForAnotherFirmwareVersion()
+        Dim proc As PadDesigner.clsDevice = Nothing
+        Dim main = StartWithProcessor(proc)
+        Try
+            File.Delete(Device & "helpermonkeys.conf")
+            Using pln As New PlnStandIn("0_0_7=1.0.1")
+                Upload(main)
+                Assert.DoesNotContain("10_10370_0", pln.Record)
+            End Using
+            Dim rm = PadDesigner.modGeneral.rm
+            Assert.Equal(rm.GetString("String538") & PadDesigner.modGeneral.CURRENT_PROCESSOR_FIRMWARE_VERSION & " - " & rm.GetString("String539"), Messages.Last())
+            Assert.False(File.Exists(Device & "helpermonkeys.conf"))
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub RS232PortsAndTheirAlarmDriverAreKeptInTheDevice()
+        Dim proc As PadDesigner.clsDevice = Nothing
+        Dim main = StartWithProcessor(proc)
+        Try
+            VariableTests.InDialog(Of PadDesigner.frmProcessorRS232Setup)(AddressOf main.ButtonItem142.RaiseClick,
+                Sub(f)
+                    f.txtCom1Name.Text = "Projector"
+                    f.cboCOM1Baudrate.Text = "19200"
+                    f.cboCOM1Settings.Text = "7,E,1"
+                    f.chkCom1DTR.Checked = True
+                    f.txtCom1CommandSuffix.Text = "\x0D"
+                    f.chkCom2EnableDriver.Checked = True
+                    VariableTests.InDialog(Of PadDesigner.frmCentroDriverLinks)(AddressOf f.btnCom2Texecom.PerformClick,
+                        Sub(l)
+                            l.lstComponents.Items(0).Selected = True
+                            PickFlag(l.lstComponents)
+                            l.btnSave.PerformClick()
+                        End Sub)
+                    f.Close()
+                End Sub)
+            Dim com1 As PadDesigner.clsComPortSettings = proc.ComPortSettings(0)
+            Assert.Equal({"Projector", "19200", "7,E,1", "\x0D"}, {com1.Name, com1.Baudrate, com1.Settings, com1.DefaultCommandSuffix})
+            Assert.True(com1.DTR)
+            Dim links = CType(proc.ComPortSettings(1), PadDesigner.clsComPortSettings).CentroDriverComponents.Cast(Of PadDesigner.clsCentroDriverComponent)()
+            Assert.Equal("Heating", links.First().AssignedVariable)
+            Assert.Equal(PadDesigner.modCentroDrivers.CentroDrivers(1).Components.Count, links.Count())
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InputNamesAreAppliedAndSavedWithTheProject()
+        Dim proc As PadDesigner.clsDevice = Nothing
+        Dim main = StartWithProcessor(proc)
+        Try
+            VariableTests.InDialog(Of PadDesigner.frmProcessorInputSettings)(AddressOf main.ButtonItem145.RaiseClick,
+                Sub(f)
+                    f.txtInput1Name.Text = "Door"
+                    f.txtInput8Name.Text = "Gate"
+                    f.btnExit.PerformClick()
+                End Sub)
+            Assert.Equal("Door", CType(proc.ProcessorInputSettings(0), PadDesigner.clsProcessorInputSettings).Name)
+            Dim p As PadDesigner.clsProject = PadDesigner.modGeneral.Projects(PadDesigner.modGeneral.CurrentProjectID)
+            main.SaveProject(PadDesigner.modGeneral.CurrentProjectID, False)
+            Using s = File.OpenRead(p.Filename)
+                Dim saved As PadDesigner.clsProject = New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(s)
+                Dim d As PadDesigner.clsDevice = saved.Devices(0)
+                Assert.Equal({"Door", "Gate"}, {CType(d.ProcessorInputSettings(0), PadDesigner.clsProcessorInputSettings).Name, CType(d.ProcessorInputSettings(7), PadDesigner.clsProcessorInputSettings).Name})
+                Assert.Equal("KEY-1", d.ProcessorKey)
+            End Using
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DynamicDriverLinksKeepSubnetDeviceAndChannel()
+        Dim proc As PadDesigner.clsDevice = Nothing
+        Dim main = StartWithProcessor(proc)
+        Try
+            Dim hdl = LinkedDevice(main, proc, PadDesigner.DeviceTypes.HDL_Gateway)
+            Dim shown = ""
+            ' As btnHDLCentroDriver's handler does once HDL is enabled.
+            VariableTests.InDialog(Of PadDesigner.frmCentroDynamicDriverLinks)(Sub() main.ConfigureCentroDynamicDriverComponents("SubnetID", "Channel", "HDL System Configuration", True),
+                Sub(f)
+                    f.txtName.Text = "Hall"
+                    f.cboType.SelectedIndex = PadDesigner.VariableType.Flag
+                    f.numNodeID.Value = 3
+                    f.numHDLDeviceID.Value = 5
+                    f.numValueID.Value = 7
+                    f.Button4.PerformClick()
+                    PickFlag(f.lstComponents)
+                    shown = f.lstComponents.Items(0).SubItems(2).Text & " / " & f.lstComponents.Items(0).SubItems(4).Text
+                    f.btnSave.PerformClick()
+                End Sub)
+            Assert.Equal("3 - 5 / Heating", shown)
+            Dim c As PadDesigner.clsCentroDriverComponent = hdl.CentroDriverComponents(0)
+            Assert.Equal({"Hall", "773", "7", "Heating"}, {c.Name, c.NodeID.ToString, c.ValueID.ToString, c.AssignedVariable})
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AdditionalFilesAreUploadedToTheFilesFolder()
+        Dim proc As PadDesigner.clsDevice = Nothing
+        Dim main = StartWithProcessor(proc)
+        Try
+            Dim extra = Path.Combine(Path.GetTempPath(), "extra-" & Guid.NewGuid().ToString("N") & ".txt")
+            File.WriteAllText(extra, "extra")
+            proc.ProcessorAdditionalFiles.Add(extra)   ' as its Add button's file dialog puts it
+            Dim shown = ""
+            OpenUpload(main, Sub(u)
+                             VariableTests.InDialog(Of PadDesigner.frmProcessorAdditionalFiles)(AddressOf u.btnAdditionalFiles.PerformClick,
+                                 Sub(f)
+                                     shown = f.lstFiles.Items(0).Text & " " & f.lstFiles.Items(0).SubItems(2).Text
+                                     f.Button1.PerformClick()
+                                     f.Close()
+                                 End Sub)
+                             u.Close()
+                         End Sub)
+            Assert.Equal(Path.GetFileName(extra) & " 5", shown)
+            Assert.Equal("1 " & PadDesigner.modGeneral.rm.GetString("String634"), Messages.Last())
+            Assert.Equal("extra", File.ReadAllText(Device & "http/files/" & Path.GetFileName(extra)))
         Finally
             main.Dispose()
         End Try
