@@ -126,6 +126,14 @@ namespace DevComponents.DotNetBar
                 if (item.Visible) strip.Controls.Add(MakeTab(item));
             }
             strip.ResumeLayout(true);
+            // The control of an item taken out of the bar leaves with it.
+            for (int n = Controls.Count - 1; n >= 0; n--)
+            {
+                bool held = Controls[n] == strip;
+                foreach (BaseItem i in items)
+                    if (i is DockContainerItem && ((DockContainerItem)i).Control == Controls[n]) held = true;
+                if (!held) Controls.RemoveAt(n);
+            }
             if (selected != null && (!items.Contains(selected) || !selected.Visible)) selected = null;
             if (selected == null)
                 foreach (BaseItem i in items)

@@ -151,7 +151,7 @@ namespace DevComponents.DotNetBar
 
     public class ButtonItem : BaseItem
     {
-        private readonly Button button = new Button();
+        private readonly Button button = new ItemButton();
         private Image image;
         private bool isChecked;
         private Size imageFixedSize;
@@ -224,6 +224,12 @@ namespace DevComponents.DotNetBar
             RaiseClick();
             if (SubItems.Count > 0) ItemMenu.Show(this, button);
         }
+    }
+
+    // A ribbon item takes no focus when clicked: the tree or page object that had it keeps it.
+    internal class ItemButton : Button
+    {
+        public ItemButton() { SetStyle(ControlStyles.Selectable, false); }
     }
 
     // Builds the drop-down menu of an item's SubItems; a menu entry raises its item's Click.
