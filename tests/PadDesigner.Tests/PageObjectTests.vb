@@ -194,8 +194,16 @@ Public Class PageObjectTests
             Assert.Equal({0, 158, 300}, ys())
             main.ButtonItem73.RaiseClick()
             Assert.True(o.All(Function(x) x.Width = 60 And x.Height = 30))
+            o(0).Width = 100 : o(0).Height = 50
+            ObjectButton(main, 0).Size = New Drawing.Size(100, 50)
             main.ButtonItem74.RaiseClick()
-            Assert.True(o.All(Function(x) x.Width = 60 And x.Height = 30))
+            Assert.True(o.All(Function(x) x.Width = 100 And x.Height = 50))
+            For Each x In o.Zip({0, 150, 400}, Function(obj, v) New With {obj, v})
+                x.obj.Portrait_X = x.v
+                ObjectButton(main, o.IndexOf(x.obj)).Left = x.v
+            Next
+            main.ButtonItem57.RaiseClick()
+            Assert.Equal({0, 200, 400}, xs())
 
             Drag(ObjectButton(main, 0), New Drawing.Point(5, 5))
             main.ButtonItem94.RaiseClick()

@@ -98,8 +98,17 @@ Public Class PageTests
             Assert.Equal("Lamp", hall.Objects.Cast(Of PadDesigner.clsPageObject).Single().TextLabel)
             Assert.NotSame(lamp, hall.Objects(0))
 
-            ' All objects (ButtonItem24), then the whole page with its size and colour (ButtonItem118).
+            ' The selected objects (ButtonItem61), all objects (ButtonItem24), then the whole page with its
+            ' colour (ButtonItem118).
+            Dim fan As New PadDesigner.clsPageObject With {.ObjectType = PadDesigner.PageObjectType.Object_Button, .Portrait_X = 300, .Portrait_Y = 50, .Width = 60, .Height = 60, .PortraitVisible = True, .LandscapeVisible = False}
+            home.Objects.Add(fan)
             ClickNode(main, PageNode(main, 0, "O"))
+            Raise(ObjectButton(main, 1), "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+            Raise(ObjectButton(main, 1), "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+            AnswerMessage(DialogResult.Yes)
+            main.ButtonItem61.RaiseClick()
+            Assert.Equal({True, False}, {fan.LandscapeVisible, lamp.LandscapeVisible})
+            Assert.Equal(300, fan.Landscape_X)
             AnswerMessage(DialogResult.Yes)
             main.ButtonItem24.RaiseClick()
             Assert.True(lamp.LandscapeVisible)
@@ -192,7 +201,14 @@ Public Class PageTests
             popup.Portrait_Image_Filename = "card.png"
             main.btnSubPageImageOriginal.RaiseClick()
             Assert.Equal({120, 90}, {popup.PortraitWidth, popup.PortraitHeight})
-            Assert.Equal(New Drawing.Size(120, 90), main.docBar.SelectedDockContainerItem.Control.Controls("BORDER").Size)
+            Dim border = main.docBar.SelectedDockContainerItem.Control.Controls("BORDER")
+            Assert.Equal(New Drawing.Size(120, 90), border.Size)
+
+            ' The corner of the subpage dragged with the mouse sets its scrolling size.
+            Raise(border, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 118, 88, 0))
+            Raise(border, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 180, 140, 0))
+            Raise(border, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 180, 140, 0))
+            Assert.Equal({180, 140, 120, 90}, {popup.ScrollingPortraitWidth, popup.ScrollingPortraitHeight, popup.PortraitWidth, popup.PortraitHeight})
         Finally
             main.Dispose()
         End Try
@@ -237,9 +253,11 @@ Public Class PageTests
             main.cboSubPageTransition.SelectedIndex = 2
             Assert.Equal(2, link.DisplayTransition)
             OnNext(Of PadDesigner.frmDisplayAdvanced)(Sub(f)
-                                                          f.Close()
+                                                          f.chkFadeOut.Checked = True
+                                                          f.btnSave.PerformClick()
                                                       End Sub)
             main.ButtonItem68.RaiseClick()
+            Assert.True(link.DisplayTransitionFadeOut)
             AnswerMessage(DialogResult.Yes)
             main.ButtonItem42.RaiseClick()
             Assert.True(link.Deleted)
