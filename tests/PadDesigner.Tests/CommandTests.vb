@@ -153,3 +153,65 @@ Public Class CommandTests
         Pump()
     End Sub
 End Class
+
+' IR and serial codes imported into the command manager from code databases and a RedEye unit.
+Public Class IRCodeTests
+    Private Const Pronto As String = "0000 006D 0000 0002 0015 0040 0015 0BB8"
+
+    <Fact>
+    Public Sub LocalDatabaseCodesAreConvertedAndProtectedOnesAreNotAdded()
+        Dim main = StartMain()
+        Dim db = PadDesigner.modGeneral.HOME_DIR & "Databases\codes" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".db"
+        Try
+            Using conn As New System.Data.SQLite.SQLiteConnection("Data Source=" & db)
+                conn.Open()
+                For Each statement In {"CREATE TABLE M_Brands (BrandID INTEGER, BrandName TEXT)",
+                                 "CREATE TABLE M_DeviceTypes (TypeID INTEGER, TypeName TEXT)",
+                                 "CREATE TABLE M_SetOfCodes (SetOfCodesID INTEGER, ModelName TEXT, TypeID INTEGER, BrandID INTEGER, ControlType TEXT)",
+                                 "CREATE TABLE M_CodeLink (SetOfCodesID INTEGER, FunctionName TEXT, CodeID INTEGER)",
+                                 "CREATE TABLE M_Codes (CodeID INTEGER, IRCode TEXT, SerialCode TEXT, SerialCodeType INTEGER)",
+                                 "INSERT INTO M_Brands VALUES (1, 'Acme')", "INSERT INTO M_DeviceTypes VALUES (4, 'TV')",
+                                 "INSERT INTO M_SetOfCodes VALUES (10, 'T100', 4, 1, 'IR')", "INSERT INTO M_SetOfCodes VALUES (11, 'T100 serial', 4, 1, 'RS')",
+                                 "INSERT INTO M_CodeLink VALUES (10, 'Power', 1)", "INSERT INTO M_CodeLink VALUES (10, 'Secret', 2)", "INSERT INTO M_CodeLink VALUES (11, 'Input', 3)",
+                                 "INSERT INTO M_Codes VALUES (1, '" & Pronto & "', '', 0)", "INSERT INTO M_Codes VALUES (2, 'EECF 0011 2233', '', 0)",
+                                 "INSERT INTO M_Codes VALUES (3, '', 'IN\r', 1)"}
+                    Call New System.Data.SQLite.SQLiteCommand(statement, conn).ExecuteReader().Close()
+                Next
+            End Using
+            Dim p = OpenNewProject(main)
+            main.ButtonItem17.RaiseClick()
+            Dim d As PadDesigner.clsDevice = p.Devices(0)
+            InDialog(Of PadDesigner.frmCommands)(Sub() main.ButtonItem34.RaiseClick(),
+                Sub(f)
+                    f.chkShowIRDatabase.Checked = True
+                    f.radDatabase.Checked = True
+                    Dim tv = f.treeDatabase.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = Path.GetFileName(db)).Nodes(0).Nodes(0)
+                    Dim ir = tv.Nodes(0), serial = tv.Nodes(1)
+                    ' Shown unconverted (Pronto target), the protected code is masked and cannot be added.
+                    f.cboTargetEmitter.SelectedIndex = 2
+                    f.treeDatabase.SelectedNode = ir.Nodes(1)
+                    Assert.Equal("*** ENCRYPTED DATABASE CODE ***", f.txtData.Text)
+                    f.txtName.Text = "Secret"
+                    f.Button4.PerformClick()
+                    f.cboTargetEmitter.SelectedIndex = 0
+                    ' The whole IR set holds the protected code, which converts to nothing: refused.
+                    f.treeDatabase.SelectedNode = ir
+                    AnswerMessage(DialogResult.Yes)
+                    f.btnImport.PerformClick()
+                    Assert.Empty(d.Commands)
+                    f.treeDatabase.SelectedNode = ir.Nodes(0)
+                    Assert.Equal("sendir,1:1,1,38000,1,1,21,64,21,3000", f.txtData.Text)
+                    AnswerMessage(DialogResult.Yes)
+                    f.btnImport.PerformClick()
+                    f.treeDatabase.SelectedNode = serial
+                    AnswerMessage(DialogResult.Yes)
+                    f.btnImport.PerformClick()
+                End Sub)
+            Assert.Equal({"Power=sendir,1:1,1,38000,1,1,21,64,21,3000", "Input=IN\x0D"}, d.Commands.Cast(Of PadDesigner.clsCommand)().Select(Function(c) c.Name & "=" & c.Command))
+            Assert.Contains(PadDesigner.modGeneral.rm.GetString("String920"), Messages)
+        Finally
+            main.Dispose()
+            IO.File.Delete(db)
+        End Try
+    End Sub
+End Class
