@@ -214,4 +214,77 @@ Public Class IRCodeTests
             IO.File.Delete(db)
         End Try
     End Sub
+    ' The online code database's host points at this machine, where a stand-in web server answers
+    ' with its manufacturers, device types, code sets and codes.
+    <Fact>
+    Public Sub OnlineDatabaseCodesImportAsTheChosenEmitterSends()
+        Dim main = StartMain()
+        Try
+            Using web As New WebStandIn
+                Dim api = "/api/v1/YOUR_API_KEY/Manufacturers"
+                web.Serve(api & "/index.html", Text.Encoding.UTF8.GetBytes("[{""Key"": ""acme"", ""Manufacturer"": ""Acme""}]"))
+                web.Serve(api & "/acme/devicetypes/index.html", Text.Encoding.UTF8.GetBytes("[{""Key"": ""tv"", ""DeviceType"": ""TV""}]"))
+                web.Serve(api & "/acme/devicetypes/tv/codesets/index.html", Text.Encoding.UTF8.GetBytes("[{""Key"": ""c1"", ""Codeset"": ""T100""}]"))
+                web.Serve(api & "/acme/devicetypes/tv/codesets/c1", Text.Encoding.UTF8.GetBytes("[{""KeyName"": ""Power"", ""IRCode"": ""38000,1,1,21,64,21,3000""}, {""KeyName"": ""Mute"", ""IRCode"": ""38000,1,1,21,21,21,3000""}]"))
+                Dim p = OpenNewProject(main)
+                main.ButtonItem17.RaiseClick()
+                Dim d As PadDesigner.clsDevice = p.Devices(0)
+                InDialog(Of PadDesigner.frmCommands)(Sub() main.ButtonItem34.RaiseClick(),
+                    Sub(f)
+                        f.chkShowIRDatabase.Checked = True
+                        f.radOnlineDatabase.Checked = True
+                        AnswerMessage(DialogResult.Yes)
+                        f.btnConnect.PerformClick()
+                        f.cboManufacturer.SelectedIndex = 0
+                        f.cboDeviceType.SelectedIndex = 0
+                        f.cboCodeset.SelectedIndex = 0
+                        Assert.Equal({"Import All Codes", "Power", "Mute"}, f.cboCodes.Items.Cast(Of String)())
+                        f.numImportRepeat.Value = 2
+                        AnswerMessage(DialogResult.Yes)
+                        f.btnImport.PerformClick()
+                        ' For the Keene emitter the code is converted.
+                        f.cboTargetEmitter.SelectedIndex = 1
+                        f.cboCodes.SelectedIndex = 1
+                        f.txtPrefix.Text = "K_"
+                        AnswerMessage(DialogResult.Yes)
+                        f.btnImport.PerformClick()
+                    End Sub)
+                Assert.Equal({"Power=sendir,1:1,1,38000,2,1,21,64,21,3000", "Mute=sendir,1:1,1,38000,2,1,21,21,21,3000", "K_Power=K 2602 0222 0680 0222 2000 00 130B0 1"},
+                             d.Commands.Cast(Of PadDesigner.clsCommand)().Select(Function(c) c.Name & "=" & c.Command))
+                Assert.Contains("GET " & api & "/acme/devicetypes/tv/codesets/c1 ", web.Log)
+            End Using
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    ' A RedEye unit answers at its own address and port: here the stand-in web server on port 80.
+    <Fact>
+    Public Sub RedEyeActivitiesAndDeviceCommandsImportIntoFolders()
+        Dim main = StartMain()
+        Try
+            Using web As New WebStandIn
+                web.Serve("/redeye/rooms/index.html", Text.Encoding.UTF8.GetBytes("<rooms><room name=""Den"" roomId=""1"" /></rooms>"))
+                web.Serve("/redeye/rooms/1/activities", Text.Encoding.UTF8.GetBytes("<activities><activity name=""Watch TV"" activityId=""7"" /></activities>"))
+                web.Serve("/redeye/rooms/1/devices/index.html", Text.Encoding.UTF8.GetBytes("<devices><device displayName=""TV"" deviceId=""5"" /></devices>"))
+                web.Serve("/redeye/rooms/1/devices/5/commands", Text.Encoding.UTF8.GetBytes("<commands><command commandId=""9"" name=""Power"" toggles=""no""></command></commands>"))
+                Dim p = OpenNewProject(main)
+                main.ButtonItem17.RaiseClick()
+                main.cboDeviceType.SelectedIndex = PadDesigner.DeviceTypes.RedEye_Unit
+                main.txtIPAddress.Text = "127.0.0.1"
+                main.numDevicePort.Value = 80
+                Dim d As PadDesigner.clsDevice = p.Devices(0)
+                InDialog(Of PadDesigner.frmCommands)(Sub() main.ButtonItem34.RaiseClick(),
+                    Sub(f)
+                        Assert.True(f.Button13.Visible)
+                        f.Button13.PerformClick()
+                    End Sub)
+                Assert.Equal({"Commands", "Activities", "5_TV"}, d.CommandGroups.Cast(Of PadDesigner.clsCommandGroup)().Select(Function(g) g.Name))
+                Assert.Equal({"Activities:Watch TV=GET /redeye/rooms/1/activities/launch?activityId=7 HTTP/1.0\x0D\x0A", "5_TV:5_TV_Power=GET /redeye/rooms/1/devices/5/commands/send?commandId=9 HTTP/1.0\x0D\x0A"},
+                             d.Commands.Cast(Of PadDesigner.clsCommand)().Select(Function(c) c.Group & ":" & c.Name & "=" & c.Command))
+            End Using
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
 End Class
