@@ -153,3 +153,138 @@ Public Class CommandTests
         Pump()
     End Sub
 End Class
+
+' IR and serial codes imported into the command manager from code databases and a RedEye unit.
+Public Class IRCodeTests
+    Private Const Pronto As String = "0000 006D 0000 0002 0015 0040 0015 0BB8"
+
+    <Fact>
+    Public Sub LocalDatabaseCodesAreConvertedAndProtectedOnesAreNotAdded()
+        Dim main = StartMain()
+        Dim db = PadDesigner.modGeneral.HOME_DIR & "Databases\codes" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".db"
+        Try
+            Using conn As New System.Data.SQLite.SQLiteConnection("Data Source=" & db)
+                conn.Open()
+                For Each statement In {"CREATE TABLE M_Brands (BrandID INTEGER, BrandName TEXT)",
+                                 "CREATE TABLE M_DeviceTypes (TypeID INTEGER, TypeName TEXT)",
+                                 "CREATE TABLE M_SetOfCodes (SetOfCodesID INTEGER, ModelName TEXT, TypeID INTEGER, BrandID INTEGER, ControlType TEXT)",
+                                 "CREATE TABLE M_CodeLink (SetOfCodesID INTEGER, FunctionName TEXT, CodeID INTEGER)",
+                                 "CREATE TABLE M_Codes (CodeID INTEGER, IRCode TEXT, SerialCode TEXT, SerialCodeType INTEGER)",
+                                 "INSERT INTO M_Brands VALUES (1, 'Acme')", "INSERT INTO M_DeviceTypes VALUES (4, 'TV')",
+                                 "INSERT INTO M_SetOfCodes VALUES (10, 'T100', 4, 1, 'IR')", "INSERT INTO M_SetOfCodes VALUES (11, 'T100 serial', 4, 1, 'RS')",
+                                 "INSERT INTO M_CodeLink VALUES (10, 'Power', 1)", "INSERT INTO M_CodeLink VALUES (10, 'Secret', 2)", "INSERT INTO M_CodeLink VALUES (11, 'Input', 3)",
+                                 "INSERT INTO M_Codes VALUES (1, '" & Pronto & "', '', 0)", "INSERT INTO M_Codes VALUES (2, 'EECF 0011 2233', '', 0)",
+                                 "INSERT INTO M_Codes VALUES (3, '', 'IN\r', 1)"}
+                    Call New System.Data.SQLite.SQLiteCommand(statement, conn).ExecuteReader().Close()
+                Next
+            End Using
+            Dim p = OpenNewProject(main)
+            main.ButtonItem17.RaiseClick()
+            Dim d As PadDesigner.clsDevice = p.Devices(0)
+            InDialog(Of PadDesigner.frmCommands)(Sub() main.ButtonItem34.RaiseClick(),
+                Sub(f)
+                    f.chkShowIRDatabase.Checked = True
+                    f.radDatabase.Checked = True
+                    Dim tv = f.treeDatabase.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = Path.GetFileName(db)).Nodes(0).Nodes(0)
+                    Dim ir = tv.Nodes(0), serial = tv.Nodes(1)
+                    ' Shown unconverted (Pronto target), the protected code is masked and cannot be added.
+                    f.cboTargetEmitter.SelectedIndex = 2
+                    f.treeDatabase.SelectedNode = ir.Nodes(1)
+                    Assert.Equal("*** ENCRYPTED DATABASE CODE ***", f.txtData.Text)
+                    f.txtName.Text = "Secret"
+                    f.Button4.PerformClick()
+                    f.cboTargetEmitter.SelectedIndex = 0
+                    ' The whole IR set holds the protected code, which converts to nothing: refused.
+                    f.treeDatabase.SelectedNode = ir
+                    AnswerMessage(DialogResult.Yes)
+                    f.btnImport.PerformClick()
+                    Assert.Empty(d.Commands)
+                    f.treeDatabase.SelectedNode = ir.Nodes(0)
+                    Assert.Equal("sendir,1:1,1,38000,1,1,21,64,21,3000", f.txtData.Text)
+                    AnswerMessage(DialogResult.Yes)
+                    f.btnImport.PerformClick()
+                    f.treeDatabase.SelectedNode = serial
+                    AnswerMessage(DialogResult.Yes)
+                    f.btnImport.PerformClick()
+                End Sub)
+            Assert.Equal({"Power=sendir,1:1,1,38000,1,1,21,64,21,3000", "Input=IN\x0D"}, d.Commands.Cast(Of PadDesigner.clsCommand)().Select(Function(c) c.Name & "=" & c.Command))
+            Assert.Contains(PadDesigner.modGeneral.rm.GetString("String920"), Messages)
+        Finally
+            main.Dispose()
+            IO.File.Delete(db)
+        End Try
+    End Sub
+    ' The online code database's host points at this machine, where a stand-in web server answers
+    ' with its manufacturers, device types, code sets and codes.
+    <Fact>
+    Public Sub OnlineDatabaseCodesImportAsTheChosenEmitterSends()
+        Dim main = StartMain()
+        Try
+            Using web As New WebStandIn
+                Dim api = "/api/v1/YOUR_API_KEY/Manufacturers"
+                web.Serve(api & "/index.html", Text.Encoding.UTF8.GetBytes("[{""Key"": ""acme"", ""Manufacturer"": ""Acme""}]"))
+                web.Serve(api & "/acme/devicetypes/index.html", Text.Encoding.UTF8.GetBytes("[{""Key"": ""tv"", ""DeviceType"": ""TV""}]"))
+                web.Serve(api & "/acme/devicetypes/tv/codesets/index.html", Text.Encoding.UTF8.GetBytes("[{""Key"": ""c1"", ""Codeset"": ""T100""}]"))
+                web.Serve(api & "/acme/devicetypes/tv/codesets/c1", Text.Encoding.UTF8.GetBytes("[{""KeyName"": ""Power"", ""IRCode"": ""38000,1,1,21,64,21,3000""}, {""KeyName"": ""Mute"", ""IRCode"": ""38000,1,1,21,21,21,3000""}]"))
+                Dim p = OpenNewProject(main)
+                main.ButtonItem17.RaiseClick()
+                Dim d As PadDesigner.clsDevice = p.Devices(0)
+                InDialog(Of PadDesigner.frmCommands)(Sub() main.ButtonItem34.RaiseClick(),
+                    Sub(f)
+                        f.chkShowIRDatabase.Checked = True
+                        f.radOnlineDatabase.Checked = True
+                        AnswerMessage(DialogResult.Yes)
+                        f.btnConnect.PerformClick()
+                        f.cboManufacturer.SelectedIndex = 0
+                        f.cboDeviceType.SelectedIndex = 0
+                        f.cboCodeset.SelectedIndex = 0
+                        Assert.Equal({"Import All Codes", "Power", "Mute"}, f.cboCodes.Items.Cast(Of String)())
+                        f.numImportRepeat.Value = 2
+                        AnswerMessage(DialogResult.Yes)
+                        f.btnImport.PerformClick()
+                        ' For the Keene emitter the code is converted.
+                        f.cboTargetEmitter.SelectedIndex = 1
+                        f.cboCodes.SelectedIndex = 1
+                        f.txtPrefix.Text = "K_"
+                        AnswerMessage(DialogResult.Yes)
+                        f.btnImport.PerformClick()
+                    End Sub)
+                Assert.Equal({"Power=sendir,1:1,1,38000,2,1,21,64,21,3000", "Mute=sendir,1:1,1,38000,2,1,21,21,21,3000", "K_Power=K 2602 0222 0680 0222 2000 00 130B0 1"},
+                             d.Commands.Cast(Of PadDesigner.clsCommand)().Select(Function(c) c.Name & "=" & c.Command))
+                Assert.Contains("GET " & api & "/acme/devicetypes/tv/codesets/c1 ", web.Log)
+            End Using
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    ' A RedEye unit answers at its own address and port: here the stand-in web server on port 80.
+    <Fact>
+    Public Sub RedEyeActivitiesAndDeviceCommandsImportIntoFolders()
+        Dim main = StartMain()
+        Try
+            Using web As New WebStandIn
+                web.Serve("/redeye/rooms/index.html", Text.Encoding.UTF8.GetBytes("<rooms><room name=""Den"" roomId=""1"" /></rooms>"))
+                web.Serve("/redeye/rooms/1/activities", Text.Encoding.UTF8.GetBytes("<activities><activity name=""Watch TV"" activityId=""7"" /></activities>"))
+                web.Serve("/redeye/rooms/1/devices/index.html", Text.Encoding.UTF8.GetBytes("<devices><device displayName=""TV"" deviceId=""5"" /></devices>"))
+                web.Serve("/redeye/rooms/1/devices/5/commands", Text.Encoding.UTF8.GetBytes("<commands><command commandId=""9"" name=""Power"" toggles=""no""></command></commands>"))
+                Dim p = OpenNewProject(main)
+                main.ButtonItem17.RaiseClick()
+                main.cboDeviceType.SelectedIndex = PadDesigner.DeviceTypes.RedEye_Unit
+                main.txtIPAddress.Text = "127.0.0.1"
+                main.numDevicePort.Value = 80
+                Dim d As PadDesigner.clsDevice = p.Devices(0)
+                InDialog(Of PadDesigner.frmCommands)(Sub() main.ButtonItem34.RaiseClick(),
+                    Sub(f)
+                        Assert.True(f.Button13.Visible)
+                        f.Button13.PerformClick()
+                    End Sub)
+                Assert.Equal({"Commands", "Activities", "5_TV"}, d.CommandGroups.Cast(Of PadDesigner.clsCommandGroup)().Select(Function(g) g.Name))
+                Assert.Equal({"Activities:Watch TV=GET /redeye/rooms/1/activities/launch?activityId=7 HTTP/1.0\x0D\x0A", "5_TV:5_TV_Power=GET /redeye/rooms/1/devices/5/commands/send?commandId=9 HTTP/1.0\x0D\x0A"},
+                             d.Commands.Cast(Of PadDesigner.clsCommand)().Select(Function(c) c.Group & ":" & c.Name & "=" & c.Command))
+            End Using
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+End Class
