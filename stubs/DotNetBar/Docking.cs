@@ -126,13 +126,14 @@ namespace DevComponents.DotNetBar
                 if (item.Visible) strip.Controls.Add(MakeTab(item));
             }
             strip.ResumeLayout(true);
-            // The control of an item taken out of the bar leaves with it.
+            // The control of an item taken out of the bar leaves with it and is disposed: under
+            // Mono a removed control can come back as a window of its own.
             for (int n = Controls.Count - 1; n >= 0; n--)
             {
                 bool held = Controls[n] == strip;
                 foreach (BaseItem i in items)
                     if (i is DockContainerItem && ((DockContainerItem)i).Control == Controls[n]) held = true;
-                if (!held) Controls.RemoveAt(n);
+                if (!held) Controls[n].Dispose();
             }
             if (selected != null && (!items.Contains(selected) || !selected.Visible)) selected = null;
             if (selected == null)
@@ -194,7 +195,7 @@ namespace DevComponents.DotNetBar
         {
             if (Manager != null && !Manager.OnDockTabClosing(item)) return;
             int index = items.IndexOf(item);
-            if (item.Control != null) Controls.Remove(item.Control);
+            if (item.Control != null) item.Control.Dispose();
             if (item == selected) selected = null;
             items.Remove(item);
             item.Bar = null;
