@@ -101,6 +101,63 @@ Public Class CommandTests
         End Try
     End Sub
 
+    ' Test Command sends the command box's text to the device: over TCP after the initial command,
+    ' over UDP, and to a processor wrapped in the PLN protocol on port 5000.
+    <Fact>
+    Public Sub TestCommandReachesTcpUdpAndProcessorPeers()
+        Dim main = StartMain()
+        Dim tcp As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0), processor As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 5000)
+        Dim udp As New Net.Sockets.UdpClient(New Net.IPEndPoint(Net.IPAddress.Loopback, 0))
+        Try
+            tcp.Start()
+            processor.Start()
+            Dim p = OpenNewProject(main)
+            main.ButtonItem17.RaiseClick()
+            main.txtIPAddress.Text = "127.0.0.1"
+            main.numDevicePort.Value = DirectCast(tcp.LocalEndpoint, Net.IPEndPoint).Port
+            main.txtInitialCommand.Text = "HELLO"
+            InDialog(Of PadDesigner.frmCommands)(Sub() main.ButtonItem34.RaiseClick(),
+                Sub(f)
+                    f.txtData.Text = "PWR\x20ON"
+                    f.btnTestCommand.PerformClick()
+                End Sub)
+            Using peer = tcp.AcceptTcpClient(), reader As New StreamReader(peer.GetStream())
+                Assert.Equal("HELLO" & vbCrLf & "PWR ON" & vbCrLf, reader.ReadToEnd())
+            End Using
+
+            main.numDevicePort.Value = DirectCast(udp.Client.LocalEndPoint, Net.IPEndPoint).Port
+            main.chkUDP.Checked = True
+            InDialog(Of PadDesigner.frmCommands)(Sub() main.ButtonItem34.RaiseClick(),
+                Sub(f)
+                    f.txtData.Text = "MUTE"
+                    f.btnTestCommand.PerformClick()
+                End Sub)
+            Assert.Equal("MUTE" & vbCrLf, Text.Encoding.ASCII.GetString(udp.Receive(Nothing)))
+
+            ' The processor greets with the connection's ID, which the command then carries.
+            Dim greeted = Threading.Tasks.Task.Run(Function()
+                                                       Using peer = processor.AcceptTcpClient(), stream = peer.GetStream()
+                                                           stream.Write(Text.Encoding.ASCII.GetBytes("{PLN} {42}" & vbLf), 0, 11)
+                                                           Return New StreamReader(stream).ReadLine()
+                                                       End Using
+                                                   End Function)
+            main.AddJalneRoProcessor(PadDesigner.DeviceTypes.JalneRo_Processor)
+            DirectCast(p.Devices(1), PadDesigner.clsDevice).IPAddress = "127.0.0.1"
+            InDialog(Of PadDesigner.frmCommands)(Sub() main.ButtonItem134.RaiseClick(),
+                Sub(f)
+                    f.treeCommand.SelectedNode = CmdNode(f, "Relay 1 Close")
+                    f.btnTestCommand.PerformClick()
+                End Sub)
+            Assert.Equal("{PLN} {42} {2} {{""msg"": { ""type"": ""MM_ACTUATOR_REQUEST"", ""key"": ""100_0_0"", ""value_type"" :  ""VAL_STRING"", ""value"" : ""R1C\\x0D"", ""dst"":""IOBOARD""}}}", greeted.Result)
+            Assert.Equal(3, Messages.Where(Function(m) m = PadDesigner.modGeneral.rm.GetString("String961")).Count())
+        Finally
+            main.Dispose()
+            tcp.Stop()
+            processor.Stop()
+            udp.Close()
+        End Try
+    End Sub
+
     ' With another project opened first, the open project is not the first in the list.
     <Fact>
     Public Sub RenameAndRemoveLookAtTheButtonsOfTheOpenProject()
