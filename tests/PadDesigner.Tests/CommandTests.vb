@@ -345,3 +345,93 @@ Public Class IRCodeTests
         End Try
     End Sub
 End Class
+
+' Commands on the buttons of a page: dragged from the project tree, highlighted, auto-assigned, stripped.
+Public Class ButtonCommandTests
+    ''' <summary>A device with the commands, a page with the buttons (by their text), the page open in portrait.</summary>
+    Private Shared Function PageWithButtons(main As PadDesigner.frmMain, commands As String(), buttons As String()) As PadDesigner.clsPage
+        Dim p = OpenNewProject(main)
+        main.ButtonItem17.RaiseClick()
+        Dim d As PadDesigner.clsDevice = p.Devices(0)
+        For Each c In commands
+            d.Commands.Add(New PadDesigner.clsCommand With {.Name = c, .Command = c.ToUpper(), .Group = "Commands"})
+        Next
+        InDialog(Of PadDesigner.frmCommands)(Sub() main.ButtonItem34.RaiseClick(), Sub(f)
+                                                                                    End Sub)
+        Dim page As PadDesigner.clsPage = p.Pages(0)
+        For i = 0 To buttons.Length - 1
+            page.Objects.Add(main.CreatePageObject(20, 20 + 80 * i, "", 120, 60, p.Filename, buttons(i), True))
+        Next
+        Dim portrait = main.treeProjects.Nodes.Find("O0", True).Single()
+        main.treeProjects.SelectedNode = portrait
+        RaiseOn(main.treeProjects, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(portrait, MouseButtons.Left, 1, 0, 0))
+        Pump()
+        Return page
+    End Function
+
+    ''' <summary>The controls that show the page's objects, in the page's order.</summary>
+    Private Shared Function PageControls(main As PadDesigner.frmMain) As List(Of Button)
+        Dim bar = main.DotNetBarManager1.Bars.Cast(Of DevComponents.DotNetBar.Bar)().Single(Function(b) b.Visible)
+        Return bar.SelectedDockContainerItem.Control.Controls.OfType(Of Button)().Where(Function(b) TypeOf b.Tag Is PadDesigner.PageObjectInfo).OrderBy(Function(b) DirectCast(b.Tag, PadDesigner.PageObjectInfo).ObjectID).ToList()
+    End Function
+
+    <Fact>
+    Public Sub CommandDraggedFromTheTreeOntoAButtonIsSentByIt()
+        Dim main = StartMain()
+        Try
+            Dim page = PageWithButtons(main, {"Power"}, {"On"})
+            Dim target = PageControls(main).Single()
+            Dim node = main.treeProjects.Nodes.Find("D0", True).Single().Nodes(0).Nodes(0)
+            ' Hover over the command, press on its preview, move it over the button and let go.
+            RaiseOn(main.treeProjects, "OnNodeMouseHover", New TreeNodeMouseHoverEventArgs(node))
+            Assert.True(main.butPreview.Visible)
+            RaiseOn(main.butPreview, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+            Dim at = main.PointToClient(target.PointToScreen(New Drawing.Point(target.Width \ 2, target.Height \ 2)))
+            main.butPreview.Location = New Drawing.Point(at.X - 24, at.Y - 24)
+            main.CheckForButtonUnderneath()
+            Assert.Equal(1, target.FlatAppearance.BorderSize)
+            RaiseOn(main.butPreview, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+            Dim action As PadDesigner.clsAction = DirectCast(DirectCast(page.Objects(0), PadDesigner.clsPageObject).Actions(0), ArrayList).Cast(Of PadDesigner.clsAction)().Single()
+            Assert.Equal({"Device 1", "Power", PadDesigner.ActionTypes.SendCommand.ToString(), PadDesigner.ActionClassTypes.Release.ToString()},
+                         {action.Target, action.CommandName, action.Type.ToString(), action.ActionClassType.ToString()})
+            Assert.False(main.butPreview.Visible)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+    ' Highlighting and auto-assign are pro and trial features (their items stay hidden): the test
+    ' clicks the items behind that check.
+    <Fact>
+    Public Sub ButtonsWithoutCommandsAreHighlightedAutoAssignedAndStripped()
+        Dim main = StartMain()
+        Try
+            Dim page = PageWithButtons(main, {"Power", "Volume Up", "Volume Down"}, {"Power", "Volume", "Lights"})
+            Dim objects = page.Objects.Cast(Of PadDesigner.clsPageObject)().ToList()
+            objects(0).AutoAssignCommandFilter = "Pow"
+            objects(1).AutoAssignCommandFilter = "Volume"   ' matches two commands: left alone
+            objects(2).AutoAssignCommandFilter = "Pow"
+            DirectCast(objects(2).Actions(1), ArrayList).Add(New PadDesigner.clsAction With {.Type = PadDesigner.ActionTypes.SendCommand, .Target = "Device 1", .CommandName = "Volume Up"})
+            Assert.False(main.ButtonItem124.Visible Or main.ButtonItem125.Visible)
+
+            main.ButtonItem124.RaiseClick()
+            Assert.Equal({1, 1, 0}, PageControls(main).Select(Function(b) b.FlatAppearance.BorderSize))
+
+            InDialog(Of PadDesigner.frmSelectDeviceCommandFolder)(Sub() main.ButtonItem125.RaiseClick(),
+                Sub(f)
+                    Assert.Equal("Device 1", f.cboCommandDevice.Text)
+                    Assert.Equal("Commands", f.cboCommandFolder.Text)
+                    f.btnSave.PerformClick()
+                End Sub)
+            Assert.Equal("1 " & PadDesigner.modGeneral.rm.GetString("String431"), Messages.Last())
+            Assert.Equal("Power", DirectCast(objects(0).Actions(0), ArrayList).Cast(Of PadDesigner.clsAction)().Single().CommandName)
+            Assert.Empty(DirectCast(objects(1).Actions(0), ArrayList))
+
+            AnswerMessage(DialogResult.Yes)
+            main.ButtonItem87.RaiseClick()
+            Assert.Equal("2 " & PadDesigner.modGeneral.rm.GetString("String1100"), Messages.Last())
+            Assert.True(objects.All(Function(o) Enumerable.Range(0, 8).All(Function(i) DirectCast(o.Actions(i), ArrayList).Count = 0)))
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+End Class
