@@ -181,9 +181,16 @@ Public Module DeviceSteps
 
     ''' <summary>The next file dialog to open gets the file name typed in and accepted.</summary>
     Public Sub AnswerFileDialog(fileName As String)
+        ' The dialog refuses every name while the folder it shows is missing, as a fresh home's Desktop is.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
         WhenOpen(Function(f) f.GetType().Name = "DialogForm", Sub(f)
-                                                                   f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
-                                                                   DirectCast(f.AcceptButton, Button).PerformClick()
+                                                                   ' A click while the dialog still opens is lost: again until it closes.
+                                                                   For i = 1 To 20
+                                                                       f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                                                                       DirectCast(f.AcceptButton, Button).PerformClick()
+                                                                       Pump(100)
+                                                                       If Not f.Visible Then Exit For
+                                                                   Next
                                                                End Sub)
     End Sub
 
