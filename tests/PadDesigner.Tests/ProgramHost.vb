@@ -3,7 +3,7 @@
 ''' message boxes it opens, as a user at the screen would.
 ''' </summary>
 Public Module ProgramHost
-    ''' <summary>The texts of the message boxes answered so far, oldest first.</summary>
+    ''' <summary>The texts of the message boxes answered since the main window started, oldest first.</summary>
     Public ReadOnly Messages As New List(Of String)
     Private ReadOnly Pending As New List(Of KeyValuePair(Of Type, Action(Of Form)))
     Private ReadOnly MessageAnswers As New Queue(Of DialogResult)
@@ -24,6 +24,7 @@ Public Module ProgramHost
 
     Public Function StartMain() As PadDesigner.frmMain
         StartWatch()
+        Messages.Clear()   ' each test counts its own
         ' The start-up screen: no project chosen.
         OnNext(Of PadDesigner.frmNewProjectSelection)(Sub(f) f.Close())
         Dim main As New PadDesigner.frmMain
