@@ -1,4 +1,4 @@
-' Device feedback (frmFeedback): rules for what the device sends, and the traffic viewer.
+﻿' Device feedback (frmFeedback): rules for what the device sends, and the traffic viewer.
 Public Class FeedbackTests
     Private Shared Function Rules(d As PadDesigner.clsDevice) As IEnumerable(Of String)
         Return d.ActionConditions.Cast(Of PadDesigner.clsActionCondition)().Select(Function(c) c.Name & "=" & c.Data)
@@ -54,6 +54,28 @@ Public Class FeedbackTests
         Finally
             main.Dispose()
             IO.File.Delete(file)
+        End Try
+    End Sub
+
+    ' A processor's feedback (ButtonItem138) keeps its rules apart from a device's own. Processors
+    ' are behind their feature check: the test adds one as ButtonItem131's handler does.
+    <Fact>
+    Public Sub ProcessorFeedbackRulesGoIntoItsLinkedRules()
+        Dim main = StartMain()
+        Try
+            Dim p = OpenNewProject(main)
+            main.AddJalneRoProcessor(PadDesigner.DeviceTypes.JalneRo_Processor)
+            Dim d As PadDesigner.clsDevice = p.Devices(0)
+            InDialog(Of PadDesigner.frmFeedback)(Sub() main.ButtonItem138.RaiseClick(),
+                Sub(f)
+                    f.txtName.Text = "Input 1 on"
+                    f.txtData.Text = "I1ON"
+                    f.cmdAdd.PerformClick()
+                End Sub)
+            Assert.Equal({"Input 1 on=I1ON"}, d.LinkedProcessorActionConditions.Cast(Of PadDesigner.clsActionCondition)().Select(Function(c) c.Name & "=" & c.Data))
+            Assert.Empty(Rules(d))
+        Finally
+            main.Dispose()
         End Try
     End Sub
 
