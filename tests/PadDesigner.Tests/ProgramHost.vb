@@ -1,4 +1,4 @@
-''' <summary>
+﻿''' <summary>
 ''' Starts the main window as the program does, pumps its messages, and answers the dialogs and
 ''' message boxes it opens, as a user at the screen would.
 ''' </summary>
@@ -25,6 +25,10 @@ Public Module ProgramHost
     Public Function StartMain() As PadDesigner.frmMain
         StartWatch()
         Messages.Clear()   ' each test counts its own
+        ' The earlier tests' fonts are finalized now, while nothing else draws: libgdiplus can crash
+        ' when a font is freed on the finalizer thread as another is being made.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         ' The start-up screen: no project chosen.
         OnNext(Of PadDesigner.frmNewProjectSelection)(Sub(f) f.Close())
         Dim main As New PadDesigner.frmMain
