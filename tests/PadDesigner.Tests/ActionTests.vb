@@ -40,7 +40,7 @@ Public Class ActionTests
                             Case 7 : f.cboNumberData.Text = "[+]"
                             Case 10
                                 f.OpenFileDialog1.FileName = sound
-                                VariableTests.AcceptFileDialog()
+                                AcceptNextFileDialog()
                                 f.btnChooseSound.PerformClick()
                             Case 14 : f.txtCommand.Text = "{Level}"
                         End Select
@@ -115,7 +115,7 @@ Public Class ActionTests
             Dim p = ProjectToAct(main, "Buttons")
             Dim home As clsPage = p.Pages(0)
             Dim portrait = main.treeProjects.Nodes("P" & PadDesigner.modGeneral.CurrentProjectID).Nodes.Find("O0", True).Single()
-            VariableTests.Raise(main.treeProjects, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(portrait, MouseButtons.Left, 1, 0, 0))
+            RaiseOn(main.treeProjects, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(portrait, MouseButtons.Left, 1, 0, 0))
             VariableTests.InDialog(Of frmAction)(AddressOf main.ButtonItem72.RaiseClick,
                 Sub(f)
                     f.cboActionList.SelectedIndex = 7
@@ -133,8 +133,8 @@ Public Class ActionTests
             o.PortraitVisible = True
             home.Objects.Add(o)
             Dim b = main.AddObjectToPanel(main.docBar.SelectedDockContainerItem.Control, o, True, home.Objects.Count - 1, 10, 10, PadDesigner.modGeneral.CurrentProjectID, 0, True)
-            VariableTests.Raise(b, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
-            VariableTests.Raise(b, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+            RaiseOn(b, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+            RaiseOn(b, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
             For Each item In {main.btnPushActions, main.btnReleaseActions, main.btnGestureActions}
                 VariableTests.InDialog(Of frmAction)(AddressOf item.RaiseClick,
                     Sub(f)
@@ -161,14 +161,14 @@ Public Class ActionTests
                 Sub(f)
                     Dim tree = f.treeFlags
                     f.Button3.PerformClick()
-                    VariableTests.EndEdit(tree, "Doors")
+                    EndEdit(tree, "Doors")
                     tree.SelectedNode = tree.Nodes(0)
                     f.Button2.PerformClick()
-                    VariableTests.EndEdit(tree, "Entry")
+                    EndEdit(tree, "Entry")
                     f.Button2.PerformClick()
-                    VariableTests.EndEdit(tree, "Leave")
+                    EndEdit(tree, "Leave")
                     f.Button2.PerformClick()
-                    VariableTests.EndEdit(tree, "")
+                    EndEdit(tree, "")
                     VariableTests.Drag(tree, tree.Nodes(0).Nodes(1), tree.Nodes(1))
                     f.btnExit.PerformClick()
                 End Sub)
@@ -193,7 +193,7 @@ Public Class ActionTests
                     Dim tree = f.treeFlags
                     tree.SelectedNode = tree.Nodes(1).Nodes(0)
                     f.Button4.PerformClick()
-                    VariableTests.EndEdit(tree, "Exit")
+                    EndEdit(tree, "Exit")
                     AnswerMessage(DialogResult.Yes)
                     f.Button1.PerformClick()
                     f.btnExit.PerformClick()

@@ -12,7 +12,7 @@ Public Class CommandTests
                     Assert.Equal("Device 1", f.lblDevice.Text)
                     AddCommand(f, "Power", "PWR ON")
                     f.Button3.PerformClick()
-                    EndTreeEdit(f.treeCommand, "Lounge")
+                    EndEdit(f.treeCommand, "Lounge")
                     Assert.Equal({"Commands", "Lounge"}, d.CommandGroups.Cast(Of PadDesigner.clsCommandGroup)().Select(Function(g) g.Name))
                     AddCommand(f, "Volume", "VOL 10")
                     Assert.Equal("Lounge", Cmd(d, "Volume").Group)
@@ -202,13 +202,6 @@ Public Class CommandTests
         f.Button4.PerformClick()
     End Sub
 
-    ''' <summary>Types the text into the tree node being edited and ends the edit.</summary>
-    Private Shared Sub EndTreeEdit(tree As TreeView, text As String)
-        Pump()
-        tree.Controls.OfType(Of TextBox)().Single(Function(t) t.Visible).Text = text
-        tree.SelectedNode.EndEdit(False)
-        Pump()
-    End Sub
 End Class
 
 ' IR and serial codes imported into the command manager from code databases and a RedEye unit.

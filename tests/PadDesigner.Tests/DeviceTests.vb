@@ -122,7 +122,7 @@ Public Class DeviceTests
     End Sub
 End Class
 
-' Steps the device, command and feedback tests share.
+' Steps the tests share.
 Public Module DeviceSteps
     Private ReadOnly Handled As New HashSet(Of Form)
 
@@ -194,13 +194,26 @@ Public Module DeviceSteps
                                                                End Sub)
     End Sub
 
+    ''' <summary>Mono shows file and folder dialogs as a CommonDialog+DialogForm: the next one is
+    ''' accepted with the name the test put in the dialog.</summary>
+    Public Sub AcceptNextFileDialog()
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "DialogForm")
+                               If f Is Nothing Then Return
+                               t.Dispose()
+                               f.AcceptButton.PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
+
     ''' <summary>The form becomes the active window, as a window manager makes it when it opens.</summary>
     Public Sub Activate(f As Form)
         RaiseOn(f, "OnActivated", EventArgs.Empty)
     End Sub
 
-    ''' <summary>Calls a control's protected On... method, as the control does on the event.</summary>
-    Public Sub RaiseOn(c As Control, method As String, e As EventArgs)
-        c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+    ''' <summary>Calls an object's protected On... method, as the object does on the event.</summary>
+    Public Sub RaiseOn(c As Object, method As String, ParamArray args As Object())
+        c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, args)
     End Sub
 End Module

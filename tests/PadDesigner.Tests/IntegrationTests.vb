@@ -68,17 +68,12 @@ Public Class IntegrationTests
         Return clsEncryption.Decrypt(p.Filename & "_Files\" & p.Name & ".dc7")
     End Function
 
-    ' Raises an event of a control as a user's act would (no window manager activates dialogs here).
-    Private Sub Raise(c As Control, handler As String)
-        c.GetType().GetMethod(handler, Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     ' Fills in the next dialog of type T in its own modal loop, after the activation no window
     ' manager gives here, so that the dialogs and messages it opens in turn are answered too.
     Private Sub Fill(Of T As Form)(act As Action(Of T))
         OnNext(Of T)(Sub(f) f.BeginInvoke(New MethodInvoker(Sub()
                                                                 Try
-                                                                    Raise(f, "OnActivated")
+                                                                    Activate(f)
                                                                     act(f)
                                                                 Catch ex As Exception
                                                                     Failure = ex
@@ -179,7 +174,7 @@ Public Class IntegrationTests
                                                        f.numValueID.Value = 3
                                                        f.Button4.PerformClick()
                                                        PickNewLinkedNumber()
-                                                       Raise(f.lstComponents, "OnDoubleClick")
+                                                       RaiseOn(f.lstComponents, "OnDoubleClick", EventArgs.Empty)
                                                        f.btnSave.PerformClick()
                                                    End Sub)
             main.btnRakoCentroModule.RaiseClick()
@@ -448,7 +443,7 @@ Public Class IntegrationTests
                                                   Dim i = f.theComponents.Cast(Of clsCentroDriverComponent)().ToList().FindIndex(Function(c) c.Type = VariableType.Number)
                                                   f.lstComponents.Items(i).Selected = True
                                                   PickNewLinkedNumber()
-                                                  Raise(f.lstComponents, "OnDoubleClick")
+                                                  RaiseOn(f.lstComponents, "OnDoubleClick", EventArgs.Empty)
                                                   f.btnSave.PerformClick()
                                               End Sub)
                 m.Item1.RaiseClick()

@@ -4,7 +4,7 @@ Public Class PageObjectTests
     Public Sub ImagesFromTheBrowserArePlacedAsButtonsImagesTextsAndGauges()
         Dim main = StartMain()
         Try
-            Dim p = NewProject(main)
+            Dim p = OpenNewProject(main)
             Dim home As PadDesigner.clsPage = p.Pages(0)
             ImageSet("Lamps", "lamp.png", 100, 50)
             ImageSet("Lamps", "photo.png", 120, 90)
@@ -51,15 +51,15 @@ Public Class PageObjectTests
     Public Sub SubpagesWebViewsMusicBrowsersAndColourWheelsArePlaced()
         Dim main = StartMain()
         Try
-            Dim p = NewProject(main)
+            Dim p = OpenNewProject(main)
             Dim home As PadDesigner.clsPage = p.Pages(0)
             main.ButtonItem76.RaiseClick()
-            EndEdit(main, "Popup")
+            EndEdit(main.treeProjects, "Popup")
             ClickNode(main, PageNode(main, 0, "O"))
 
             ' A subpage is dragged from its node in the project tree.
             main.ButtonItem11.RaiseClick()
-            Raise(main.treeProjects, "OnNodeMouseHover", New TreeNodeMouseHoverEventArgs(PageNode(main, 1, "O")))
+            RaiseOn(main.treeProjects, "OnNodeMouseHover", New TreeNodeMouseHoverEventArgs(PageNode(main, 1, "O")))
             DropPreview(main, 20, 20)
             Dim popup As PadDesigner.clsPageObject = home.Objects(0)
             Assert.Equal(PadDesigner.PageObjectType.Object_SubPage, popup.ObjectType)
@@ -68,9 +68,9 @@ Public Class PageObjectTests
             ' The others take the box drawn on the page.
             Dim band = Sub(x As Integer, y As Integer, w As Integer, h As Integer)
                            Dim border = main.docBar.SelectedDockContainerItem.Control.Controls("BORDER")
-                           Raise(border, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
-                           Raise(border, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, x + w, y + h, 0))
-                           Raise(border, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, x + w, y + h, 0))
+                           RaiseOn(border, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
+                           RaiseOn(border, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, x + w, y + h, 0))
+                           RaiseOn(border, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, x + w, y + h, 0))
                            Pump()
                        End Sub
             main.ButtonItem85.RaiseClick()
@@ -92,7 +92,7 @@ Public Class PageObjectTests
     End Sub
     ''' <summary>A page with three buttons, open in portrait.</summary>
     Private Shared Function ThreeButtons(main As PadDesigner.frmMain) As PadDesigner.clsPage
-        Dim p = NewProject(main)
+        Dim p = OpenNewProject(main)
         Dim home As PadDesigner.clsPage = p.Pages(0)
         For Each r In {New Drawing.Rectangle(20, 20, 100, 50), New Drawing.Rectangle(200, 60, 60, 30), New Drawing.Rectangle(60, 200, 80, 40)}
             home.Objects.Add(New PadDesigner.clsPageObject With {.ObjectType = PadDesigner.PageObjectType.Object_Button, .Portrait_X = r.X, .Portrait_Y = r.Y, .Width = r.Width, .Height = r.Height, .PortraitVisible = True, .LandscapeVisible = False})
@@ -103,11 +103,11 @@ Public Class PageObjectTests
 
     ''' <summary>A press, moves and a release of the left button on the control, at points inside it.</summary>
     Private Shared Sub Drag(c As Control, ParamArray points As Drawing.Point())
-        Raise(c, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, points(0).X, points(0).Y, 0))
+        RaiseOn(c, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, points(0).X, points(0).Y, 0))
         For Each pt In points.Skip(1)
-            Raise(c, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, pt.X, pt.Y, 0))
+            RaiseOn(c, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, pt.X, pt.Y, 0))
         Next
-        Raise(c, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, points.Last().X, points.Last().Y, 0))
+        RaiseOn(c, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, points.Last().X, points.Last().Y, 0))
         Pump()
     End Sub
 
@@ -131,8 +131,8 @@ Public Class PageObjectTests
             Assert.Equal(New Drawing.Point(50, 40), ObjectButton(main, 0).Location)
             Drag(ObjectButton(main, 0), New Drawing.Point(98, 48), New Drawing.Point(118, 58))
             Assert.Equal({120, 60}, {a.Width, a.Height})
-            Raise(ObjectButton(main, 0), "OnKeyUp", New KeyEventArgs(Keys.Right))
-            Raise(ObjectButton(main, 0), "OnKeyUp", New KeyEventArgs(Keys.Down))
+            RaiseOn(ObjectButton(main, 0), "OnKeyUp", New KeyEventArgs(Keys.Right))
+            RaiseOn(ObjectButton(main, 0), "OnKeyUp", New KeyEventArgs(Keys.Down))
             Assert.Equal({51, 41}, {a.Portrait_X, a.Portrait_Y})
             Assert.Equal(51, CInt(main.numObjectX.Value))
 
@@ -147,7 +147,7 @@ Public Class PageObjectTests
             Assert.Empty(Selected(main))
             Drag(ObjectButton(main, 2), New Drawing.Point(5, 5))
             AnswerMessage(DialogResult.Yes)
-            Raise(ObjectButton(main, 2), "OnKeyDown", New KeyEventArgs(Keys.Delete))
+            RaiseOn(ObjectButton(main, 2), "OnKeyDown", New KeyEventArgs(Keys.Delete))
             Assert.False(home.Objects(2).PortraitVisible)
             Assert.False(ObjectButton(main, 2).Visible)
             Drag(ObjectButton(main, 1), New Drawing.Point(5, 5))
@@ -226,7 +226,7 @@ Public Class PageObjectTests
     ''' <summary>The next flag window picks the project's first flag.</summary>
     Private Shared Sub PickFirstFlag()
         OnNext(Of PadDesigner.frmFlagSetup)(Sub(f)
-                                                Raise(f, "OnActivated", EventArgs.Empty)
+                                                Activate(f)
                                                 f.treeFlags.SelectedNode = f.treeFlags.Nodes(0).Nodes(0)
                                                 f.btnExit.PerformClick()
                                             End Sub)
@@ -235,7 +235,7 @@ Public Class PageObjectTests
     ''' <summary>The next action window gets a jump to the home page, and is saved.</summary>
     Private Shared Sub AddPageJump()
         OnNext(Of PadDesigner.frmAction)(Sub(f)
-                                             Raise(f, "OnActivated", EventArgs.Empty)
+                                             Activate(f)
                                              f.cboActionList.SelectedIndex = 5
                                              f.cboPages.SelectedIndex = 1
                                              f.Button4.PerformClick()
@@ -389,7 +389,7 @@ Public Class PageObjectTests
 
             ' Placed again from the palette, on a new page.
             main.ButtonItem14.RaiseClick()
-            EndEdit(main, "Copy")
+            EndEdit(main.treeProjects, "Copy")
             ClickNode(main, PageNode(main, 1, "O"))
             File.Delete(p.Filename & "_Files/knob.png")
             main.ButtonItem119.RaiseClick()

@@ -4,12 +4,12 @@ Public Class PageTests
     Public Sub NewPagesAndFoldersAreRenamedMovedAndDeletedInTheTree()
         Dim main = StartMain()
         Try
-            Dim p = NewProject(main)
+            Dim p = OpenNewProject(main)
             main.ButtonItem14.RaiseClick()
-            EndEdit(main, "Kitchen")
+            EndEdit(main.treeProjects, "Kitchen")
             main.ButtonItem76.RaiseClick()
             main.ButtonItem67.RaiseClick()
-            EndEdit(main, "Upstairs")
+            EndEdit(main.treeProjects, "Upstairs")
             Dim pages = p.Pages.Cast(Of PadDesigner.clsPage).ToList()
             Assert.Equal({"Home", "Kitchen", "Sub-Page 1"}, pages.Select(Function(x) x.Name))
             Assert.True(pages(2).Subpage)
@@ -21,7 +21,7 @@ Public Class PageTests
             pages(0).StartupActions.Add(jump)
             main.treeProjects.SelectedNode = PageNode(main, 1, "L")
             main.ButtonItem77.RaiseClick()
-            EndEdit(main, "Cellar")
+            EndEdit(main.treeProjects, "Cellar")
             Assert.Equal("Cellar", pages(1).Name)
             Assert.Equal("Cellar", jump.Target)
 
@@ -55,7 +55,7 @@ Public Class PageTests
     Public Sub AClickOnAPageOpensItsLayoutAsATab()
         Dim main = StartMain()
         Try
-            Dim p = NewProject(main)
+            Dim p = OpenNewProject(main)
             Dim home As PadDesigner.clsPage = p.Pages(0)
             home.Objects.Add(New PadDesigner.clsPageObject With {.TextLabel = "Lamp", .ObjectType = PadDesigner.PageObjectType.Object_Button, .Portrait_X = 100, .Portrait_Y = 200, .Width = 80, .Height = 40, .PortraitVisible = True, .LandscapeVisible = False})
             ClickNode(main, PageNode(main, 0, "O"))
@@ -83,7 +83,7 @@ Public Class PageTests
     Public Sub PagesAreCopiedAndPastedAndLaidOutInTheOtherOrientation()
         Dim main = StartMain()
         Try
-            Dim p = NewProject(main)
+            Dim p = OpenNewProject(main)
             Dim home As PadDesigner.clsPage = p.Pages(0)
             Dim lamp As New PadDesigner.clsPageObject With {.TextLabel = "Lamp", .ObjectType = PadDesigner.PageObjectType.Object_Button, .Portrait_X = 100, .Portrait_Y = 200, .Width = 80, .Height = 40, .PortraitVisible = True, .LandscapeVisible = False}
             home.Objects.Add(lamp)
@@ -92,7 +92,7 @@ Public Class PageTests
             Pump()
             main.btnCopy.RaiseClick()
             main.ButtonItem46.RaiseClick()
-            EndEdit(main, "Hall")
+            EndEdit(main.treeProjects, "Hall")
             Dim hall As PadDesigner.clsPage = p.Pages(1)
             Assert.Equal("Hall", hall.Name)
             Assert.Equal("Lamp", hall.Objects.Cast(Of PadDesigner.clsPageObject).Single().TextLabel)
@@ -103,8 +103,8 @@ Public Class PageTests
             Dim fan As New PadDesigner.clsPageObject With {.ObjectType = PadDesigner.PageObjectType.Object_Button, .Portrait_X = 300, .Portrait_Y = 50, .Width = 60, .Height = 60, .PortraitVisible = True, .LandscapeVisible = False}
             home.Objects.Add(fan)
             ClickNode(main, PageNode(main, 0, "O"))
-            Raise(ObjectButton(main, 1), "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
-            Raise(ObjectButton(main, 1), "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+            RaiseOn(ObjectButton(main, 1), "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+            RaiseOn(ObjectButton(main, 1), "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
             AnswerMessage(DialogResult.Yes)
             main.ButtonItem61.RaiseClick()
             Assert.Equal({True, False}, {fan.LandscapeVisible, lamp.LandscapeVisible})
@@ -128,7 +128,7 @@ Public Class PageTests
     Public Sub ThePageBackgroundAndGridAreSetFromTheRibbon()
         Dim main = StartMain()
         Try
-            Dim p = NewProject(main)
+            Dim p = OpenNewProject(main)
             Dim home As PadDesigner.clsPage = p.Pages(0)
             Dim image = Path.Combine(Path.GetDirectoryName(p.Filename), "sky.png")
             Using b As New Drawing.Bitmap(300, 200)
@@ -175,9 +175,9 @@ Public Class PageTests
     Public Sub ASubpageTakesItsSizeScrollingAndTheSizeOfItsImage()
         Dim main = StartMain()
         Try
-            Dim p = NewProject(main)
+            Dim p = OpenNewProject(main)
             main.ButtonItem76.RaiseClick()
-            EndEdit(main, "Popup")
+            EndEdit(main.treeProjects, "Popup")
             Dim popup As PadDesigner.clsPage = p.Pages(1)
             ClickNode(main, PageNode(main, 1, "O"))
             main.chkScrollingSubpage.Checked = True
@@ -205,9 +205,9 @@ Public Class PageTests
             Assert.Equal(New Drawing.Size(120, 90), border.Size)
 
             ' The corner of the subpage dragged with the mouse sets its scrolling size.
-            Raise(border, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 118, 88, 0))
-            Raise(border, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 180, 140, 0))
-            Raise(border, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 180, 140, 0))
+            RaiseOn(border, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 118, 88, 0))
+            RaiseOn(border, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 180, 140, 0))
+            RaiseOn(border, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 180, 140, 0))
             Assert.Equal({180, 140, 120, 90}, {popup.ScrollingPortraitWidth, popup.ScrollingPortraitHeight, popup.PortraitWidth, popup.PortraitHeight})
         Finally
             main.Dispose()
@@ -218,11 +218,11 @@ Public Class PageTests
     Public Sub StartUpActionsAndSubpageLinksAreSetUp()
         Dim main = StartMain()
         Try
-            Dim p = NewProject(main)
+            Dim p = OpenNewProject(main)
             Dim home As PadDesigner.clsPage = p.Pages(0)
             ClickNode(main, PageNode(main, 0, "O"))
             OnNext(Of PadDesigner.frmAction)(Sub(f)
-                                                 Raise(f, "OnActivated", EventArgs.Empty)
+                                                 Activate(f)
                                                  f.cboActionList.SelectedIndex = 5
                                                  f.cboPages.SelectedIndex = 1
                                                  f.Button4.PerformClick()
@@ -235,7 +235,7 @@ Public Class PageTests
 
             ' A link to a second page, through the tree.
             main.ButtonItem14.RaiseClick()
-            EndEdit(main, "Menu")
+            EndEdit(main.treeProjects, "Menu")
             AnswerMessage(DialogResult.Yes)
             DragNode(main, PageNode(main, 1, "L"), PageNode(main, 0, "L"))
             Dim link = home.SubPages.Cast(Of PadDesigner.clsSubPage).Single()
@@ -244,7 +244,7 @@ Public Class PageTests
             Assert.True(main.ribSubPageProperties.Visible)
             p.Flags.Add(New PadDesigner.clsFlagVariable With {.Name = "Night", .ProcessorID = 1, .GroupName = p.FlagGroups(0).Name})
             OnNext(Of PadDesigner.frmFlagSetup)(Sub(f)
-                                                    Raise(f, "OnActivated", EventArgs.Empty)
+                                                    Activate(f)
                                                     f.treeFlags.SelectedNode = f.treeFlags.Nodes(0).Nodes(0)
                                                     f.btnExit.PerformClick()
                                                 End Sub)
@@ -270,19 +270,6 @@ End Class
 
 ' The steps the page and page-object tests share.
 Public Module Pages
-    ''' <summary>A blank tablet project made through the start screen, open in the main window.</summary>
-    Public Function NewProject(main As PadDesigner.frmMain) As PadDesigner.clsProject
-        Dim folder = Path.Combine(Path.GetTempPath(), "pages" & Guid.NewGuid().ToString("N").Substring(0, 8))
-        Directory.CreateDirectory(folder)
-        OnNext(Of PadDesigner.frmNewProjectSelection)(Sub(f)
-                                                           f.CreateNewProject("Demo", folder, 768, 1024)
-                                                           f.Close()
-                                                       End Sub)
-        main.ButtonItem2.RaiseClick()
-        PumpUntil(Function() PadDesigner.modGeneral.Projects.Cast(Of PadDesigner.clsProject)().Any(Function(x) x.Filename.StartsWith(folder)))
-        Return PadDesigner.modGeneral.Projects(PadDesigner.modGeneral.CurrentProjectID)
-    End Function
-
     ''' <summary>The node of the page at index i: "L" the page, "O" portrait, "A" landscape.</summary>
     Public Function PageNode(main As PadDesigner.frmMain, i As Integer, kind As String) As TreeNode
         Dim project = main.treeProjects.Nodes("P" & PadDesigner.modGeneral.CurrentProjectID)
@@ -291,16 +278,15 @@ Public Module Pages
 
     ''' <summary>A click on a node of the tree, as the tree raises it.</summary>
     Public Sub ClickNode(main As PadDesigner.frmMain, n As TreeNode, Optional button As MouseButtons = MouseButtons.Left)
-        Raise(main.treeProjects, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(n, button, 1, 0, 0))
+        RaiseOn(main.treeProjects, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(n, button, 1, 0, 0))
         Pump()
     End Sub
 
     ''' <summary>Types the text into the node being edited and ends the edit.</summary>
-    Public Sub EndEdit(main As PadDesigner.frmMain, text As String)
+    Public Sub EndEdit(tree As TreeView, text As String)
         Pump()
-        Dim box = main.treeProjects.Controls.OfType(Of TextBox)().Single(Function(t) t.Visible)
-        box.Text = text
-        main.treeProjects.SelectedNode.EndEdit(False)
+        tree.Controls.OfType(Of TextBox)().Single(Function(t) t.Visible).Text = text
+        tree.SelectedNode.EndEdit(False)
         Pump()
     End Sub
 
@@ -308,8 +294,8 @@ Public Module Pages
     Public Sub DragNode(main As PadDesigner.frmMain, node As TreeNode, target As TreeNode)
         Dim at = main.treeProjects.PointToScreen(New Drawing.Point(target.Bounds.X + 5, target.Bounds.Y + target.Bounds.Height \ 2))
         Dim data As New DataObject(node)
-        Raise(main.treeProjects, "OnDragOver", New DragEventArgs(data, 0, at.X, at.Y, DragDropEffects.Copy, DragDropEffects.None))
-        Raise(main.treeProjects, "OnDragDrop", New DragEventArgs(data, 0, at.X, at.Y, DragDropEffects.Copy, DragDropEffects.Copy))
+        RaiseOn(main.treeProjects, "OnDragOver", New DragEventArgs(data, 0, at.X, at.Y, DragDropEffects.Copy, DragDropEffects.None))
+        RaiseOn(main.treeProjects, "OnDragDrop", New DragEventArgs(data, 0, at.X, at.Y, DragDropEffects.Copy, DragDropEffects.Copy))
         Pump()
     End Sub
 
@@ -343,22 +329,22 @@ Public Module Pages
     Public Sub OpenImageFolder(main As PadDesigner.frmMain, name As String)
         Dim folder = main.treeObjects.Nodes("user").Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = name)
         main.treeObjects.SelectedNode = folder
-        Raise(main.treeObjects, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(folder, MouseButtons.Left, 1, 0, 0))
+        RaiseOn(main.treeObjects, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(folder, MouseButtons.Left, 1, 0, 0))
     End Sub
 
     ''' <summary>The mouse rests on the image of that name in the image browser.</summary>
     Public Sub Hover(main As PadDesigner.frmMain, name As String)
-        Raise(main.ItemPanelImages.Controls.Cast(Of Control).Single(Function(c) c.Text = name), "OnMouseHover", EventArgs.Empty)
+        RaiseOn(main.ItemPanelImages.Controls.Cast(Of Control).Single(Function(c) c.Text = name), "OnMouseHover", EventArgs.Empty)
         Pump()
     End Sub
 
     ''' <summary>Drags the palette's preview so that its top left comes to x, y on the open page, and drops it.</summary>
     Public Sub DropPreview(main As PadDesigner.frmMain, x As Integer, y As Integer)
         Dim preview = main.butPreview
-        Raise(preview, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        RaiseOn(preview, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
         Cursor.Position = main.docBar.SelectedDockContainerItem.Control.PointToScreen(New Drawing.Point(x + preview.Width \ 2, y + preview.Height \ 2))
-        Raise(preview, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 6, 6, 0))
-        Raise(preview, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 6, 6, 0))
+        RaiseOn(preview, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 6, 6, 0))
+        RaiseOn(preview, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 6, 6, 0))
         Pump()
     End Sub
 
@@ -372,7 +358,6 @@ Public Module Pages
         Return c.Controls.OfType(Of T).Concat(c.Controls.Cast(Of Control).SelectMany(Function(x) Inside(Of T)(x)))
     End Function
 
-    ''' <summary>The next InputBox with that title is answered with the text.</summary>
     ''' <summary>The next input box to open gets the text typed in and accepted.</summary>
     Public Sub AnswerInputBox(text As String)
         WhenOpen(Function(f) f.GetType() Is GetType(Form), Sub(f)
@@ -381,6 +366,7 @@ Public Module Pages
                                                            End Sub)
     End Sub
 
+    ''' <summary>The next InputBox with that title is answered with the text.</summary>
     Public Sub AnswerInputBox(title As String, text As String)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
@@ -393,8 +379,4 @@ Public Module Pages
         t.Start()
     End Sub
 
-    ''' <summary>Calls a control's protected On... method, as the control does on the event.</summary>
-    Public Sub Raise(c As Control, method As String, e As EventArgs)
-        c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
-    End Sub
 End Module

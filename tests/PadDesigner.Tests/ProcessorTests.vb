@@ -95,7 +95,7 @@ Public Class ProcessorTests
     Private Shared Sub PickFlag(list As ListView)
         Dim p As PadDesigner.clsProject = PadDesigner.modGeneral.Projects(PadDesigner.modGeneral.CurrentProjectID)
         If p.Flags.Count = 0 Then p.Flags.Add(New PadDesigner.clsFlagVariable With {.Name = "Heating", .GroupName = "General", .ProcessorLink = True, .ProcessorID = 1})
-        VariableTests.InDialog(Of PadDesigner.frmFlagSetup)(Sub() VariableTests.Raise(list, "OnDoubleClick", EventArgs.Empty),
+        VariableTests.InDialog(Of PadDesigner.frmFlagSetup)(Sub() RaiseOn(list, "OnDoubleClick", EventArgs.Empty),
             Sub(f)
                 f.treeFlags.SelectedNode = f.treeFlags.Nodes(0).Nodes(0)
                 f.btnExit.PerformClick()

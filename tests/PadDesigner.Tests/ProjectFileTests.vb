@@ -6,30 +6,10 @@ Public Class ProjectFileTests
 
     Public Sub New()
         Directory.CreateDirectory(Folder)
-        Messages.Clear()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Directory.Delete(Folder, True)
-    End Sub
-
-    ''' <summary>Mono shows file and folder dialogs as a CommonDialog+DialogForm: the next one is
-    ''' accepted with the name the test put in the dialog.</summary>
-    Friend Shared Sub AcceptNextFileDialog()
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "DialogForm")
-                               If f Is Nothing Then Return
-                               t.Dispose()
-                               f.AcceptButton.PerformClick()
-                           End Sub
-        t.Start()
-    End Sub
-
-    ''' <summary>Activates a dialog as a window manager would (none runs under Xvfb): the new-project
-    ''' dialog lists its templates and recent projects then.</summary>
-    Friend Shared Sub Activate(f As Form)
-        GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
     End Sub
 
     ''' <summary>A blank tablet project made with File, New, opened in the main window.</summary>

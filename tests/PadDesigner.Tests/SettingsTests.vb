@@ -6,15 +6,10 @@ Public Class SettingsTests
 
     Public Sub New()
         Directory.CreateDirectory(Folder)
-        Messages.Clear()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Directory.Delete(Folder, True)
-    End Sub
-
-    Private Shared Sub Raise(c As Object, method As String, e As EventArgs)
-        c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
     End Sub
 
     <Fact>
@@ -44,9 +39,9 @@ Public Class SettingsTests
                 item.RaiseClick()
             Next
             ' Key click is set on the selected object of the open page.
-            Raise(main.treeProjects, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(main.treeProjects.Nodes("P" & CurrentProjectID).Nodes.Find("O0", True).Single(), MouseButtons.Left, 1, 0, 0))
+            RaiseOn(main.treeProjects, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(main.treeProjects.Nodes("P" & CurrentProjectID).Nodes.Find("O0", True).Single(), MouseButtons.Left, 1, 0, 0))
             Pump()
-            Raise(main.docBar.SelectedDockContainerItem.Control.Controls.OfType(Of clsButton).Single(), "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+            RaiseOn(main.docBar.SelectedDockContainerItem.Control.Controls.OfType(Of clsButton).Single(), "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
             main.chkKeyClickSupress.Checked = True
             ' Shrinking is refused while the button would lie outside; growing saves the project.
             main.numX.Value = 800

@@ -56,7 +56,7 @@ Public Class TransferTests
     Private Shared Sub Transfer(main As PadDesigner.frmMain, inDialog As Action(Of PadDesigner.frmTransfer))
         OnNext(Of PadDesigner.frmTransfer)(Sub(f)
                                                ' Xvfb has no window manager to activate the dialog, so it is raised as one would.
-                                               GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
+                                               Activate(f)
                                                If inDialog Is Nothing Then Return
                                                PumpUntil(Function() f.lstLocation.Items.Count > 0 AndAlso f.btn_startStop.Text = "Stop")
                                                inDialog(f)

@@ -22,7 +22,7 @@ Public Class VariableTests
         Dim failure As Exception = Nothing
         OnNext(Of T)(Sub(f) f.BeginInvoke(Sub()
                                               Try
-                                                  Raise(f, "OnActivated", EventArgs.Empty)
+                                                  Activate(f)
                                                   act(f)
                                               Catch ex As Exception
                                                   failure = ex
@@ -33,35 +33,12 @@ Public Class VariableTests
         If failure IsNot Nothing Then Throw New Exception(GetType(T).Name, failure)
     End Sub
 
-    Friend Shared Sub Raise(c As Object, method As String, ParamArray args As Object())
-        c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, args)
-    End Sub
-
-    ''' <summary>Types name into the node label being edited and ends the edit.</summary>
-    Friend Shared Sub EndEdit(tree As TreeView, name As String)
-        tree.Controls.OfType(Of TextBox)().Single(Function(b) b.Visible).Text = name
-        tree.SelectedNode.EndEdit(False)
-    End Sub
-
     ''' <summary>Drags node onto target as the mouse would: over it, then dropped.</summary>
     Friend Shared Sub Drag(tree As TreeView, node As TreeNode, target As TreeNode)
         Dim at = tree.PointToScreen(New Drawing.Point(target.Bounds.X + 5, target.Bounds.Y + 5))
         Dim e As New DragEventArgs(New DataObject(node), 0, at.X, at.Y, DragDropEffects.Copy, DragDropEffects.None)
-        Raise(tree, "OnDragOver", e)
-        If e.Effect <> DragDropEffects.None Then Raise(tree, "OnDragDrop", e)
-    End Sub
-
-    ''' <summary>The next file dialog (Mono shows it as a CommonDialog+DialogForm) is accepted with the
-    ''' file name the test gave the dialog.</summary>
-    Friend Shared Sub AcceptFileDialog()
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "DialogForm")
-                               If f Is Nothing Then Return
-                               t.Dispose()
-                               f.AcceptButton.PerformClick()
-                           End Sub
-        t.Start()
+        RaiseOn(tree, "OnDragOver", e)
+        If e.Effect <> DragDropEffects.None Then RaiseOn(tree, "OnDragDrop", e)
     End Sub
 
     Private Shared Function Names(items As ArrayList) As String
@@ -167,7 +144,7 @@ Public Class VariableTests
 
             ' The home page's load action sets the label chosen in the action dialog.
             Dim portrait = main.treeProjects.Nodes("P" & PadDesigner.modGeneral.CurrentProjectID).Nodes.Find("O0", True).Single()
-            Raise(main.treeProjects, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(portrait, MouseButtons.Left, 1, 0, 0))
+            RaiseOn(main.treeProjects, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(portrait, MouseButtons.Left, 1, 0, 0))
             InDialog(Of PadDesigner.frmAction)(AddressOf main.ButtonItem72.RaiseClick,
                 Sub(f)
                     f.cboActionList.SelectedIndex = 2
@@ -263,26 +240,26 @@ Public Class VariableTests
                             c.txtComment.Text = "Quiet"
                             c.cmdUpdate.PerformClick()
                             ' The range's own actions.
-                            InDialog(Of PadDesigner.frmAction)(Sub() Raise(c.listActions, "OnDoubleClick", EventArgs.Empty),
+                            InDialog(Of PadDesigner.frmAction)(Sub() RaiseOn(c.listActions, "OnDoubleClick", EventArgs.Empty),
                                 Sub(a)
                                     a.cboActionList.SelectedIndex = 8
                                     a.Button4.PerformClick()
                                     a.btnSave.PerformClick()
                                 End Sub)
                             c.SaveFileDialog1.FileName = file
-                            AcceptFileDialog()
+                            AcceptNextFileDialog()
                             c.cmdExport.PerformClick()
                             c.listActions.Items(1).Selected = True
                             AnswerMessage(DialogResult.Yes)
                             c.cmdRemove.PerformClick()
                             c.OpenFileDialog1.FileName = file
-                            AcceptFileDialog()
+                            AcceptNextFileDialog()
                             AnswerMessage(DialogResult.Yes)
                             AnswerMessage(DialogResult.Yes)
                             c.cmdImport.PerformClick()
                             ' Auto-assign is a pro feature (its button is hidden): its sub, as the button calls it.
                             OnNext(Of PadDesigner.frmSelectDeviceCommandFolder)(Sub(s)
-                                                                                     Raise(s, "OnActivated", EventArgs.Empty)
+                                                                                     Activate(s)
                                                                                      s.btnSave.PerformClick()
                                                                                  End Sub)
                             c.AutoAssignCommandsToCustomNumberActions()
