@@ -6,17 +6,10 @@ Public Class IntegrationTests
 
     ' A new project with one device of the given type, opened in the main window.
     Private Function NewProject(main As frmMain, type As DeviceTypes) As clsProject
-        Dim dir = Path.Combine(Path.GetTempPath(), "int" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        OnNext(Of frmNewProjectSelection)(Sub(f)
-                                              f.CreateNewProject("Int", dir, 768, 1024)
-                                              f.Close()
-                                          End Sub)
-        main.ButtonItem2.RaiseClick()
-        PumpUntil(Function() modGeneral.Projects.Count > 0)
+        Dim p = OpenNewProject(main)
         main.ButtonItem17.RaiseClick()
         main.cboDeviceType.SelectedIndex = type
-        Return modGeneral.Projects(modGeneral.CurrentProjectID)
+        Return p
     End Function
 
     ' Puts buttons (False) and gauges (True) on the home page as drops of an image do, opens the
