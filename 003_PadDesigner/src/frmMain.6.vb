@@ -135,10 +135,10 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' The "new project" item of treeProjects' context menu.
+    ''' The one item of treeProjects' context menu: shows or hides the right-clicked sub-page.
     ''' </summary>
     Private Sub NewProject(ByVal sender As Object, ByVal e As System.EventArgs)
-        CreateNewProject()
+        ShowHideSubPageContextMenuClick(sender, e)
     End Sub
 
     Private Sub ButtonItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem2.Click

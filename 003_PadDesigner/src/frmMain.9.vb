@@ -477,10 +477,10 @@ Partial Public Class frmMain
 
     Public Sub handleTreeProjectsRightClick(e As TreeNodeMouseClickEventArgs)
         If e.Node.ImageIndex = 9 Then
-            'pages folder
+            'shown sub-page: the item hides it
             treeProjects.ContextMenu.MenuItems(0).Text = rm.GetString("String1042")
         ElseIf e.Node.ImageIndex = 10 Then
-            'sub-pages folder
+            'hidden sub-page: the item shows it
             treeProjects.ContextMenu.MenuItems(0).Text = rm.GetString("String1043")
         Else
             Exit Sub

@@ -65,6 +65,17 @@ Public Class PageObjectTests
             Assert.Equal(PadDesigner.PageObjectType.Object_SubPage, popup.ObjectType)
             Assert.Equal("Popup", popup.SubpageName)
 
+            ' The menu of its node under the page hides it, and the next time shows it again.
+            Dim subpage = PageNode(main, 0, "O").Nodes("S0")
+            For Each shown In {False, True}
+                ' The menu opens where the tree was clicked and holds the program until its item is clicked.
+                Dim at = main.treeProjects.PointToScreen(New Drawing.Point(20, 10))
+                Threading.Tasks.Task.Delay(1000).ContinueWith(Sub(t) Process.Start("xdotool", "mousemove " & at.X & " " & at.Y & " click 1"))
+                ClickNode(main, subpage, MouseButtons.Right)
+                Assert.Equal(If(shown, "Show Sub-Page", "Hide Sub-Page"), main.treeProjects.ContextMenu.MenuItems(0).Text)
+                Assert.Equal({If(shown, 9, 10), shown}, {subpage.ImageIndex, popup.SubPageVisible})
+            Next
+
             ' The others take the box drawn on the page.
             Dim band = Sub(x As Integer, y As Integer, w As Integer, h As Integer)
                            Dim border = main.docBar.SelectedDockContainerItem.Control.Controls("BORDER")

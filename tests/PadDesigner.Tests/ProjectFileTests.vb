@@ -148,7 +148,7 @@ Public Class ProjectFileTests
                                                   AcceptNextFileDialog()
                                                   f.Button2.PerformClick()
                                               End Sub)
-            main.treeProjects.ContextMenu.MenuItems(0).PerformClick()
+            main.ButtonItem2.RaiseClick()
             Dim p As clsProject = Projects(CurrentProjectID)
             Assert.Equal("MyKitchen", p.Name)
             Assert.Equal("Lights", p.Pages(0).Name)
