@@ -178,7 +178,9 @@ Lstart:
             End If
         Next
         form.CopyProject = CurrentProjectID
+        Me.tmrSaveBackup.Enabled = False 'no backup may put the handlers back while the copy is saved
         form.ShowDialog()
+        Me.tmrSaveBackup.Enabled = True
         For Each pg As clsPage In proj.Pages
             AddHandler pg.NameChanged, AddressOf PageNameChanged
         Next

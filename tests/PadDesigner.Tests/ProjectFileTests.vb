@@ -253,15 +253,26 @@ Public Class ProjectFileTests
         Try
             Dim p = NewBlankProject(main, file)
             ButtonOn(p.Pages(0))
+            ' The backup is due and its timer runs often: no tick may save while the dialog is open.
+            GetType(frmMain).GetField("AutoSaveBackupTime", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(main, Date.MinValue)
+            main.tmrSaveBackup.Interval = 50
+            Dim failure As Exception = Nothing
             OnNext(Of frmNewProject)(Sub(f)
+                                         Pump()
                                          f.FolderBrowserDialog1.SelectedPath = Folder
                                          AcceptNextFileDialog()
                                          f.Button1.PerformClick()
                                          f.cboSize.SelectedIndex = 1
                                          f.txtName.Text = "Small"
-                                         f.Button2.PerformClick()
+                                         Try
+                                             f.Button2.PerformClick()
+                                         Catch ex As Exception
+                                             failure = ex
+                                             f.Close()
+                                         End Try
                                      End Sub)
             main.ButtonItem20.RaiseClick()
+            Assert.Null(failure)
             Dim small = Read(Path.Combine(Folder, "Small.pad"))
             Assert.Equal({320, 480}, {small.Width, small.Height})
             Dim b As clsPageObject = small.Pages(0).Objects(0)
