@@ -110,7 +110,7 @@ Public Class frmRegisterSoftware
         Try
             sigValid = proRSAkey.VerifyData(hash, CryptoConfig.MapNameToOID("SHA1"), Convert.FromBase64String(strServerResponse))
         Catch ex
-            MessageBox.Show(rm.GetString("String580"), rm.GetString("StringERROR"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(rm.GetString("String581"), rm.GetString("StringERROR"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Close()
             Exit Sub
         End Try

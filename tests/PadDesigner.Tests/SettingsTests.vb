@@ -92,7 +92,7 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub RegistrationRefusesAShortSerialAndFailsWithNoLicenceServer()
+    Public Sub RegistrationFailsOnAShortSerialNoLicenceServerAndAnUnsignedAnswer()
         Dim main = StartMain()
         Try
             Dim label = ""
@@ -106,6 +106,24 @@ Public Class SettingsTests
                 main.ButtonItem123.RaiseClick()
             Next
             Assert.Equal({"The serial number must have 10 characters.", "Could not contact the activation server. Please check your internet connection and try again."}, Messages)
+
+            ' An answer from the server's name that is no signature: the serial is refused.
+            Using licensing As New Net.HttpListener
+                licensing.Prefixes.Add("http://licensing.example:80/")
+                licensing.Start()
+                licensing.BeginGetContext(Sub(ar)
+                                              Dim refusal = Text.Encoding.ASCII.GetBytes("refused")
+                                              Dim answer = licensing.EndGetContext(ar).Response
+                                              answer.OutputStream.Write(refusal, 0, refusal.Length)
+                                              answer.Close()
+                                          End Sub, Nothing)
+                OnNext(Of frmRegisterSoftware)(Sub(f)
+                                                   f.txtSerialNumber.Text = "ABCDE1234P"
+                                                   f.BeginInvoke(New Action(AddressOf f.btnSave.PerformClick))
+                                               End Sub)
+                main.ButtonItem123.RaiseClick()
+            End Using
+            Assert.Equal("The serial number is not valid.", Messages.Last())
             Assert.Equal(PRO_SERIAL_NUMBER, label)
             Assert.Empty(Directory.GetFiles(HOME_DIR, "*.dat"))
             Assert.False(PRO_VERSION)
