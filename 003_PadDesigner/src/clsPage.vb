@@ -307,11 +307,16 @@ Public Class clsPage
             'Copy subpage information over to page that is going to be pasted over top of a page that we are copying
             Dim sp As clsSubPage
             For Each sp In _SubPages
-                ' Only DisplayFlag and Name are taken from each subpage. Any other state on the
-                ' subpage starts at its defaults.
+                ' Every setting of each subpage link is taken over.
                 Dim spgNew As New clsSubPage
                 spgNew.DisplayFlag = sp.DisplayFlag
                 spgNew.Name = sp.Name
+                spgNew.Deleted = sp.Deleted
+                spgNew.DisplayTransition = sp.DisplayTransition
+                spgNew.DisplayTransitionPixels = sp.DisplayTransitionPixels
+                spgNew.DisplayTransitionTime = sp.DisplayTransitionTime
+                spgNew.DisplayTransitionFadeOut = sp.DisplayTransitionFadeOut
+                spgNew.BringToFrontWhenRevealed = sp.BringToFrontWhenRevealed
                 NewPage.SubPages.Add(spgNew)
             Next
 

@@ -131,6 +131,7 @@ Public Class PageObjectTests
         Dim main = StartMain()
         Try
             Dim home = ThreeButtons(main)
+            home.SubPages.Add(New PadDesigner.clsSubPage With {.Name = "Menu", .DisplayTransition = 2, .DisplayTransitionPixels = 40, .DisplayTransitionFadeOut = True})
             Dim a As PadDesigner.clsPageObject = home.Objects(0)
             Drag(ObjectButton(main, 0), New Drawing.Point(10, 10))
             Assert.Equal({0}, Selected(main))
@@ -171,6 +172,9 @@ Public Class PageObjectTests
             Assert.True(undone.Objects(1).PortraitVisible)
             Assert.False(undone.Objects(2).PortraitVisible)
             Assert.True(ObjectButton(main, 1).Visible)
+            Dim link As PadDesigner.clsSubPage = undone.SubPages(0)   ' the page's links keep their settings
+            Assert.Equal({2, 40}, {link.DisplayTransition, link.DisplayTransitionPixels})
+            Assert.True(link.DisplayTransitionFadeOut)
         Finally
             main.Dispose()
         End Try
