@@ -56,6 +56,7 @@ namespace DevComponents.DotNetBar
 
         private void Changed()
         {
+            if (owner is ButtonItem) ((ButtonItem)owner).Refresh(); // it may become a split button
             if (owner is ItemContainer) ((ItemContainer)owner).ArrangeHosts();
             else if (owner is IItemOwner) ((IItemOwner)owner).ItemsChanged();
         }
@@ -157,6 +158,9 @@ namespace DevComponents.DotNetBar
         private Size imageFixedSize;
         private eImagePosition imagePosition = eImagePosition.Left;
         private eButtonStyle buttonStyle = eButtonStyle.Default;
+        private bool autoExpandOnClick;
+        private int pressedX;
+        private const int ArrowWidth = 14;
 
         public ButtonItem()
         {
@@ -165,6 +169,13 @@ namespace DevComponents.DotNetBar
             button.Margin = new Padding(1);
             button.UseMnemonic = false;
             button.Click += (s, e) => OnUserClick();
+            button.MouseDown += (s, e) => pressedX = e.X;
+            button.Paint += (s, e) =>
+            {
+                if (!IsSplit) return;
+                int x = button.Width - ArrowWidth / 2, y = button.Height / 2;
+                e.Graphics.FillPolygon(SystemBrushes.ControlText, new[] { new Point(x - 4, y - 2), new Point(x + 4, y - 2), new Point(x, y + 2) });
+            };
             HookHost(button);
             Sync();
         }
@@ -175,7 +186,10 @@ namespace DevComponents.DotNetBar
         public Size ImageFixedSize { get { return imageFixedSize; } set { imageFixedSize = value; Sync(); } }
         public eImagePosition ImagePosition { get { return imagePosition; } set { imagePosition = value; Sync(); } }
         public eButtonStyle ButtonStyle { get { return buttonStyle; } set { buttonStyle = value; Sync(); } }
-        public bool AutoExpandOnClick { get; set; }
+        public bool AutoExpandOnClick { get { return autoExpandOnClick; } set { autoExpandOnClick = value; Sync(); } }
+
+        // Sub items without AutoExpandOnClick make a split button: its arrow part opens them.
+        private bool IsSplit { get { return SubItems.Count > 0 && !autoExpandOnClick; } }
 
         public virtual bool Checked
         {
@@ -214,16 +228,19 @@ namespace DevComponents.DotNetBar
                 button.Size = new Size(Math.Max(img.Width, t.Width) + 10, img.Height + t.Height + 10);
             else
                 button.Size = new Size(img.Width + t.Width + (showImage && t.Width > 0 ? 4 : 0) + 12, Math.Max(Math.Max(img.Height, t.Height) + 6, 22));
+            if (IsSplit) button.Width += ArrowWidth;
             button.BackColor = isChecked ? Color.FromArgb(255, 213, 141) : SystemColors.Control;
             button.FlatAppearance.BorderSize = isChecked ? 1 : 0;
             button.FlatAppearance.BorderColor = Color.FromArgb(194, 118, 43);
         }
 
-        // A click on the button: the item's Click, and its sub items as a drop-down menu.
+        // A click on the button: the item's Click, and its sub items as a drop-down menu; on a split
+        // button the main part raises Click and the arrow part opens the menu.
         internal virtual void OnUserClick()
         {
-            RaiseClick();
-            if (SubItems.Count > 0) ItemMenu.Show(this, button);
+            bool onArrow = IsSplit && pressedX >= button.Width - ArrowWidth;
+            if (!IsSplit || !onArrow) RaiseClick();
+            if (SubItems.Count > 0 && (!IsSplit || onArrow)) ItemMenu.Show(this, button);
         }
     }
 
@@ -338,6 +355,8 @@ namespace DevComponents.DotNetBar
 
     public class Office2007StartButton : ButtonItem
     {
+        public Office2007StartButton() { AutoExpandOnClick = true; } // its whole face opens the menu
+
         internal override void OnUserClick()
         {
             RaiseClick();

@@ -40,8 +40,14 @@ Public Class DeviceTests
         Dim file = PadDesigner.modGeneral.HOME_DIR & "Devices/Projector" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".dcd"
         Try
             Dim p = OpenNewProject(main)
-            main.ButtonItem17.RaiseClick()
-            Dim d As PadDesigner.clsDevice = p.Devices(0)
+            ' The Device button is a split button: its main part adds a blank device, its arrow opens the saved ones.
+            Dim device = CType(GetType(DevComponents.DotNetBar.BaseItem).GetProperty("Host", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(main.ButtonItem17), Button)
+            Dim clickAt = Sub(x As Integer)
+                              RaiseOn(device, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, x, 10, 0))
+                              RaiseOn(device, "OnClick", EventArgs.Empty)
+                          End Sub
+            clickAt(10)
+            Dim d As PadDesigner.clsDevice = p.Devices.Cast(Of PadDesigner.clsDevice)().Single()
             d.IPAddress = "10.0.0.5"
             d.Commands.Add(New PadDesigner.clsCommand With {.Name = "Power", .Command = "PWR", .Group = "Commands"})
             Assert.False(main.RibbonBar42.Visible)
@@ -50,9 +56,12 @@ Public Class DeviceTests
             Pump()
             Assert.True(IO.File.Exists(file))
 
-            Dim item = main.ButtonItem17.SubItems.Cast(Of DevComponents.DotNetBar.ButtonItem)().Single(Function(i) i.Text = Path.GetFileNameWithoutExtension(file))
-            item.RaiseClick()
+            ' Only the saved device picked from the arrow's menu (found in the list of tool strips Mono keeps) is added.
+            clickAt(device.Width - 4)
+            Dim menu = CType(GetType(ToolStripManager).GetField("toolstrips", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), IList).Cast(Of WeakReference)().Select(Function(w) TryCast(w.Target, ContextMenuStrip)).Single(Function(m) m IsNot Nothing AndAlso m.Visible)
+            menu.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = Path.GetFileNameWithoutExtension(file)).PerformClick()
             Pump()
+            Assert.Equal(2, p.Devices.Count)
             Dim copy As PadDesigner.clsDevice = p.Devices(1)
             Assert.Equal("Device 2", copy.Name)
             Assert.Equal("PWR", copy.Commands.Cast(Of PadDesigner.clsCommand)().Single().Command)
