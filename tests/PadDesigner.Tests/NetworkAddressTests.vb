@@ -1,4 +1,4 @@
-' The address checks behind the device and processor connection fields.
+' The address checks of the control library (clsJalneRoCommon); the program itself does not call them.
 Public Class NetworkAddressTests
     <Fact>
     Public Sub IPAddressMustBeIPv4()
