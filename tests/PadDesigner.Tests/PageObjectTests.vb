@@ -67,11 +67,20 @@ Public Class PageObjectTests
 
             ' The menu of its node under the page hides it, and the next time shows it again.
             Dim subpage = PageNode(main, 0, "O").Nodes("S0")
+            OnNext(Of PadDesigner.frmNewProjectSelection)(Sub(f) f.Close())   ' not to be opened by it: closed, so the checks fail
             For Each shown In {False, True}
-                ' The menu opens where the tree was clicked and holds the program until its item is clicked.
+                ' The menu opens where the tree was clicked and holds the program until its item is clicked;
+                ' a click before it is up is lost, so again until it is taken.
                 Dim at = main.treeProjects.PointToScreen(New Drawing.Point(20, 10))
-                Threading.Tasks.Task.Delay(1000).ContinueWith(Sub(t) Process.Start("xdotool", "mousemove " & at.X & " " & at.Y & " click 1"))
+                Dim taken = False
+                Threading.Tasks.Task.Run(Sub()
+                                             Do
+                                                 Threading.Thread.Sleep(1000)
+                                                 If Not taken Then Process.Start("xdotool", "mousemove " & at.X & " " & at.Y & " click 1").WaitForExit()
+                                             Loop Until taken
+                                         End Sub)
                 ClickNode(main, subpage, MouseButtons.Right)
+                taken = True
                 Assert.Equal(If(shown, "Show Sub-Page", "Hide Sub-Page"), main.treeProjects.ContextMenu.MenuItems(0).Text)
                 Assert.Equal({If(shown, 9, 10), shown}, {subpage.ImageIndex, popup.SubPageVisible})
             Next
