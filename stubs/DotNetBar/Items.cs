@@ -57,7 +57,7 @@ namespace DevComponents.DotNetBar
         private void Changed()
         {
             if (owner is ButtonItem) ((ButtonItem)owner).Refresh(); // it may become a split button
-            if (owner is ItemContainer) ((ItemContainer)owner).ArrangeHosts();
+            else if (owner is ItemContainer) ((ItemContainer)owner).ArrangeHosts();
             else if (owner is IItemOwner) ((IItemOwner)owner).ItemsChanged();
         }
     }
@@ -239,8 +239,8 @@ namespace DevComponents.DotNetBar
         internal virtual void OnUserClick()
         {
             bool onArrow = IsSplit && pressedX >= button.Width - ArrowWidth;
-            if (!IsSplit || !onArrow) RaiseClick();
-            if (SubItems.Count > 0 && (!IsSplit || onArrow)) ItemMenu.Show(this, button);
+            if (!onArrow) RaiseClick();
+            if (onArrow || (SubItems.Count > 0 && autoExpandOnClick)) ItemMenu.Show(this, button);
         }
     }
 

@@ -68,10 +68,10 @@ Public Class PageObjectTests
             ' The menu of its node under the page hides it, and the next time shows it again.
             Dim subpage = PageNode(main, 0, "O").Nodes("S0")
             OnNext(Of PadDesigner.frmNewProjectSelection)(Sub(f) f.Close())   ' not to be opened by it: closed, so the checks fail
+            ' The menu opens where the tree was clicked and holds the program until its item is clicked;
+            ' a click before it is up is lost, so again until it is taken.
+            Dim at = main.treeProjects.PointToScreen(New Drawing.Point(20, 10))
             For Each shown In {False, True}
-                ' The menu opens where the tree was clicked and holds the program until its item is clicked;
-                ' a click before it is up is lost, so again until it is taken.
-                Dim at = main.treeProjects.PointToScreen(New Drawing.Point(20, 10))
                 Dim taken = False
                 Threading.Tasks.Task.Run(Sub()
                                              Do
