@@ -110,7 +110,8 @@ namespace DevComponents.DotNetBar
             if (Manager != null) Manager.OnItemClick(item);
         }
 
-        // Puts the items' controls into the bar and makes a tab for each visible item.
+        // Puts the items' controls into the bar and makes a tab for each visible item; the selected
+        // item's control, new or not, is the one in front.
         void IItemOwner.ItemsChanged()
         {
             strip.SuspendLayout();
@@ -140,6 +141,7 @@ namespace DevComponents.DotNetBar
                 foreach (BaseItem i in items)
                     if (i is DockContainerItem && i.Visible) { Select((DockContainerItem)i); return; }
             MarkTabs();
+            if (selected != null && selected.Control != null) selected.Control.BringToFront();
             PerformLayout();
         }
 

@@ -140,6 +140,10 @@ Public Class PageObjectTests
         Dim main = StartMain()
         Try
             Dim home = ThreeButtons(main)
+            main.ButtonItem14.RaiseClick()   ' a second page's tab is open behind Home's
+            EndEdit(main.treeProjects, "Hall")
+            ClickNode(main, PageNode(main, 1, "O"))
+            ClickNode(main, PageNode(main, 0, "O"))
             home.SubPages.Add(New PadDesigner.clsSubPage With {.Name = "Menu", .DisplayTransition = 2, .DisplayTransitionPixels = 40, .DisplayTransitionFadeOut = True})
             Dim a As PadDesigner.clsPageObject = home.Objects(0)
             Drag(ObjectButton(main, 0), New Drawing.Point(10, 10))
@@ -181,6 +185,7 @@ Public Class PageObjectTests
             Assert.True(undone.Objects(1).PortraitVisible)
             Assert.False(undone.Objects(2).PortraitVisible)
             Assert.True(ObjectButton(main, 1).Visible)
+            Assert.Equal(0, main.docBar.Controls.GetChildIndex(main.docBar.SelectedDockContainerItem.Control))
             Dim link As PadDesigner.clsSubPage = undone.SubPages(0)   ' the page's links keep their settings
             Assert.Equal({2, 40}, {link.DisplayTransition, link.DisplayTransitionPixels})
             Assert.True(link.DisplayTransitionFadeOut)
