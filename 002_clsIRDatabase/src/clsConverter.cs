@@ -33,7 +33,7 @@ namespace clsIRDatabase
             int PaddingIndex = 0;
             int repeat = 1;
             PaddingIndex = KeeneCode.LastIndexOf("2000");
-            if (PaddingIndex != KeeneCode.Length - 4)
+            if (PaddingIndex >= 0 && PaddingIndex != KeeneCode.Length - 4)
             {
                 repeat = int.Parse(KeeneCode.Substring(PaddingIndex + 13), System.Globalization.NumberStyles.AllowHexSpecifier);   
             }
@@ -216,7 +216,7 @@ namespace clsIRDatabase
             int IRGap = 0x2000;        // Most Keene Codes use 8192, some use variable padding
             int PaddingIndex = 0;
             PaddingIndex = KeeneCode.LastIndexOf("2000");
-            if (PaddingIndex != KeeneCode.Length - 4) 
+            if (PaddingIndex >= 0 && PaddingIndex != KeeneCode.Length - 4) 
             {
                  IRGap = int.Parse(KeeneCode.Substring (PaddingIndex + 8, 4), System.Globalization.NumberStyles.AllowHexSpecifier);
                  KeeneCode = KeeneCode.Substring(0, PaddingIndex + 4);

@@ -18,6 +18,9 @@ Public Class ConverterTests
         Assert.Equal("K 2602 0222 0680 0222 2000 00 130B0 2", Converter.ConvertProntoRawToKeene(Pronto, 3))
         Assert.Equal("0000 006D 0002 0000 0015 0040 0015 2000", Converter.ConvertKeeneToProntoRaw("K 2602 0222 0680 0222 2000", 1))
         Assert.Equal("2", Converter.GetRepeatFromKeeneCode("K 2602 0222 0680 0222 2000 00 0BB8 2"))
+        ' A code without the standard 2000 padding keeps its pulses and the default gap.
+        Assert.Equal("0000 006D 0002 0000 0015 0040 0015 2000", Converter.ConvertKeeneToProntoRaw("K 2602 0222 0680 0222 0BB8", 1))
+        Assert.Equal("1", Converter.GetRepeatFromKeeneCode("K 2602 0222 0680 0222 0BB8"))
     End Sub
 
     <Fact>
