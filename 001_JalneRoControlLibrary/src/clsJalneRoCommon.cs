@@ -78,7 +78,7 @@ namespace JalneRoControlLibrary
 						return false;
 					}
 
-					bool MustBeAllOnesNow = false;
+					bool MustBeAllZerosNow = false;
 
 					for (int i = 0; i < 32; i++)
 					{
@@ -86,12 +86,12 @@ namespace JalneRoControlLibrary
 						// Once a 0 has been found, no further 1 is allowed
 						if (SubnetMaskBits.Substring(i, 1) == "0")
 						{
-							MustBeAllOnesNow = true;
+							MustBeAllZerosNow = true;
 						}
 
 						if (SubnetMaskBits.Substring(i, 1) == "1")
 						{
-							if (MustBeAllOnesNow == true)
+							if (MustBeAllZerosNow == true)
 							{
 								// This is invalid. It means we have had a zero earlier but found a one later in the sequence.
 								return false;
