@@ -243,11 +243,11 @@ namespace clsIRDatabase
             KeeneBytes[2] = ((KeeneCode.Length-2)/5 - SeqNum*2)/2;
 
             SeqNum = KeeneBytes[1] + KeeneBytes[2];
-            int Divier = 1000/TimeDiv;
+            int Divider = 1000/TimeDiv;
 
             for (i = 0; i < SeqNum*2; i++)
             {
-                KeeneBytes[i+3] = TempBytes[i+1]/Divier;
+                KeeneBytes[i+3] = TempBytes[i+1]/Divider;
             }
 
             string ProntoCode = "0000";
