@@ -272,7 +272,6 @@ namespace DevComponents.DotNetBar
                     Fill(entries, i.SubItems);
                     continue;
                 }
-                BaseItem sub = i;
                 ToolStripMenuItem entry = new ToolStripMenuItem(i.Text);
                 entry.Enabled = i.Enabled && !(i is LabelItem);
                 entry.ToolTipText = i.Tooltip;
@@ -285,8 +284,8 @@ namespace DevComponents.DotNetBar
                 if (i.SubItems.Count > 0) Fill(entry.DropDownItems, i.SubItems);
                 else entry.Click += (s, e) =>
                 {
-                    if (sub is CheckBoxItem) ((CheckBoxItem)sub).Checked = !((CheckBoxItem)sub).Checked;
-                    sub.RaiseClick();
+                    if (i is CheckBoxItem) ((CheckBoxItem)i).Checked = !((CheckBoxItem)i).Checked;
+                    i.RaiseClick();
                 };
                 entries.Add(entry);
             }

@@ -19,7 +19,7 @@ namespace ThoughtWorks.QRCode.Codec
         // The QR code of the text, QRCodeScale pixels per module.
         public Bitmap Encode(string content)
         {
-            QRCodeGenerator.ECCLevel level = (QRCodeGenerator.ECCLevel)(int)QRCodeErrorCorrect;
+            QRCodeGenerator.ECCLevel level = (QRCodeGenerator.ECCLevel)QRCodeErrorCorrect;
             using (QRCodeGenerator generator = new QRCodeGenerator())
             {
                 QRCodeData data;
