@@ -132,7 +132,7 @@ Public Class DeviceTests
 End Class
 
 ' Steps the tests share.
-Public Module DeviceSteps
+Public Module SharedSteps
     Private ReadOnly Handled As New HashSet(Of Form)
 
     ''' <summary>A blank tablet project made through the start screen, open in the main window.</summary>
@@ -196,7 +196,7 @@ Public Module DeviceSteps
                                                                    ' A click while the dialog still opens is lost: again until it closes.
                                                                    For i = 1 To 20
                                                                        f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
-                                                                       DirectCast(f.AcceptButton, Button).PerformClick()
+                                                                       f.AcceptButton.PerformClick()
                                                                        Pump(100)
                                                                        If Not f.Visible Then Exit For
                                                                    Next

@@ -250,8 +250,8 @@ Public Class PageTests
                                                 End Sub)
             main.butSubPageTransitionFlag.RaiseClick()
             Assert.Equal("Night", link.DisplayFlag)
-            main.cboSubPageTransition.SelectedIndex = 2
-            Assert.Equal(2, link.DisplayTransition)
+            main.cboSubPageTransition.SelectedIndex = PadDesigner.modGeneral.DisplayTransitions.SlideLeft
+            Assert.Equal(CInt(PadDesigner.modGeneral.DisplayTransitions.SlideLeft), link.DisplayTransition)
             OnNext(Of PadDesigner.frmDisplayAdvanced)(Sub(f)
                                                           f.chkFadeOut.Checked = True
                                                           f.btnSave.PerformClick()
@@ -272,8 +272,7 @@ End Class
 Public Module Pages
     ''' <summary>The node of the page at index i: "L" the page, "O" portrait, "A" landscape.</summary>
     Public Function PageNode(main As PadDesigner.frmMain, i As Integer, kind As String) As TreeNode
-        Dim project = main.treeProjects.Nodes("P" & PadDesigner.modGeneral.CurrentProjectID)
-        Return project.Nodes.Find(kind & i, True).Single()
+        Return main.treeProjects.Nodes("P" & PadDesigner.modGeneral.CurrentProjectID).Nodes.Find(kind & i, True).Single()
     End Function
 
     ''' <summary>A click on a node of the tree, as the tree raises it.</summary>
@@ -362,7 +361,7 @@ Public Module Pages
     Public Sub AnswerInputBox(text As String)
         WhenOpen(Function(f) f.GetType() Is GetType(Form), Sub(f)
                                                                f.Controls.OfType(Of TextBox)().Single().Text = text
-                                                               DirectCast(f.AcceptButton, Button).PerformClick()
+                                                               f.AcceptButton.PerformClick()
                                                            End Sub)
     End Sub
 

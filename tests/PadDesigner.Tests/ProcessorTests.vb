@@ -1,4 +1,4 @@
-' The processor jobs (issue 12). The processor items show only when JALNERO_PROCESSOR_ENABLED is on;
+' The processor jobs. The processor items show only when JALNERO_PROCESSOR_ENABLED is on;
 ' the tests begin behind that check: the processor is added as ButtonItem131's handler does, the
 ' forms are opened as the ribbon handlers open them. The device is a stand-in on this machine: sshd
 ' on 127.0.0.1:22 with the folders it is uploaded into (tests/processor-standin.sh, started before
@@ -57,7 +57,7 @@ Public Class ProcessorTests
                 f.btnSave.PerformClick()
             End Sub)
         Dim chpasswd = Process.Start(New ProcessStartInfo("chpasswd") With {.UseShellExecute = False, .RedirectStandardInput = True})
-        chpasswd.StandardInput.WriteLine("centro:" & PadDesigner.modGeneral.GetCentroPWD(False) & "pw")
+        chpasswd.StandardInput.WriteLine(PadDesigner.modGeneral.CENTRO_USER & ":" & PadDesigner.modGeneral.GetCentroPWD(False) & "pw")
         chpasswd.StandardInput.Close()
         chpasswd.WaitForExit()
         Return main
@@ -244,7 +244,7 @@ Public Class ProcessorTests
             Assert.True(com1.DTR)
             Dim links = CType(proc.ComPortSettings(1), PadDesigner.clsComPortSettings).CentroDriverComponents.Cast(Of PadDesigner.clsCentroDriverComponent)()
             Assert.Equal("Heating", links.First().AssignedVariable)
-            Assert.Equal(PadDesigner.modCentroDrivers.CentroDrivers(1).Components.Count, links.Count())
+            Assert.Equal(PadDesigner.modCentroDrivers.CentroDrivers(PadDesigner.CentroDeviceType.TexecomAlarm).Components.Count, links.Count())
         Finally
             main.Dispose()
         End Try

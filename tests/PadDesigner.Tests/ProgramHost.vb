@@ -72,8 +72,7 @@ Public Module ProgramHost
             If Not f.Visible OrElse Seen.Contains(f) Then Continue For
             If f.GetType().FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
                 Seen.Add(f)
-                Dim text = CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
-                Messages.Add(text)
+                Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                 Dim choices = f.Controls.OfType(Of Button)().Select(Function(b) b.DialogResult).ToList()
                 If MessageAnswers.Count > 0 Then
                     f.DialogResult = MessageAnswers.Dequeue()
