@@ -439,16 +439,16 @@ Public Class frmProcessorRS232Setup
         DoTexecomDriver(acs)
     End Sub
     ''' <summary>
-    ''' Pads the port's component list from the CentroDrivers(1) template, opens the link editor,
+    ''' Pads the port's component list from the CentroDrivers(CentroDeviceType.TexecomAlarm) template, opens the link editor,
     ''' then drops the whole list if nothing was linked. An unused driver is therefore never kept on
     ''' the port.
     ''' </summary>
     Public Sub DoTexecomDriver(ByRef o As clsComPortSettings)
 
-        If o.CentroDriverComponents.Count < CentroDrivers(1).Components.count Then
-            For I As Integer = o.CentroDriverComponents.Count + 1 To CentroDrivers(1).Components.count Step 1
+        If o.CentroDriverComponents.Count < CentroDrivers(CentroDeviceType.TexecomAlarm).Components.count Then
+            For I As Integer = o.CentroDriverComponents.Count + 1 To CentroDrivers(CentroDeviceType.TexecomAlarm).Components.count Step 1
                 Dim acdc As clsCentroDriverComponent
-                acdc = CentroDrivers(1).Components.item(I - 1)
+                acdc = CentroDrivers(CentroDeviceType.TexecomAlarm).Components.item(I - 1)
                 Dim acdcNew As clsCentroDriverComponent
                 acdcNew = acdc.Copy(False)
                 o.CentroDriverComponents.Add(acdcNew)
