@@ -286,44 +286,44 @@ Partial Public Class frmMain
 	''' folder, and only its file name is stored.
 	''' </summary>
 	Public Function CreatePageObject(ByVal x As Integer, ByVal y As Integer, ByVal fileName As String, ByVal Width As Integer, ByVal Height As Integer, ByVal projectFilename As String, ByVal textLabel As String, ByVal Portrait As Boolean) As clsPageObject
-		Dim bendo As New clsPageObject
+		Dim newPageObject As New clsPageObject
 
-        If ButtonItem9.Checked Then bendo.ObjectType = PageObjectType.Object_Button
-        If ButtonItem10.Checked Then bendo.ObjectType = PageObjectType.Object_Image
-        If ButtonItem8.Checked Then bendo.ObjectType = PageObjectType.Object_Label
-        If ButtonItem47.Checked Then bendo.ObjectType = PageObjectType.Object_Gauge
-        If ButtonItem85.Checked Then bendo.ObjectType = PageObjectType.Object_WebView
-        If ButtonItem27.Checked Then bendo.ObjectType = PageObjectType.Object_iTunesBrowser
-        If ButtonItem151.Checked Then bendo.ObjectType = PageObjectType.Object_ColorWheel
+        If ButtonItem9.Checked Then newPageObject.ObjectType = PageObjectType.Object_Button
+        If ButtonItem10.Checked Then newPageObject.ObjectType = PageObjectType.Object_Image
+        If ButtonItem8.Checked Then newPageObject.ObjectType = PageObjectType.Object_Label
+        If ButtonItem47.Checked Then newPageObject.ObjectType = PageObjectType.Object_Gauge
+        If ButtonItem85.Checked Then newPageObject.ObjectType = PageObjectType.Object_WebView
+        If ButtonItem27.Checked Then newPageObject.ObjectType = PageObjectType.Object_iTunesBrowser
+        If ButtonItem151.Checked Then newPageObject.ObjectType = PageObjectType.Object_ColorWheel
 
         If ButtonItem11.Checked Then
-            bendo.ObjectType = PageObjectType.Object_SubPage
-            bendo.SubpageName = CStr(butPreview.Tag)
+            newPageObject.ObjectType = PageObjectType.Object_SubPage
+            newPageObject.SubpageName = CStr(butPreview.Tag)
         Else
-            bendo.TextLabel = textLabel
+            newPageObject.TextLabel = textLabel
             If fileName <> "" Then
                 CopyProjectFile(fileName, projectFilename & "_Files\" & Path.GetFileName(fileName), True)
                 fileName = Path.GetFileName(fileName)
             End If
-            bendo.Image_Filename = fileName
+            newPageObject.Image_Filename = fileName
         End If
 
-        bendo.Autosize = False
+        newPageObject.Autosize = False
 
 		' Only the coordinates for the given orientation are set.
 		If Portrait = True Then
-			bendo.Portrait_X = x
-			bendo.Portrait_Y = y
+			newPageObject.Portrait_X = x
+			newPageObject.Portrait_Y = y
 		Else
-			bendo.Landscape_X = x
-			bendo.Landscape_Y = y
+			newPageObject.Landscape_X = x
+			newPageObject.Landscape_Y = y
 		End If
 
 
-		bendo.Width = Width
-		bendo.Height = Height
+		newPageObject.Width = Width
+		newPageObject.Height = Height
 
-		Return bendo
+		Return newPageObject
 	End Function
 
 
