@@ -47,7 +47,7 @@ Partial Module modBuild
         Dim Output As String = ""
         Dim ParentIDs As New ArrayList
         Dim action As clsAction
-        Dim IDFically As Boolean
+        Dim NewParentID As Boolean
 
         Dim hasChildren As Boolean
         Dim pmi, pmi2 As clsPebbleMenuItem
@@ -77,13 +77,13 @@ Partial Module modBuild
         ' first.
         For Each pmi In PebbleMenus
             'get distinct Parent IDs
-            IDFically = True
+            NewParentID = True
             For Each p1 In ParentIDs
                 If p1 = pmi.Parent Then
-                    IDFically = False
+                    NewParentID = False
                 End If
             Next
-            If IDFically = True Then
+            If NewParentID = True Then
                 ParentIDs.Add(pmi.Parent)
             End If
         Next
