@@ -114,7 +114,7 @@ Partial Public Class frmMain
         Dim c As clsCentroDriverComponent
 
         ' This flag becomes True once any component has an assigned variable.
-        Dim ME_not_used As Boolean
+        Dim LinkExists As Boolean
 
         'first add missing components to od e.g. if one is added after the device is put on the page
         If od.CentroDriverComponents.Count < CentroDrivers(CentroDriverEquipmentPos).Components.count Then
@@ -142,14 +142,14 @@ Partial Public Class frmMain
         newf.Dispose()
 
         'if none linked then get rid of all components
-        ME_not_used = False 'check at least one link exists
+        LinkExists = False 'check at least one link exists
         For Each c In od.CentroDriverComponents 'deliberately not "me"
-            If c.AssignedVariable <> "" Then ME_not_used = True : Exit For
+            If c.AssignedVariable <> "" Then LinkExists = True : Exit For
         Next
 
         ' With no links left, the whole list is cleared. The next call then copies every component
         ' from the driver again.
-        If ME_not_used = False Then
+        If LinkExists = False Then
             'tidyup
             od.CentroDriverComponents.Clear()
         End If
@@ -164,7 +164,7 @@ Partial Public Class frmMain
         If NotLoaded Then Exit Sub
         Dim od As clsDevice = AdvPropertyGrid1.SelectedObject
         Dim c As clsCentroDriverComponent
-        Dim ME_not_used As Boolean
+        Dim LinkExists As Boolean
 
         Dim newf As New frmCentroDynamicDriverLinks
         newf.Caption = Caption
@@ -177,12 +177,12 @@ Partial Public Class frmMain
         newf.Dispose()
 
         'if none linked then get rid of all components
-        ME_not_used = False 'check at least one link exists
+        LinkExists = False 'check at least one link exists
         For Each c In od.CentroDriverComponents 'deliberately not "me"
-            If c.AssignedVariable <> "" Then ME_not_used = True : Exit For
+            If c.AssignedVariable <> "" Then LinkExists = True : Exit For
         Next
 
-        If ME_not_used = False Then
+        If LinkExists = False Then
             'tidyup
             od.CentroDriverComponents.Clear()
         End If
