@@ -179,19 +179,19 @@ Public Class frmTransfer
         Dim di As New IO.DirectoryInfo(p.Filename & "_Files")
         Dim aryFi As IO.FileInfo() = di.GetFiles()
         Dim fi As IO.FileInfo
-        Dim KeepFile As Boolean = False
+        Dim DeleteFile As Boolean = False
         Dim FileCount As Integer = 0
         For Each fi In aryFi ' loop through all files in _Files folder
             ' Every file starts marked for deletion. Each rule below can only clear the mark.
-            KeepFile = True
-            If fi.Name.ToUpper = p.Name.ToUpper & ".DC7" Then KeepFile = False
-            If fi.Name.ToUpper = p.Name.ToUpper & ".PAD" Then KeepFile = False
-            If fi.Name.ToUpper = "GENERIC_IMAGE_ERROR.PNG" Then KeepFile = False
-            If fi.Name.ToUpper = "DEFAULTSOUND.WAV" Then KeepFile = False
+            DeleteFile = True
+            If fi.Name.ToUpper = p.Name.ToUpper & ".DC7" Then DeleteFile = False
+            If fi.Name.ToUpper = p.Name.ToUpper & ".PAD" Then DeleteFile = False
+            If fi.Name.ToUpper = "GENERIC_IMAGE_ERROR.PNG" Then DeleteFile = False
+            If fi.Name.ToUpper = "DEFAULTSOUND.WAV" Then DeleteFile = False
             ' The match is case-sensitive, so a file is kept only if its upper-case name appears
             ' in the compiled text.
-            If TheCompiledFile.IndexOf(fi.Name.ToUpper) > 0 Then KeepFile = False
-            If KeepFile Then
+            If TheCompiledFile.IndexOf(fi.Name.ToUpper) > 0 Then DeleteFile = False
+            If DeleteFile Then
                 File.Delete(fi.FullName)
                 FileCount += 1
             End If
