@@ -284,10 +284,10 @@ Public Class frmFlagSetup
         Dim Key As RegistryKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\\JalneRo\\PadDesigner", True)
 
 
-        If DirectCast(Me.WindowState, FormWindowState) = FormWindowState.Maximized Then
-            Key.SetValue("FlagWindowMaximised", CStr(True.ToString))
+        If Me.WindowState = FormWindowState.Maximized Then
+            Key.SetValue("FlagWindowMaximised", True.ToString)
         Else
-            Key.SetValue("FlagWindowMaximised", CStr(False.ToString))
+            Key.SetValue("FlagWindowMaximised", False.ToString)
             Key.SetValue("FlagWindowWidth", CStr(Me.Width.ToString))
             Key.SetValue("FlagWindowHeight", CStr(Me.Height.ToString))
         End If
