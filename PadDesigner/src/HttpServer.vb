@@ -183,7 +183,7 @@ Public Class HttpServer
             Dim fileInfo As New System.IO.FileInfo(path)
             If fileInfo.Exists Then
                 Try
-                    fileStream = New System.IO.FileStream(path, System.IO.FileMode.Open)
+                    fileStream = New System.IO.FileStream(path, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.ReadWrite)
                     fileSize = fileInfo.Length
                 Catch ex As Exception
                     'File could not be opened - send header without content
@@ -219,12 +219,14 @@ Public Class HttpServer
             End If
         Catch ex As Exception
             'Ignore errors that occur during transmission breaking out of loop
+        Finally
+            If fileStream IsNot Nothing Then fileStream.Close()
         End Try
     End Sub
 
     Private Sub ProcessClient(stateInfo As Object)
+        Dim socket As Socket = CType(stateInfo, Socket)    'Socket
         Try
-            Dim socket As Socket = CType(stateInfo, Socket)    'Socket
             Dim requestString As New System.Text.StringBuilder
             Dim netStream As New NetworkStream(socket)
 
@@ -258,8 +260,10 @@ Public Class HttpServer
             socket.Shutdown(SocketShutdown.Both)
             socket.Close()
         Catch ex As Exception
-            ' Errors from any client are reported to the user through a message box.
-            MessageBox.Show(rm.GetString("String1014"), rm.GetString("StringERROR"), MessageBoxButtons.OK)
+            ' Errors from any client are written to the trace output.
+            System.Diagnostics.Trace.WriteLine(rm.GetString("StringERROR") & ": " & rm.GetString("String1014") & " " & ex.Message)
+        Finally
+            If socket IsNot Nothing Then socket.Close()
         End Try
 
     End Sub
