@@ -202,6 +202,7 @@ Return myReturnableString
                 objwriter.Write(DecryptedBytes, 0, DecryptedBytes.Length)
                 objwriter.Close()
             Catch ex As Exception
+                Return Nothing
             End Try
         End If
 
