@@ -17,6 +17,7 @@ Private _AutoAssignFilter As String
 
         myReturn.Actions = New ArrayList
         myReturn.AutoAssignFilter = _AutoAssignFilter
+        myReturn.Notes = _Notes
 
         'Only copy these number variables if the project is the same one (since they won't exist for the new one):
         If sameProject = True Then
