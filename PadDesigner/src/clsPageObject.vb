@@ -366,6 +366,7 @@ Imports System.ComponentModel
         ' depend on sameProject.
         newPageObject.CrestronDigitalJoin = Me.CrestronDigitalJoin
         newPageObject.CrestronButtonHold = Me.CrestronButtonHold
+        newPageObject.CrestronPressHold = Me.CrestronPressHold
         newPageObject.CrestronSerialJoin = Me.CrestronSerialJoin
         newPageObject.WebViewLocalFile = Me.WebViewLocalFile
 
@@ -565,7 +566,7 @@ Imports System.ComponentModel
 
             newPageObject.SystemlineMusicServerLink = False
             newPageObject.SystemlineMusicServerDevice = ""
-            newPageObject.NumberVariable = ""
+            newPageObject.NumberVariable = "None"
 
             newPageObject.LegrandMyHomeLink = False
             newPageObject.LegrandMyHomeDevice = ""
@@ -573,7 +574,7 @@ Imports System.ComponentModel
             newPageObject.CBusLightingLink = False
             newPageObject.CBusLightingDevice = ""
 
-            newPageObject.WebViewLabelVariable = ""
+            newPageObject.WebViewLabelVariable = "None"
 
         End If
         Return newPageObject
