@@ -1384,6 +1384,7 @@ Public Class frmAction
         ' reads Actions(2). theActions now refers to that list itself, so later edits change the
         ' button's list directly.
         theActions = CType(theButton.Actions(ActionType - 1), ArrayList)
+        Undo.Clear()
 
         redrawActions(0)
         If ActionType = ActionClassTypes.PressHold Or ActionType = ActionClassTypes.PageLoad Then
