@@ -288,6 +288,7 @@ Public Class frmCentroDynamicDriverLinks
                 SetFlagWindowDefaults(f)
                 f.ShowDialog()
                 a.AssignedVariable = f.SelectedFlag
+                f.Dispose()
             Case VariableType.Label
                 Dim f As New frmLabelSetup
                 f.p = Projects.Item(CurrentProjectID)
@@ -297,6 +298,7 @@ Public Class frmCentroDynamicDriverLinks
                 SetLabelWindowDefaults(f)
                 f.ShowDialog()
                 a.AssignedVariable = f.SelectedLabel
+                f.Dispose()
             Case VariableType.Number
                 Dim f As New frmNumberSetup
                 f.p = Projects.Item(CurrentProjectID)
@@ -306,12 +308,13 @@ Public Class frmCentroDynamicDriverLinks
                 SetNumberWindowDefaults(f)
                 f.ShowDialog()
                 a.AssignedVariable = f.SelectedNumber
+                f.Dispose()
         End Select
         UpdateListItem(a, lstComponents.SelectedItems(0))
     End Sub
 
     Private Sub lstComponents_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstComponents.SelectedIndexChanged
-
+        ClickedOnList()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
