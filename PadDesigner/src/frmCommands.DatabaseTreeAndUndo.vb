@@ -88,17 +88,19 @@ Test:
         ' IndexOf gives -1 when no further key exists, which ends the loop. The list begins with
         ' "[", so a key is never at index 0.
         Do While start > 0
-            ' The offset 8 skips the 6 characters of "Key": plus one more character and the
-            ' opening quote. For "Key": "Default", the value starts at start + 8.
-            continue_to = response.IndexOf("""", start + 8)
+            ' The value starts after the first quote that follows the 6 characters of "Key":,
+            ' with or without a space after the colon.
+            start = response.IndexOf("""", start + 6) + 1
+            continue_to = response.IndexOf("""", start)
             ' Keys and names are added in pairs, so manufacturer combo item i matches key i in
             ' GCDB_Manufacturers.
-            GCDB_Manufacturers.Add(response.Substring(start + 8, continue_to - start - 8))
+            GCDB_Manufacturers.Add(response.Substring(start, continue_to - start))
 
             start = response.IndexOf("""Manufacturer"":", continue_to)
-            ' The offset 17 follows the same rule for the 15 characters of "Manufacturer":.
-            continue_to = response.IndexOf("""", start + 17)
-            cboManufacturer.Items.Add(response.Substring(start + 17, continue_to - start - 17))
+            ' The same rule applies to the 15 characters of "Manufacturer":.
+            start = response.IndexOf("""", start + 15) + 1
+            continue_to = response.IndexOf("""", start)
+            cboManufacturer.Items.Add(response.Substring(start, continue_to - start))
 
             start = response.IndexOf("""Key"":", continue_to)
         Loop
@@ -305,13 +307,14 @@ Test:
         cmd2.Connection = conn
         Dim cmd3 As New SQLiteCommand
         cmd3.Connection = conn
+        Try
 
         Dim addNode As Boolean
 
         'Add all of the brands to the treeview
         addNode = True
 
-        Dim DR2 As SQLiteDataReader = cmd1.ExecuteReader
+        Using DR2 As SQLiteDataReader = cmd1.ExecuteReader
         Do While DR2.Read
             ' Lets the window repaint between brands while a large database loads.
             Application.DoEvents()
@@ -326,7 +329,7 @@ Test:
             cmd4.Parameters.Clear()
             cmd4.Parameters.AddWithValue("@BrandID", DR2.GetValue(0))
 
-            Dim DR4b As SQLiteDataReader = cmd4.ExecuteReader()
+            Using DR4b As SQLiteDataReader = cmd4.ExecuteReader()
             Dim lastTypeName As String = ""
             Dim deviceImage As Integer = 2
             Do While DR4b.Read
@@ -353,7 +356,7 @@ Test:
                 cmd3.CommandText = "SELECT M_CodeLink.[FunctionName],M_CodeLink.[CodeID] FROM M_CodeLink WHERE [SetOfCodesID] = @SetOfCodesID"
                 cmd3.Parameters.Clear()
                 cmd3.Parameters.AddWithValue("@SetOfCodesID", DR4b.GetValue(0))
-                Dim DR3 As SQLiteDataReader = cmd3.ExecuteReader
+                Using DR3 As SQLiteDataReader = cmd3.ExecuteReader
                 While DR3.Read
                     addNode = True
                     If addNode = True Then
@@ -364,11 +367,20 @@ Test:
                     End If
                 End While
                 DR3.Close()
+                End Using
             Loop
             DR4b.Close()
+            End Using
         Loop
         DR2.Close()
-        conn.Close()
+        End Using
+        Finally
+            cmd1.Dispose()
+            cmd2.Dispose()
+            cmd3.Dispose()
+            cmd4.Dispose()
+            conn.Close()
+        End Try
 
     End Sub
 

@@ -273,14 +273,16 @@ Partial Public Class frmCommands
         Dim i As Integer, j As Integer
         i = theReply.IndexOf("""Key"":", 0)
         While i > 0
-            j = theReply.IndexOf("""", i + 8)
-            ' Offset 8 is the six characters of "Key": plus two more, so the value is taken as
-            ' starting two characters after the colon. DeviceType below uses 13 + 2 = 15 the same
-            ' way.
-            GCDB_DeviceTypes.Add(theReply.Substring(i + 8, j - i - 8))
+            ' The value starts after the first quote that follows the 6 characters of "Key":,
+            ' with or without a space after the colon. DeviceType below (13 characters) follows
+            ' the same rule.
+            i = theReply.IndexOf("""", i + 6) + 1
+            j = theReply.IndexOf("""", i)
+            GCDB_DeviceTypes.Add(theReply.Substring(i, j - i))
             i = theReply.IndexOf("""DeviceType"":", j)
-            j = theReply.IndexOf("""", i + 15)
-            cboDeviceType.Items.Add(theReply.Substring(i + 15, j - i - 15))
+            i = theReply.IndexOf("""", i + 13) + 1
+            j = theReply.IndexOf("""", i)
+            cboDeviceType.Items.Add(theReply.Substring(i, j - i))
             i = theReply.IndexOf("""Key"":", j)
         End While
 
@@ -328,13 +330,15 @@ Partial Public Class frmCommands
         Dim i As Integer, j As Integer
         i = theReply.IndexOf("""Key"":", 0)
         While i > 0
-            j = theReply.IndexOf("""", i + 8)
-            ' Codeset is 10 characters long, so 10 + 2 gives 12. The key and the display name are
-            ' added in step, which keeps both lists at the same index.
-            GCDB_Codesets.Add(theReply.Substring(i + 8, j - i - 8))
+            ' "Codeset": is 10 characters long, and its value is found as the key's is. The key
+            ' and the display name are added in step, which keeps both lists at the same index.
+            i = theReply.IndexOf("""", i + 6) + 1
+            j = theReply.IndexOf("""", i)
+            GCDB_Codesets.Add(theReply.Substring(i, j - i))
             i = theReply.IndexOf("""Codeset"":", j)
-            j = theReply.IndexOf("""", i + 12)
-            cboCodeset.Items.Add(theReply.Substring(i + 12, j - i - 12))
+            i = theReply.IndexOf("""", i + 10) + 1
+            j = theReply.IndexOf("""", i)
+            cboCodeset.Items.Add(theReply.Substring(i, j - i))
             i = theReply.IndexOf("""Key"":", j)
         End While
 
@@ -369,15 +373,18 @@ Partial Public Class frmCommands
         Dim i As Integer, j As Integer
         i = theReply.IndexOf("""KeyName"":", 0)
         While i > 0
-            j = theReply.IndexOf("""", i + 12)
+            i = theReply.IndexOf("""", i + 10) + 1
+            j = theReply.IndexOf("""", i)
             ' Import All Codes is inserted once, before the first code, so cboCodes item n matches
             ' GCDB_Codes(n - 1).
             If cboCodes.Items.Count = 0 Then cboCodes.Items.Add("Import All Codes")
-            cboCodes.Items.Add(theReply.Substring(i + 12, j - i - 12))
+            cboCodes.Items.Add(theReply.Substring(i, j - i))
             i = theReply.IndexOf("""IRCode"":", j)
-            j = theReply.IndexOf("""", i + 11)
-            ' IRCode is 9 characters long, so 9 + 2 gives 11.
-            GCDB_Codes.Add(theReply.Substring(i + 11, j - i - 11))
+            ' "KeyName": above is 10 characters long and "IRCode": 9; each value starts after the
+            ' next quote, with or without a space after the colon.
+            i = theReply.IndexOf("""", i + 9) + 1
+            j = theReply.IndexOf("""", i)
+            GCDB_Codes.Add(theReply.Substring(i, j - i))
             i = theReply.IndexOf("""KeyName"":", j)
         End While
 
