@@ -293,9 +293,12 @@ Partial Public Class frmCommands
 
                 If ExportAsTab = DialogResult.No Then
                     fs = New System.IO.FileStream(.FileName, IO.FileMode.Create)
-                    bf = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
-                    bf.Serialize(fs, NewCommands)
-                    fs.Close()
+                    Try
+                        bf = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+                        bf.Serialize(fs, NewCommands)
+                    Finally
+                        fs.Close()
+                    End Try
                 End If
                 If ExportAsTab = DialogResult.Yes Then
                     Dim sw As New System.IO.StreamWriter(.FileName, False)
