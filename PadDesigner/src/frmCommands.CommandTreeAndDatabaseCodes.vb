@@ -212,7 +212,7 @@ Partial Public Class frmCommands
             cmd = cmd.Replace("\t", "\x09")
             Return cmd
         ElseIf CInt(Type) = 0 Then ' Hex
-            If cmd.Substring(cmd.Length - 2, 1) = " " Then cmd = cmd.Insert(cmd.Length - 1, "0")
+            If cmd.Length = 1 OrElse cmd.Substring(cmd.Length - 2, 1) = " " Then cmd = cmd.Insert(cmd.Length - 1, "0")
 
             cmd = "\x" & cmd.Replace(" ", "\x")
             Return cmd
@@ -231,10 +231,11 @@ Partial Public Class frmCommands
             cmd.Parameters.AddWithValue("@CodeID", theCodeID)
         End If
         con.Open()
-        Dim dr As SQLiteDataReader
+        Dim dr As SQLiteDataReader = Nothing
 
         Dim ReturnedValue As String = ""
 
+        Try
         dr = cmd.ExecuteReader()
         Dim Importer As New clsIRDatabase.clsConverter
 
@@ -246,8 +247,10 @@ Partial Public Class frmCommands
             End If
         End While
 
-        dr.Close()
-        con.Close()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            con.Close()
+        End Try
         Return ReturnedValue
     End Function
 
@@ -299,6 +302,7 @@ Partial Public Class frmCommands
         Dim TempArray As New ArrayList
 
         Dim BaseNode As TreeNode = treeDatabase.SelectedNode : Dim ChildNode As TreeNode
+        If BaseNode Is Nothing Then Exit Sub
         Dim DBCode, DBConnection As String
         Dim RS232 As Boolean = False
 
@@ -622,9 +626,10 @@ Partial Public Class frmCommands
 
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                 Dim Start, Finish As Integer
+                Dim SR As System.IO.StreamReader = Nothing
 
                 Try
-                    Dim SR = New System.IO.StreamReader(.FileName)
+                    SR = New System.IO.StreamReader(.FileName)
                     Dim TempCLS As clsCommand
                     Dim TempArrayList As New ArrayList
                     Dim TempLine As String
@@ -660,6 +665,8 @@ Partial Public Class frmCommands
 
 
                                     End If
+                                Else
+                                    Start = Finish
                                 End If
                             End If
 
@@ -672,6 +679,7 @@ Partial Public Class frmCommands
                         ImportFromArrayList(TempArrayList)
                     End If
                 Catch ex As Exception
+                    If SR IsNot Nothing Then SR.Close()
                     MessageBox.Show(rm.GetString("String953"), rm.GetString("StringERROR"), MessageBoxButtons.OK)
                 End Try
             End If
