@@ -464,7 +464,7 @@ Partial Public Class frmCommands
                         manufacturer = manufacturer.Replace("/", " ")
                         ' FileMode.Create overwrites any existing file for the same manufacturer,
                         ' type and codeset.
-                        fileStreamOutput = New System.IO.FileStream("c:\db\" & manufacturer & "_" & cboDeviceType.Text & "_" & cboCodeset.Text & ".dc1", IO.FileMode.Create)
+                        fileStreamOutput = New System.IO.FileStream("c:\db\" & CleanFileNamePart(manufacturer) & "_" & CleanFileNamePart(cboDeviceType.Text) & "_" & CleanFileNamePart(cboCodeset.Text) & ".dc1", IO.FileMode.Create)
                         bfCommands.Serialize(fileStreamOutput, Commands)
                         fileStreamOutput.Close()
                     Next j
@@ -473,6 +473,13 @@ Partial Public Class frmCommands
         Next k
         MessageBox.Show(rm.GetString("OK"))
     End Sub
+
+    Private Function CleanFileNamePart(ByVal thePart As String) As String
+        For Each ch As Char In IO.Path.GetInvalidFileNameChars()
+            thePart = thePart.Replace(ch, " "c)
+        Next
+        Return thePart
+    End Function
 
     Private Sub btnImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImport.Click
         'Add device to undo list
