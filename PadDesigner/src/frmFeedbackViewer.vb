@@ -29,6 +29,7 @@ Public Class frmFeedbackViewer
             myStream = theSocket.GetStream
             b = True
         Catch ex As Exception
+            theSocket.Close()
             theSocket = Nothing
         End Try
         Return b
@@ -67,6 +68,7 @@ Public Class frmFeedbackViewer
             theSocket.BeginReceive(AddressOf ProcessUDPPacket, UDPState)
             b = True
         Catch ex As Exception
+            theSocket.Close()
             theSocket = Nothing
         End Try
         Return b
