@@ -39,7 +39,7 @@ Public Class frmFlagSetup
     ''' </summary>
     Private Sub treeFlags_AfterCheck(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles treeFlags.AfterCheck
 
-        treeFlags.SelectedNode = e.Node
+        If e.Action <> TreeViewAction.Unknown Then treeFlags.SelectedNode = e.Node
 
         If e.Node.ImageIndex = 0 And e.Node.Checked = True Then
             For Each f As clsFlagVariable In p.Flags
@@ -468,7 +468,7 @@ Public Class frmFlagSetup
                 Next
             Next
 
-            'check actions attached to macros / sysevents / conditions / centrodrivers
+            'check actions attached to macros / sysevents / conditions
             For Each d As clsDevice In Projects(CurrentProjectID).devices
                 ' A timed macro can depend on the flag itself, through its actions, or through its
                 ' variable conditions.
@@ -502,13 +502,6 @@ Public Class frmFlagSetup
                             Exit Sub
                         End If
                     Next
-                Next
-
-                'does any centrodriver use this flag?
-                For Each c As clsCentroDriverComponent In d.CentroDriverComponents
-                    ' Driver component assignments do not block deletion; the assignment is
-                    ' blanked instead.
-                    If c.Type = VariableType.Flag And c.AssignedVariable = FlagName Then c.AssignedVariable = ""
                 Next
 
                 'does any actioncondition use this flag?
@@ -545,10 +538,6 @@ Public Class frmFlagSetup
 
                 'check comport settings stuff to make sure nothing is using the flag
                 For Each c3 As clsComPortSettings In d.ComPortSettings
-                    'does any centrodriver use this flag?
-                    For Each c2 As clsCentroDriverComponent In c3.CentroDriverComponents
-                        If c2.Type = VariableType.Flag And c2.AssignedVariable = FlagName Then c2.AssignedVariable = ""
-                    Next
                     'does any comportsetting action use this flag
                     For Each a In c3.ActionConditions
                         For Each action As clsAction In a.Actions
@@ -628,6 +617,20 @@ Public Class frmFlagSetup
                 Next
             Next
 
+
+            'does any centrodriver use this flag?
+            For Each d As clsDevice In Projects(CurrentProjectID).devices
+                For Each c As clsCentroDriverComponent In d.CentroDriverComponents
+                    ' Driver component assignments do not block deletion; the assignment is
+                    ' blanked instead.
+                    If c.Type = VariableType.Flag And c.AssignedVariable = FlagName Then c.AssignedVariable = ""
+                Next
+                For Each c3 As clsComPortSettings In d.ComPortSettings
+                    For Each c2 As clsCentroDriverComponent In c3.CentroDriverComponents
+                        If c2.Type = VariableType.Flag And c2.AssignedVariable = FlagName Then c2.AssignedVariable = ""
+                    Next
+                Next
+            Next
 
             ' Same remove-then-exit pattern as for folders.
             i = 0
