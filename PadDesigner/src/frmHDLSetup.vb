@@ -182,10 +182,11 @@ Public Class frmHDLSetup
 
         If IsNothing(lstDestination.SelectedItem) Then Exit Sub
 
-        ' Only the first selected entry is removed. Example: "1-2,3-4,5-6" becomes "1-2,,5-6",
-        ' then "1-2,5-6". The next two lines trim a comma left at either end when the removed
-        ' entry was first or last.
-        o.HDLDestinations = o.HDLDestinations.Replace(lstDestination.SelectedItems(0).ToString, "")
+        ' Only the first selected entry is removed. Example: "1-2,3-4,5-6" becomes "1-2,5-6".
+        ' The lines below collapse a double comma and trim a comma left at either end.
+        Dim parts As New System.Collections.Generic.List(Of String)(o.HDLDestinations.Split(","))
+        parts.Remove(lstDestination.SelectedItems(0).ToString)
+        o.HDLDestinations = String.Join(",", parts)
         o.HDLDestinations = o.HDLDestinations.Replace(",,", ",")
 
         If o.HDLDestinations.Length > 0 Then If o.HDLDestinations.Substring(o.HDLDestinations.Length - 1, 1) = "," Then o.HDLDestinations = o.HDLDestinations.Substring(0, o.HDLDestinations.Length - 1)
@@ -337,7 +338,7 @@ Public Class frmHDLSetup
 
             Case 0 'Single Lighting Channel
                 ' The leading 15 equals this array's 13 bytes plus the 2 CRC bytes that
-                ' WrapHDLCommand appends. Cases 1–5, 8 and 9 keep the same sum, so changing the
+                ' WrapHDLCommand appends. Cases 1–5 and 7–9 keep the same sum, so changing the
                 ' field count means changing the first byte.
                 decCommand = New Byte() {15, 3, 254, 255, 254, 0, 49, decSubNetID, decDeviceID, Me.numSingleLightingChannel.Value, Me.numSingleLightingChannelLevel.Value, 0, Me.numFadeTime.Value}
                 txtCommand.Text = WrapHDLCommand(decCommand)
@@ -377,7 +378,7 @@ Public Class frmHDLSetup
 
             ' Tab 6 (Save Scene) has no case, so txtCommand keeps its previous text.
             Case 7
-                decCommand = New Byte() {15, 3, 254, 255, 254, 227, 231, decSubNetID, decDeviceID, Me.numTemperatureReadingChannel.Value}
+                decCommand = New Byte() {12, 3, 254, 255, 254, 227, 231, decSubNetID, decDeviceID, Me.numTemperatureReadingChannel.Value}
                 txtCommand.Text = WrapHDLCommand(decCommand)
 
 
@@ -517,6 +518,9 @@ Public Class frmHDLSetup
         End If
 
         o.HDLHeatingChannel = Me.cboHeatingChannels.SelectedIndex
+        If Me.cboHeatingChannels.SelectedIndex = 0 And Me.cboHeatingCommands.SelectedIndex = 7 Then
+            Me.cboHeatingCommands.SelectedIndex = 0
+        End If
     End Sub
 
 
