@@ -196,6 +196,7 @@ Public Class frmLegrandMyHomeSetup
                 cboMotorFunction.Visible = False
                 cboTemperatureFunction.Visible = False
                 cboTemperatureCentralUnitFunction.Visible = False
+                cboTemperatureDisplayFunction.Visible = False
                 cboFunction.Visible = True
 
                 Label6.Text = rm.GetString("String731")
@@ -203,6 +204,7 @@ Public Class frmLegrandMyHomeSetup
                 ' categories put back the plain "0".
                 cboInterface.Items(0) = "0"
                 If Not FirstTime Then
+                    If cboFunction.SelectedIndex < 0 Then cboFunction.SelectedIndex = 0
                     o.LegrandMyHomeFunctionNumber = cboFunction.SelectedIndex
                 End If
 
@@ -300,7 +302,7 @@ Public Class frmLegrandMyHomeSetup
         ' A specific group replaces area and light point, so both are disabled.
         If cboGroup.SelectedIndex = 0 Then
             cboArea.Enabled = True
-            cboPL.Enabled = True
+            cboPL.Enabled = (cboArea.SelectedIndex <> 0)
         Else
             cboArea.Enabled = False
             cboPL.Enabled = False
@@ -311,13 +313,15 @@ Public Class frmLegrandMyHomeSetup
         o.LegrandMyHomeInterfaceNumber = cboInterface.SelectedIndex
         ' Switching the interface of a temperature control swaps which function list is shown. A
         ' list's change handler writes the function number only while it is visible.
-        If cboWhat.SelectedIndex = LegrandMyHomeCategoryEnum.Temperature Then
+        If cboWhat.SelectedIndex = LegrandMyHomeCategoryEnum.Temperature And o.ObjectType <> PageObjectType.Object_Label Then
             If cboInterface.SelectedIndex = 0 Then '0=EIB KNX
                 cboTemperatureFunction.Visible = False
                 cboTemperatureCentralUnitFunction.Visible = True
+                If Not FirstTime Then o.LegrandMyHomeFunctionNumber = cboTemperatureCentralUnitFunction.SelectedIndex
             Else
                 cboTemperatureFunction.Visible = True
                 cboTemperatureCentralUnitFunction.Visible = False
+                If Not FirstTime Then o.LegrandMyHomeFunctionNumber = cboTemperatureFunction.SelectedIndex
             End If
         End If
     End Sub
