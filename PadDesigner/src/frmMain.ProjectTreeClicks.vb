@@ -227,7 +227,7 @@ Partial Public Class frmMain
         treeProjects.SelectedNode.ForeColor = Color.White
         ' This restores the colours of the previously clicked node, so only one node stays
         ' highlighted.
-        If previousSelectedNode IsNot Nothing Then
+        If previousSelectedNode IsNot Nothing AndAlso previousSelectedNode IsNot treeProjects.SelectedNode Then
             previousSelectedNode.BackColor = treeProjects.BackColor
             previousSelectedNode.ForeColor = treeProjects.ForeColor
         End If
@@ -347,7 +347,7 @@ Partial Public Class frmMain
                 NewPageSubpage.Control = GetPageLayout(Projects(CurrentProjectID), Projects(CurrentProjectID).pages(CInt(tmpNodeTag.Substring(1))), blnPotrait, tmpPageInfo, False, CurrentProjectID, CInt(tmpNodeTag.Substring(1)))
 
                 targetBar.Items.Add(NewPageSubpage)
-                targetBar.SelectedDockTab = docBar.Items.IndexOf(NewPageSubpage)
+                targetBar.SelectedDockTab = targetBar.Items.IndexOf(NewPageSubpage)
 
                 NewPageSubpage.Control.Focus()
 
