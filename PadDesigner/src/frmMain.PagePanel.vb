@@ -528,6 +528,7 @@ Partial Public Class frmMain
 
             pic.BackgroundImage = z
             x.Dispose()
+            brushWhite.Dispose()
         Else
             pic.BackgroundImage = GetImage(Path.GetFileName(pic.Tag), Path.GetDirectoryName(pic.Tag) _
                                             & "\", pic.Height, pic.Width, False, False)
@@ -563,6 +564,7 @@ Partial Public Class frmMain
         pic.Update()
         pic.Refresh()
         x1.Dispose()
+        myBorder.Dispose()
 
     End Sub
 
