@@ -554,6 +554,7 @@ ReCheck:
                             entryzip.Extract(imgms1)
                             img = Image.FromStream(clsEncryption.ReturnDecryptedImageStreamFromStream(imgms1, ""))
                             imgms1.Close()
+                            zip.Dispose()
 
                             ' This shrinks the image to fit within 200 x 200 while keeping its
                             ' aspect ratio. For 800 x 1000, width becomes 200 and height 250;
@@ -696,6 +697,7 @@ ReCheck:
             entryzip.Extract(imgms1)
             butPreview.BackgroundImage = Image.FromStream(clsEncryption.ReturnDecryptedImageStreamFromStream(imgms1, ""))
             imgms1.Close()
+            zip.Dispose()
         Else
             If chkRetina.Checked = True And (ButtonItem9.Checked = True Or ButtonItem10.Checked = True Or ButtonItem47.Checked = True) Then
                 butPreview.BackgroundImage = Getimage(Path.GetFileName(imagefile), Path.GetDirectoryName(imagefile) & "\", , , True, False)
