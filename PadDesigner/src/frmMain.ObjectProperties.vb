@@ -371,6 +371,7 @@ Partial Public Class frmMain
         If PageObjectData.ObjectType = PageObjectType.Object_ColorWheel Then
             PageObjectData.MaintainAspectRatio = True
             btnMaintainAspectRatio.Checked = True
+            btnMaintainAspectRatio.Enabled = False
         Else
             btnMaintainAspectRatio.Enabled = True
         End If
