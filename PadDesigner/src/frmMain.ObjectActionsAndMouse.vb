@@ -220,8 +220,8 @@ Partial Public Class frmMain
             Dim NewText As String = ""
             NewText = InputBox(modGeneral.rm.GetString("String1053"), modGeneral.rm.GetString("String1052"), "")
             ' IsNumeric accepts decimals, which CInt rounds: "12.6" becomes 13. A value beyond the
-            ' Integer range makes CInt throw.
-            If NewText <> "" AndAlso IsNumeric(NewText) Then
+            ' Integer range is ignored.
+            If NewText <> "" AndAlso IsNumeric(NewText) AndAlso CDbl(NewText) >= Integer.MinValue AndAlso CDbl(NewText) <= Integer.MaxValue Then
                 Dim I As Integer = CInt(NewText)
                 ' Values outside the control's range are dropped without notice.
                 If I >= numCrestronJoin.Minimum And I <= numCrestronJoin.Maximum Then
