@@ -14,24 +14,24 @@ Partial Public Class frmMain
 
 	Private Sub PageObject_KeyDown(sender As Object, e As KeyEventArgs)
         If e.KeyData = Keys.Delete Or e.KeyCode = Keys.Back Then
-            ' A deep copy of the whole page is stored before anything is hidden, so undo restores
-            ' the page as it was.
-            Undo.UndoProjectID = CurrentProjectID
-            Undo.UndoObjectID = CurrentPageID
-            Undo.UndoType = UndoTypes.Page
-            Undo.UndoObject = Projects(CurrentProjectID).pages(CurrentPageID).Copy(True)
-            Undo.UndoDateTime = Now
-            Undo.UndoDescription = rm.GetString("String1055")
-
             ' A visible group tab means several objects are selected. They are deleted together
             ' without the confirmation below.
             If ribGroupProperties.Visible = True Then
                 'Delete all of the selected buttons
-                DeleteMultipleObjects()
+                DeleteMultipleObjects(rm.GetString("String1055"))
             Else
                 If MessageBox.Show(rm.GetString("String457"), rm.GetString("WARNING"), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation) <> Windows.Forms.DialogResult.Yes Then
                     Exit Sub
                 End If
+
+                ' A deep copy of the whole page is stored before anything is hidden, so undo restores
+                ' the page as it was.
+                Undo.UndoProjectID = CurrentProjectID
+                Undo.UndoObjectID = CurrentPageID
+                Undo.UndoType = UndoTypes.Page
+                Undo.UndoObject = Projects(CurrentProjectID).pages(CurrentPageID).Copy(True)
+                Undo.UndoDateTime = Now
+                Undo.UndoDescription = rm.GetString("String1055")
 
                 Dim b As Button
                 b = CType(sender, Button)
@@ -547,12 +547,14 @@ Partial Public Class frmMain
             Dim result As DialogResult
             result = .ShowDialog()
             If result = Windows.Forms.DialogResult.OK Then
-                Dim s2 As StreamReader
+                Dim s2 As StreamReader = Nothing
+                Dim s As StreamReader = Nothing
+                Dim w As StreamWriter = Nothing
+                Try
                 ' The companion file is named after the chosen file with ".translated.txt"
                 ' appended.
-                s2 = New StreamReader(.FileName & ".translated.txt")
+                If CreateEnglishVersion = False Then s2 = New StreamReader(.FileName & ".translated.txt")
 
-                Dim s As StreamReader
                 s = New StreamReader(.FileName)
 
                 Dim X As Integer
@@ -562,7 +564,7 @@ Partial Public Class frmMain
 
                 extension = ".output"
                 If CreateEnglishVersion = True Then extension = ".outputenglish"
-                Dim w As New StreamWriter(.FileName & extension)
+                w = New StreamWriter(.FileName & extension)
 
                 ' Only the translated output uses LF line endings. The English list keeps the
                 ' writer's default CRLF.
@@ -597,8 +599,11 @@ Partial Public Class frmMain
                     End If
                 End While
 
-                s.Close()
-                w.Close()
+                Finally
+                    If s IsNot Nothing Then s.Close()
+                    If w IsNot Nothing Then w.Close()
+                    If s2 IsNot Nothing Then s2.Close()
+                End Try
             End If
         End With
 

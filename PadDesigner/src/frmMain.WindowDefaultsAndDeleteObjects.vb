@@ -248,7 +248,7 @@ Partial Public Class frmMain
             End If
         Next
     End Sub
-    Public Sub DeleteMultipleObjects()
+    Public Sub DeleteMultipleObjects(ByVal UndoDescription As String)
         Dim bar1 As Bar
         Dim ctrDockContainer As DockContainerItem
         Dim tmpPageInfo As PageInfo
@@ -257,8 +257,14 @@ Partial Public Class frmMain
         Dim ItemOffset As Integer
         Dim tmpPageObjectInfo As PageObjectInfo
 
-        ' Only Yes proceeds. No and Cancel leave the page unchanged.
+        ' Only Yes proceeds. No and Cancel leave the page and the undo step unchanged.
         If MessageBox.Show(rm.GetString("String1078"), rm.GetString("WARNING"), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+            Undo.UndoProjectID = CurrentProjectID
+            Undo.UndoObjectID = CurrentPageID
+            Undo.UndoType = UndoTypes.Page
+            Undo.UndoObject = Projects(CurrentProjectID).pages(CurrentPageID).Copy(True)
+            Undo.UndoDateTime = Now
+            Undo.UndoDescription = UndoDescription
             Dim CurrentProject As clsProject = CType((Projects(CurrentProjectID)), clsProject) 'this makes easy reading fo the code
             Dim CurrentPage As clsPage = CType(CurrentProject.Pages(CurrentPageID), clsPage)
             Dim LeftMostValue As Integer = Integer.MaxValue
@@ -317,16 +323,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ButtonItem59_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonItem59.Click
-        ' The undo snapshot is recorded before the confirmation prompt, so it is set even when the
-        ' user answers No.
-        Undo.UndoProjectID = CurrentProjectID
-        Undo.UndoObjectID = CurrentPageID
-        Undo.UndoType = UndoTypes.Page
-        Undo.UndoObject = Projects(CurrentProjectID).pages(CurrentPageID).Copy(True)
-        Undo.UndoDateTime = Now
-        Undo.UndoDescription = rm.GetString("String1079")
-
-        DeleteMultipleObjects()
+        DeleteMultipleObjects(rm.GetString("String1079"))
     End Sub
 
     Private Sub frmMain_LocationChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.LocationChanged
