@@ -114,14 +114,14 @@ Partial Public Class frmMain
 
                     If IsDCG Then 'add more than one page/button/object at a time: 
                         'ask first before importing an entire page's worth of objects?
-                        'LAME warning: We don't keep track of an error log if any one of the objects may fail to import!
+                        'If one of the objects fails to import, the drop stops there with an error message.
                         If MessageBox.Show(rm.GetString("String1069"), rm.GetString("WARNING"), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Warning) <> DialogResult.Yes Then
                             butPreview.Visible = False
                             Exit Sub
                         End If
 
                         Dim ListObjects As ArrayList
-                        Dim ziper As ZipFile = ZipFile.Read(butPreview.Tag.ToString)
+                        Using ziper As ZipFile = ZipFile.Read(butPreview.Tag.ToString)
                         Dim zentry As ZipEntry = ziper("_DATA.dat")
                         Dim MS As New MemoryStream()
                         zentry.Extract(MS)
@@ -164,6 +164,7 @@ Partial Public Class frmMain
                             newb.FlatAppearance.BorderSize = 1
                             newb.FlatAppearance.BorderColor = colorObjectHighlight.SelectedColor
                         Next
+                        End Using
 
                     Else
 
@@ -211,7 +212,7 @@ Partial Public Class frmMain
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, rm.GetString("StringERROR"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
         butPreview.Visible = False
