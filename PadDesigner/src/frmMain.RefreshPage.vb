@@ -49,7 +49,7 @@ Partial Public Class frmMain
 
 
                             'Draw the page and dock it
-                            dock.Control = GetPageLayout(modGeneral.Projects(CurrentProjectID), modGeneral.Projects(CurrentProjectID).pages(ThePageID), pinfo.Portrait, pinfo, False, CurrentProjectID, ThePageID) 'Draw the page layout
+                            dock.Control = GetPageLayout(modGeneral.Projects(TheProjectID), modGeneral.Projects(TheProjectID).pages(ThePageID), pinfo.Portrait, pinfo, False, TheProjectID, ThePageID) 'Draw the page layout
 
 
                         End If
@@ -280,6 +280,8 @@ Partial Public Class frmMain
                             grpbox = dock.Control.Controls.Item("GROUPOBJECTBOX")
                             ' As with X, Y is saved relative to the LIMIT control's top.
                             limit = -dock.Control.Controls.Item("LIMIT").Top
+                            lngAverage = 0
+                            total = 0
 
 
                             ' height / 2 is a Double. Adding it to the Integer sum rounds each
@@ -290,8 +292,8 @@ Partial Public Class frmMain
                                 ElseIf ctl.FlatAppearance.BorderSize > 0 Then
                                     'add up the vertical centres
                                     lngAverage += ctl.top + (ctl.height / 2)
-                                    ' total is the divisor of the average below, so at least one
-                                    ' selected object is needed.
+                                    ' total is the divisor of the average below; with nothing
+                                    ' selected it stays 0 and nothing moves.
                                     total += 1
 
                                 End If
@@ -299,7 +301,7 @@ Partial Public Class frmMain
                             Next
 
                             'get the average
-                            lngAverage = lngAverage / total
+                            If total > 0 Then lngAverage = lngAverage / total
 
                             ' Each control's top is set so its centre lands on the average.
                             ' Centres at 30 and 50 give 40, so a control 20 high gets top 30.
