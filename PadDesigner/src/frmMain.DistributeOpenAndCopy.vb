@@ -66,7 +66,7 @@ Partial Public Class frmMain
                             ' x becomes the mean of the selected centres, e.g. centres 30 and 130
                             ' give 80; "/" gives a Double that is rounded to even when stored back
                             ' into an Integer, so odd widths can land a pixel off.
-                            x = x / cnt
+                            If cnt > 0 Then x = x / cnt
 
                             For Each obj In i.Control.Controls
                                 If obj.name = "BORDER" Or obj.name = "LIMIT" Or obj.name = "GROUPOBJECTBOX" Then
@@ -134,8 +134,8 @@ Partial Public Class frmMain
                             For Each obj In i.Control.Controls
                                 If obj.name = "BORDER" Or obj.name = "LIMIT" Or obj.name = "GROUPOBJECTBOX" Then
                                 ElseIf obj.FlatAppearance.BorderSize > 0 Then
-                                    If obj.top < smallesttop Then smallesttop = obj.top + obj.height / 2
-                                    If obj.top > biggesttop Then biggesttop = obj.top + obj.height / 2
+                                    If obj.top + obj.height / 2 < smallesttop Then smallesttop = obj.top + obj.height / 2
+                                    If obj.top + obj.height / 2 > biggesttop Then biggesttop = obj.top + obj.height / 2
                                     arrList.Add(obj)
                                 End If
                             Next
