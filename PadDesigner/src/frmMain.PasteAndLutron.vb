@@ -411,6 +411,8 @@ Partial Public Class frmMain
 
         If cboDeviceType.SelectedIndex = 14 Then
             If chkProcessorLink.Checked And HDL_ENABLED Then btnHDLCentroDriver.Enabled = True Else btnHDLCentroDriver.Enabled = False
+        Else
+            btnHDLCentroDriver.Enabled = False
         End If
     End Sub
 
