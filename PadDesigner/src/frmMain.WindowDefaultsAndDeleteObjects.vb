@@ -185,10 +185,10 @@ Partial Public Class frmMain
                                 ElseIf tmpControl.FlatAppearance.BorderSize > 0 Then
 
                                     'Find the Leftmost and Rightmost item
-                                    If tmpControl.left < LeftMostValue Then
+                                    If tmpControl.left + tmpControl.width / 2 < LeftMostValue Then
                                         LeftMostValue = tmpControl.left + tmpControl.width / 2
                                     End If
-                                    If tmpControl.left > RightMostValue Then
+                                    If tmpControl.left + tmpControl.width / 2 > RightMostValue Then
                                         RightMostValue = tmpControl.left + tmpControl.width / 2
                                     End If
 
