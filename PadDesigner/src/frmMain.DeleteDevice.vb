@@ -169,7 +169,7 @@ Partial Public Class frmMain
             Next
 
             'CHECK NUMERIC VARIABLE CUSTOM COMMANDS
-            For Each nv In Projects(CurrentProjectID).numbers
+            For Each nv In proj.numbers
                 For Each cact In nv.CustomActions
                     For Each act In cact.Actions
                         If (act.Target = dev.Name) And (act.Type = ActionTypes.SendCommand) Then
@@ -181,7 +181,7 @@ Partial Public Class frmMain
             Next
 
             'CHECK OTHER DEVICES ACTION CONDITIONS, INDIRECT PROCESSOR
-            For Each dev2 In Projects(CurrentProjectID).devices
+            For Each dev2 In proj.devices
                 'CHECK TIMED MACROS
                 For Each tm In dev2.TimedMacros
                     For Each act In tm.Actions
