@@ -108,7 +108,6 @@ Partial Public Class frmMain
             ' The page is flagged rather than removed from the collection, so the page indexes
             ' held in node tags and PageInfo still point at the same pages.
             pg.Deleted = True
-            pg.Name = " "
             Dim s As String = pg.Name
             Dim counter As Integer = 0
             Dim ss As clsSubPage
@@ -138,6 +137,8 @@ Lstart:
                     counter = counter + 1
                 Next
             Next
+            ' The name is cleared only now: its NameChanged handler renames what still uses it.
+            CType(p.Pages(CType(pagei.Substring(1), Integer)), clsPage).Name = " "
             ' Selection moves to the first sibling before the node goes away.
             treeProjects.SelectedNode = n.Parent.Nodes(0)
             n.Remove()
@@ -361,7 +362,7 @@ Lstart:
         p.Name = rm.GetString("String44") & " " & jj.ToString
         proj.PageFolders.Add(p)
         ' The node key uses PageFolders.Count, which includes folders flagged as deleted.
-        Dim n As TreeNode = treeProjects.Nodes("P" & CurrentProjectID.ToString).Nodes("_P" & CurrentProjectID.ToString & "_Pages").Nodes.Add("_P" & CurrentProjectID.ToString & "_F" & (proj.PageFolders.Count).ToString, "New Folder " & jj.ToString)
+        Dim n As TreeNode = treeProjects.Nodes("P" & CurrentProjectID.ToString).Nodes("_P" & CurrentProjectID.ToString & "_Pages").Nodes.Add("_P" & CurrentProjectID.ToString & "_F" & (proj.PageFolders.Count).ToString, p.Name)
         n.Tag = "F"
 
         treeProjects.SelectedNode = n
