@@ -82,6 +82,8 @@ Partial Public Class frmMain
         Dim btnX As Object
         Dim ObjectsToBeResized As New ArrayList
 
+        If CurrentPageID < 0 Then Exit Sub
+
         theProject = Projects(CurrentProjectID)
         thePage = theProject.pages(CurrentPageID)
 
@@ -192,6 +194,8 @@ Partial Public Class frmMain
         Dim hightlight As PictureBox
         Dim btnX As Object
         Dim ObjectsToBeResized As New ArrayList
+
+        If CurrentPageID < 0 Then Exit Sub
 
         theProject = Projects(CurrentProjectID)
         thePage = theProject.pages(CurrentPageID)
