@@ -28,6 +28,7 @@ Partial Public Class frmMain
 
         ' Get the selected node
         Dim tempNode As TreeNode = Me.treeProjects.SelectedNode
+        If tempNode Is Nothing Then Exit Sub
 
         ' Get the selected node tag, the first character denotes if its a folder, page or subpage
         Select Case CStr(tempNode.Tag)
@@ -89,8 +90,8 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Hovering changes state that other handlers read. CurrentProjectID, and for subpage nodes
-    ''' CurrentPageID, are set here, so the subpage transition and advanced handlers act on whatever
-    ''' was last hovered.
+    ''' CurrentPageID, are set here, so the advanced handlers act on whatever was last hovered; the
+    ''' subpage transition takes them again from the selected subpage node.
     ''' </summary>
     Private Sub treeProjects_NodeMouseHover(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeNodeMouseHoverEventArgs) Handles treeProjects.NodeMouseHover
 
@@ -117,7 +118,7 @@ Partial Public Class frmMain
                 treeProjects.SelectedNode.ForeColor = System.Drawing.Color.White
 
                 ' Set the previous node - only has impact if cliked on a different node
-                If Not previousSelectedNode Is Nothing Then
+                If Not previousSelectedNode Is Nothing AndAlso previousSelectedNode IsNot treeProjects.SelectedNode Then
                     previousSelectedNode.BackColor = treeProjects.BackColor
                     previousSelectedNode.ForeColor = treeProjects.ForeColor
                 End If
@@ -126,7 +127,9 @@ Partial Public Class frmMain
                 previousSelectedNode = treeProjects.SelectedNode
 
                 ' Set preview button parameters
+                Dim oldPreviewImage As System.Drawing.Image = butPreview.BackgroundImage
                 butPreview.BackgroundImage = New System.Drawing.Bitmap(ButtonItem75.Image)
+                If oldPreviewImage IsNot Nothing Then oldPreviewImage.Dispose()
                 butPreview.Tag = e.Node.Parent.Text
                 butPreview.Text = ""
                 butPreview.Left = CurrentbutPreviewLeft
@@ -192,7 +195,9 @@ Partial Public Class frmMain
 
                 ' Set the button image properties
                 ' Pass the project id and the page we are on now
+                Dim oldPreviewImage As System.Drawing.Image = butPreview.BackgroundImage
                 butPreview.BackgroundImage = ReturnSubPageImage(CurrentProjectID, CurrentPageID, blnPortrait)
+                If oldPreviewImage IsNot Nothing Then oldPreviewImage.Dispose()
                 butPreview.Tag = e.Node.Parent.Text
                 ' The subpage node text is kept on ButtonItem11 as well as on the tree.
                 ButtonItem11.Tag = e.Node.Text
@@ -264,6 +269,14 @@ Partial Public Class frmMain
 
         If NotLoaded Then Exit Sub
 
+
+        ' The page is taken again from the selected subpage node (its grandparent), as a hover
+        ' may have changed the current IDs since.
+        Dim spNode As TreeNode = treeProjects.SelectedNode
+        If spNode IsNot Nothing AndAlso CStr(spNode.Tag).StartsWith("Q") Then
+            CurrentProjectID = GetProjectIDFromNode(spNode)
+            CurrentPageID = CInt(spNode.Parent.Parent.Tag.ToString.Substring(1))
+        End If
 
         ' The subpage is found by name against the selected node text. With duplicate names only
         ' the first match is updated, and with no match nothing changes.
