@@ -89,6 +89,11 @@ Partial Public Class frmMain
         'Display flag list.  The button page maintains the display flag.  Subpages also have a display flag.
 
         Dim o As clsPageObject
+        If CurrentlySelectedButton Is Nothing Then
+            MessageBox.Show(rm.GetString("String1096"), rm.GetString("StringERROR"), MessageBoxButtons.OK)
+            Exit Sub
+        End If
+
         Dim f As New frmFlagSetup
         f.p = Projects(CurrentProjectID)
         f.FlagSelection = True
@@ -156,6 +161,11 @@ Partial Public Class frmMain
         'Display flag list.  Object is only displayed when the action enable flag is true
 
         Dim o As clsPageObject
+        If CurrentlySelectedButton Is Nothing Then
+            MessageBox.Show(rm.GetString("String1096"), rm.GetString("StringERROR"), MessageBoxButtons.OK)
+            Exit Sub
+        End If
+
         Dim f As New frmFlagSetup
         f.p = Projects(CurrentProjectID)
         f.FlagSelection = True
