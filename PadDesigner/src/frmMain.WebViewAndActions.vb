@@ -81,6 +81,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub cboWebViewLabel_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboWebViewLabel.SelectedIndexChanged
+        If NotLoaded Then Exit Sub
+        If CurrentlySelectedButton Is Nothing Then Exit Sub
         Dim Info As PageObjectInfo
         Info = CurrentlySelectedButton.Tag
 
