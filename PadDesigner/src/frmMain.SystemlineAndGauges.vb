@@ -37,13 +37,13 @@ Partial Public Class frmMain
             ' Only buttons get a function choice, and they get a line number only with function
             ' index 0. Other object types keep device and zone only.
             If CurrentObject.ObjectType = PadDesigner.PageObjectType.Object_Button Then
-                LabelItem60.Enabled = True
+                LabelItem62.Enabled = True
                 cboSystemlineMusicServerFunction.Enabled = True
                 If cboSystemlineMusicServerFunction.SelectedIndex = 0 Then
-                    LabelItem62.Enabled = True
+                    LabelItem60.Enabled = True
                     numSystemlineMusicServerLineNumber.Enabled = True
                 Else
-                    LabelItem62.Enabled = False
+                    LabelItem60.Enabled = False
                     numSystemlineMusicServerLineNumber.Enabled = False
                 End If
             Else
