@@ -50,6 +50,7 @@ Partial Public Class frmMain
 
         If NotLoaded Then Exit Sub
 
+        If CurrentlySelectedButton Is Nothing Then Exit Sub
         Dim oi As PageObjectInfo = CType(CurrentlySelectedButton.Tag, PageObjectInfo)
         Dim theSelectedObject As clsPageObject
         theSelectedObject = CType(Projects(oi.ProjectID).pages(oi.PageID).objects(oi.ObjectID), clsPageObject)
@@ -287,6 +288,8 @@ Partial Public Class frmMain
     Private Sub chkLegrand_CheckedChanged(sender As Object, e As DevComponents.DotNetBar.CheckBoxChangeEventArgs) Handles chkLegrand.CheckedChanged
 
         If NotLoaded Then Exit Sub
+
+        If CurrentlySelectedButton Is Nothing Then Exit Sub
 
         Dim oi As PageObjectInfo = CType(CurrentlySelectedButton.Tag, PageObjectInfo)
         Dim theSelectedObject As clsPageObject
