@@ -153,19 +153,11 @@ Partial Public Class frmMain
         End If
 
         ' The page and scroll dimensions must each be at least 5.
-        If CInt(txtSubpageHeight.Text) < 5 Then
+        If Not IsNumeric(txtSubpageHeight.Text) OrElse CInt(txtSubpageHeight.Text) < 5 Then
             MessageBox.Show(rm.GetString("String1115"), rm.GetString("StringERROR"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
-        If CInt(txtSubpageWidth.Text) < 5 Then
-            MessageBox.Show(rm.GetString("String1116"), rm.GetString("StringERROR"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Exit Sub
-        End If
-        If CInt(txtSCrollHeight.Text) < 5 Then
-            MessageBox.Show(rm.GetString("String1115"), rm.GetString("StringERROR"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Exit Sub
-        End If
-        If CInt(txtScrollWidth.Text) < 5 Then
+        If Not IsNumeric(txtSubpageWidth.Text) OrElse CInt(txtSubpageWidth.Text) < 5 Then
             MessageBox.Show(rm.GetString("String1116"), rm.GetString("StringERROR"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
@@ -175,6 +167,15 @@ Partial Public Class frmMain
         If chkScrollingSubpage.Checked = False Then
             txtScrollWidth.Text = txtSubpageWidth.Text
             txtSCrollHeight.Text = txtSubpageHeight.Text
+        End If
+
+        If Not IsNumeric(txtSCrollHeight.Text) OrElse CInt(txtSCrollHeight.Text) < 5 Then
+            MessageBox.Show(rm.GetString("String1115"), rm.GetString("StringERROR"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        If Not IsNumeric(txtScrollWidth.Text) OrElse CInt(txtScrollWidth.Text) < 5 Then
+            MessageBox.Show(rm.GetString("String1116"), rm.GetString("StringERROR"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
         End If
 
         ' The scroll area may not be larger than the page in either dimension.
@@ -292,6 +293,7 @@ Partial Public Class frmMain
         Dim leftpoint As Integer = 99999
         Dim maxX As Integer = 0
         Dim maxY As Integer = 0
+        Dim viewScanned As Boolean = False
 
         p = Projects(CurrentProjectID)
         pg = p.Pages(CurrentPageID)
@@ -354,10 +356,12 @@ Partial Public Class frmMain
                             Next
 
                             ' Only the first open view of this page and orientation is scanned.
+                            viewScanned = True
                             Exit For
                         End If
                     End If
                 Next
+                If viewScanned Then Exit For
             End If
         Next
 
@@ -441,6 +445,7 @@ Partial Public Class frmMain
         Dim msim As New MemoryStream
         ' The JPEG preview is stored as _IMAGE.dci next to the object data in _DATA.dat.
         bmp.Save(msim, Imaging.ImageFormat.Jpeg)
+        bmp.Dispose()
 
         Dim msim2 As MemoryStream = clsEncryption.EncryptTheByteArray(msim.ToArray, "")
         F.AddEntry("_IMAGE.dci", msim2.ToArray)
