@@ -19,7 +19,7 @@ Partial Public Class frmMain
             SendMessage(treeProjects.Handle, 277, 1, 1)
             Exit Sub
         End If
-        If p.Y < treeProjects.Top + 20 Then
+        If p.Y < 20 Then
             SendMessage(treeProjects.Handle, 277, 0, 1)
         End If
     End Sub
@@ -96,16 +96,16 @@ Partial Public Class frmMain
         If Directory.Exists(PROGRAM_DIR & "BackgroundImages") = True And Directory.Exists(HOME_DIR & "Background Images") = False Then Directory.Move(PROGRAM_DIR & "BackgroundImages", HOME_DIR & "Background Images")
 
         'Move image files to subfolders
-        If Directory.Exists(PROGRAM_DIR & "Images\Jalnero Standard 1") = True And Directory.Exists(HOME_DIR & "Images\Pro Set 1") = False Then Directory.Move(PROGRAM_DIR & "Images\Jalnero Standard 1", HOME_DIR & "Images\Pro Set 1")
-        If Directory.Exists(PROGRAM_DIR & "Images\Jalnero Retina 1") = True And Directory.Exists(HOME_DIR & "Images\Pro Set 1 Retina") = False Then Directory.Move(PROGRAM_DIR & "Images\Jalnero Retina 1", HOME_DIR & "Images\Pro Set 1 Retina")
+        If Directory.Exists(HOME_DIR & "Images\Jalnero Standard 1") = True And Directory.Exists(HOME_DIR & "Images\Pro Set 1") = False Then Directory.Move(HOME_DIR & "Images\Jalnero Standard 1", HOME_DIR & "Images\Pro Set 1")
+        If Directory.Exists(HOME_DIR & "Images\Jalnero Retina 1") = True And Directory.Exists(HOME_DIR & "Images\Pro Set 1 Retina") = False Then Directory.Move(HOME_DIR & "Images\Jalnero Retina 1", HOME_DIR & "Images\Pro Set 1 Retina")
 
-        If Directory.Exists(PROGRAM_DIR & "Images\Jalnero Standard 2") = True And Directory.Exists(HOME_DIR & "Images\Pro Set 2") = False Then Directory.Move(PROGRAM_DIR & "Images\Jalnero Standard 2", HOME_DIR & "Images\Pro Set 2")
-        If Directory.Exists(PROGRAM_DIR & "Images\Jalnero Retina 2") = True And Directory.Exists(HOME_DIR & "Images\Pro Set 2 Retina") = False Then Directory.Move(PROGRAM_DIR & "Images\Jalnero Retina 2", HOME_DIR & "Images\Pro Set 2 Retina")
+        If Directory.Exists(HOME_DIR & "Images\Jalnero Standard 2") = True And Directory.Exists(HOME_DIR & "Images\Pro Set 2") = False Then Directory.Move(HOME_DIR & "Images\Jalnero Standard 2", HOME_DIR & "Images\Pro Set 2")
+        If Directory.Exists(HOME_DIR & "Images\Jalnero Retina 2") = True And Directory.Exists(HOME_DIR & "Images\Pro Set 2 Retina") = False Then Directory.Move(HOME_DIR & "Images\Jalnero Retina 2", HOME_DIR & "Images\Pro Set 2 Retina")
 
-        If Directory.Exists(PROGRAM_DIR & "Images\Set 3") = True And Directory.Exists(HOME_DIR & "Images\Pro Set 3") = False Then Directory.Move(PROGRAM_DIR & "Images\Set 3", HOME_DIR & "Images\Pro Set 3")
-        If Directory.Exists(PROGRAM_DIR & "Images\Set 3 Retina") = True And Directory.Exists(HOME_DIR & "Images\Pro Set 3 Retina") = False Then Directory.Move(PROGRAM_DIR & "Images\Set 3 Retina", HOME_DIR & "Images\Pro Set 3 Retina")
+        If Directory.Exists(HOME_DIR & "Images\Set 3") = True And Directory.Exists(HOME_DIR & "Images\Pro Set 3") = False Then Directory.Move(HOME_DIR & "Images\Set 3", HOME_DIR & "Images\Pro Set 3")
+        If Directory.Exists(HOME_DIR & "Images\Set 3 Retina") = True And Directory.Exists(HOME_DIR & "Images\Pro Set 3 Retina") = False Then Directory.Move(HOME_DIR & "Images\Set 3 Retina", HOME_DIR & "Images\Pro Set 3 Retina")
 
-        If Directory.Exists(PROGRAM_DIR & "Images\free_graphics_set") = True And Directory.Exists(HOME_DIR & "Images\Free Graphics Set") = False Then Directory.Move(PROGRAM_DIR & "Images\free_graphics_set", HOME_DIR & "Images\Free Graphics Set")
+        If Directory.Exists(HOME_DIR & "Images\free_graphics_set") = True And Directory.Exists(HOME_DIR & "Images\Free Graphics Set") = False Then Directory.Move(HOME_DIR & "Images\free_graphics_set", HOME_DIR & "Images\Free Graphics Set")
     End Sub
 
 
