@@ -322,6 +322,7 @@ AssignDone:
     End Sub
 
     Private Sub ButtonItem27_Click_1(sender As Object, e As EventArgs) Handles ButtonItem27.Click
+        If CurrentPageID = -1 Then Exit Sub
         Dim myPage As clsPage = Projects(CurrentProjectID).pages(CurrentPageID)
         ' Subpages are refused before any option state changes.
         If myPage.Subpage = True Then
