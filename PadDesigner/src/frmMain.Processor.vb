@@ -235,14 +235,15 @@ NAMECHECK:
         ' Collects the quoted text from every file in the folder into one list. The file list is
         ' taken before Translate.txt is opened for writing.
         Dim fri As FileInfo
-        Dim sr As StreamReader
+        Dim sr As StreamReader = Nothing
 
         Dim theline As String
 
         Dim sw As New StreamWriter("c:\translate\Translate.txt")
 
-
+        Try
         For Each fri In fiArr
+            If (fri.Name.Equals("Translate.txt", StringComparison.OrdinalIgnoreCase)) Then Continue For
             sr = New StreamReader(fri.FullName)
 
             sw.WriteLine()
@@ -291,8 +292,10 @@ NAMECHECK:
 
         Next
 
-
-        sw.Close()
+        Finally
+            If (sr IsNot Nothing) Then sr.Close()
+            sw.Close()
+        End Try
     End Sub
 
     Private Sub ButtonItem136_Click(sender As System.Object, e As System.EventArgs) Handles ButtonItem136.Click
@@ -564,8 +567,8 @@ NAMECHECK:
         Dim info As PageObjectInfo = CurrentlySelectedButton.Tag
         Dim po As clsPageObject = Projects(info.ProjectID).pages(info.PageID).objects(info.ObjectID)
         po.TextHighlightColor = colHighlightColor.SelectedColor
-        CurrentlySelectedButton.ForeColor = colHighlightColor.SelectedColor
-        AdvPropertyGrid1.UpdatePropertyValue("TextColor")
+        ConfigurePageObject(CurrentlySelectedButton, po, info.ProjectID, False, False)
+        AdvPropertyGrid1.UpdatePropertyValue("TextHighlightColor")
     End Sub
 
     Private Sub RibbonBar16_DialogLauncherMouseDown1(sender As Object, e As MouseEventArgs) Handles RibbonBar16.DialogLauncherMouseDown
