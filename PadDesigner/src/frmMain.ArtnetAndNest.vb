@@ -263,6 +263,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub cboSlideNumberX_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSlideNumberX.SelectedIndexChanged
+        If NotLoaded = True Then Exit Sub
+        If CurrentlySelectedButton Is Nothing Then Exit Sub
+
         Dim InfoObj As PageObjectInfo = CurrentlySelectedButton.Tag
         Dim PageObject As clsPageObject = Projects(InfoObj.ProjectID).pages(InfoObj.PageID).objects(InfoObj.ObjectID)
 
@@ -271,6 +274,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub cboSlideNumberY_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSlideNumberY.SelectedIndexChanged
+        If NotLoaded = True Then Exit Sub
+        If CurrentlySelectedButton Is Nothing Then Exit Sub
+
         Dim InfoObj As PageObjectInfo = CurrentlySelectedButton.Tag
         Dim PageObject As clsPageObject = Projects(InfoObj.ProjectID).pages(InfoObj.PageID).objects(InfoObj.ObjectID)
 
