@@ -447,8 +447,12 @@ Partial Public Class frmMain
         ' Links .pad files to the "Pad" type under HKEY_CLASSES_ROOT. Any failure here is ignored
         ' so startup goes on.
         Try
-            My.Computer.Registry.ClassesRoot.CreateSubKey(".pad").SetValue("", "Pad", RegistryValueKind.String)
-            My.Computer.Registry.ClassesRoot.CreateSubKey("Pad\shell\open\command").SetValue("", Application.ExecutablePath & " ""%l"" ", RegistryValueKind.String)
+            Using PadKey As RegistryKey = My.Computer.Registry.ClassesRoot.CreateSubKey(".pad")
+                PadKey.SetValue("", "Pad", RegistryValueKind.String)
+            End Using
+            Using CmdKey As RegistryKey = My.Computer.Registry.ClassesRoot.CreateSubKey("Pad\shell\open\command")
+                CmdKey.SetValue("", Application.ExecutablePath & " ""%l"" ", RegistryValueKind.String)
+            End Using
         Catch ex As Exception
 
         End Try
