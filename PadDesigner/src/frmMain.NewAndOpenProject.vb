@@ -333,8 +333,11 @@ Partial Public Class frmMain
                 Dim fsx As New FileStream(theFile, FileMode.Open)
                 Dim formatter As BinaryFormatter = New BinaryFormatter
 
-                p = formatter.Deserialize(fsx)
-                fsx.Close()
+                Try
+                    p = formatter.Deserialize(fsx)
+                Finally
+                    fsx.Close()
+                End Try
                 If p.Version > CURRENT_VERSION Then
                     MessageBox.Show(rm.GetString("String446"), rm.GetString("StringERROR"), MessageBoxButtons.OK)
                     Exit Sub
