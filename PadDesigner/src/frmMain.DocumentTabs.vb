@@ -98,7 +98,7 @@ Partial Public Class frmMain
 
 SkipNodeSelection:
             For Each myObject As Object In e.Item.Control.Controls
-                If myObject.name = "BORDER" Or myObject.name = "LIMIT" Or myObject.name = "GROUPOBJECTBOX" Then
+                If Not (myObject.name = "BORDER" Or myObject.name = "LIMIT" Or myObject.name = "GROUPOBJECTBOX") Then
                     Dim myButton As clsButton = CType(myObject, clsButton)
                     Dim myObjectInfo As PageObjectInfo = CType(myButton.Tag, PageObjectInfo)
                     ConfigurePageObject(myButton, Projects(myObjectInfo.ProjectID).pages(myPageInfo.PageID).objects(myObjectInfo.ObjectID), myObjectInfo.ProjectID, False, False)
