@@ -157,7 +157,7 @@ Partial Public Class frmMain
             If f.Extension.ToUpper = ".DCD" Then
 
                 b = New ButtonItem
-                b.Text = f.Name.Replace(".dcd", "")
+                b.Text = Path.GetFileNameWithoutExtension(f.Name)
                 b.Tag = f.FullName
                 If File.Exists(di.FullName & "\" & b.Text & ".png") Then
                     b.Image = Image.FromFile(di.FullName & "\" & b.Text & ".png")
@@ -191,7 +191,7 @@ Partial Public Class frmMain
 
     Public Sub AddNewDevice(FromFile As String)
         Dim prj As clsProject
-        If Projects.Count = 0 Then
+        If Projects.Count = 0 OrElse treeProjects.Nodes("P" & CurrentProjectID.ToString) Is Nothing Then
             MessageBox.Show(rm.GetString("String432"), rm.GetString("StringERROR"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
@@ -231,6 +231,7 @@ Partial Public Class frmMain
 
                 OK = True
             Catch ex As Exception
+                fs.Close()
                 MessageBox.Show(rm.GetString("String449"), rm.GetString("StringERROR"), MessageBoxButtons.OK)
                 Exit Sub
 
