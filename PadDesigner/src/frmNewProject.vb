@@ -113,7 +113,7 @@ Public Class frmNewProject
         ConfirmVersion(NewProject)
 
         'Rescale the items in the project to fit the new dimensions
-        If numX.Value <> Projects(CopyProject).width Then
+        If numX.Value <> Projects(CopyProject).width Or numY.Value <> Projects(CopyProject).Height Then
             ' The ratios must be taken before NewProject.Width and Height are overwritten below,
             ' or they would come out as 1.
             Dim dblX As Double = numX.Value / NewProject.Width
