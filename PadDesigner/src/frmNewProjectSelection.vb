@@ -200,6 +200,7 @@ Public Class frmNewProjectSelection
         Dim key As RegistryKey
         key = Registry.CurrentUser.OpenSubKey("SOFTWARE\\JalneRo\\PadDesigner", True)
         key.SetValue("Language", NewLanguage)
+        key.Close()
 
         Select Case NewLanguage
             Case "EN"
@@ -375,7 +376,9 @@ Public Class frmNewProjectSelection
     ''' and CreateCopyProject, which also check the _Files folder.
     ''' </summary>
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        SaveFileDialog1.ShowDialog()
+        If SaveFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+            Exit Sub
+        End If
         If SaveFileDialog1.FileName = "" Then
             Exit Sub
         End If
@@ -420,7 +423,6 @@ Public Class frmNewProjectSelection
         For Each theButton As ButtonItem In ItemPanel1.Items
             If theButton.Checked = True Then
                 CreateCopyProject(SaveFileDialog1.FileName, theButton.Tag)
-                ProjectFilename = SaveFileDialog1.FileName
                 Me.Close()
                 Exit For
             End If
@@ -443,6 +445,7 @@ Public Class frmNewProjectSelection
 
         My.Computer.FileSystem.CopyFile(SourceFileName, DestinationFileName, True)
         My.Computer.FileSystem.CopyDirectory(SourceFileName & "_Files", DestinationFileName & "_Files", True)
+        ProjectFilename = DestinationFileName
 
     End Sub
 
