@@ -166,9 +166,13 @@ Public Class frmNumberCustomActions
         txtAutoAssignFilter.Text = c.AutoAssignFilter
         If Not c.MinimumNumberVariable = "" Then
             cboMinVariable.Text = c.MinimumNumberVariable
+        Else
+            cboMinVariable.Text = "None"
         End If
         If Not c.MaximumNumberVariable = "" Then
             cboMaxVariable.Text = c.MaximumNumberVariable
+        Else
+            cboMaxVariable.Text = "None"
         End If
         If cboMinVariable.Text = "None" Or cboMinVariable.Text = "" Then
             chkMinVariable.Checked = False
@@ -321,7 +325,7 @@ Public Class frmNumberCustomActions
         With OpenFileDialog1
             .Filter = "Command Files (*.dc3)|*.dc3"
             If .ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
-            stream = New System.IO.FileStream(.FileName, IO.FileMode.Open)
+            stream = New System.IO.FileStream(.FileName, IO.FileMode.Open, IO.FileAccess.Read)
             formatter = New BinaryFormatter
             temp = New ArrayList
             Try
