@@ -39,7 +39,7 @@ Public Class frmNumberSetup
     ''' ProcessorLink.
     ''' </summary>
     Private Sub treeNumbers_AfterCheck(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles treeNumbers.AfterCheck
-        treeNumbers.SelectedNode = e.Node
+        If e.Action <> TreeViewAction.Unknown Then treeNumbers.SelectedNode = e.Node
         ' Checking a folder links every number in it and checks all of its children.
         If e.Node.ImageIndex = 0 And e.Node.Checked = True Then
             For Each n As clsNumberVariable In p.Numbers
@@ -374,6 +374,10 @@ Public Class frmNumberSetup
                     'check if this variable is used as a number trigger
                     For Each cc As clsNumberVariable In Projects(CurrentProjectID).numbers
                         For Each xx As clsNumberCustomAction In cc.CustomActions
+                            If xx.MinimumNumberVariable = OldName Or xx.MaximumNumberVariable = OldName Then
+                                MessageBox.Show(rm.GetString("String666") & " " & cc.Name, rm.GetString("StringERROR"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                Exit Sub
+                            End If
                             For Each c As clsAction In xx.Actions
                                 If c.Type = ActionTypes.SendVirtualNumberCommand Then
                                     If c.Target = OldName Then
