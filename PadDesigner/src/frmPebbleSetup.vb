@@ -81,9 +81,9 @@ Public Class frmPebbleSetup
 
         For Each PadMenuItem In project.PebbleMenus
             If PadMenuItem.ID = NodeToMove.Tag Then
+                PadMenuItem.Parent = DestinationNode.Tag
                 PadMenuClone = PadMenuItem.Copy(True, project)
 
-                PadMenuItem.Parent = DestinationNode.Tag
                 NodeToMove.Remove() 'Remove the drag-and-drop node from its original location
                 DestinationNode.Nodes.Add(NodeToMove) 'And add it to its new location
                 DestinationNode.Expand()
@@ -782,6 +782,13 @@ Public Class frmPebbleSetup
         f.ShowDialog()
         If f.UndoUsed = True Then
             TempActions = f.theActions
+            Dim PadMenuItem As clsPebbleMenuItem
+            For Each PadMenuItem In project.PebbleMenus
+                If treeMenu.SelectedNode IsNot Nothing AndAlso PadMenuItem.ID = treeMenu.SelectedNode.Tag Then
+                    PadMenuItem.Actions = TempActions
+                    Exit For
+                End If
+            Next
         End If
         f.Dispose()
         Button10.Text = TempActions.Count.ToString + " " + rm.GetString("String1048") 'actions
