@@ -122,6 +122,7 @@ Public Class frmProcessorAdditionalFiles
             lblProgress.Text = rm.GetString("String521")
             ProgressBar1.Visible = False
             ProgressBar1.Value = 0
+            sshClient.Dispose()
             Return
         End If
 
@@ -129,7 +130,7 @@ Public Class frmProcessorAdditionalFiles
         Dim filesUploaded As Integer = 0
 
         ' divide up the 90% of the progress bar evenly into the files we have
-        Dim Increments As Integer = CInt(100 / (theDevice.ProcessorAdditionalFiles.Count))
+        Dim Increments As Integer = CInt(100 / Math.Max(1, theDevice.ProcessorAdditionalFiles.Count))
         ' Above 200 files the share rounds to 0 (250 files give 0.4, which becomes 0), so each
         ' file still moves the bar by at least 1.
         If Increments < 1 Then Increments = 1
@@ -154,8 +155,14 @@ Public Class frmProcessorAdditionalFiles
                 Dim fs As IO.Stream = IO.File.OpenRead(s)
                 ' Only the file name is used and overwriting is allowed, so same-named files from
                 ' different folders share one remote name and the later one wins.
-                sshClient.UploadFile(fs, fi.Name, True)
-                fs.Dispose()
+                Try
+                    sshClient.UploadFile(fs, fi.Name, True)
+                Catch
+                    sshClient.Dispose()
+                    Throw
+                Finally
+                    fs.Dispose()
+                End Try
                 filesUploaded += 1
             End If
         Next
