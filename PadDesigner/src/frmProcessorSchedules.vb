@@ -44,19 +44,19 @@ Public Class frmProcessorSchedules
         For Each sa In p.StartupActions
             ' Only actions aimed at this processor are touched, and the whole command name is
             ' replaced with the new "EXECUTE MACRO : " command.
-            If sa.Target = processor.Name And sa.CommandName.Contains("EXECUTE MACRO : " & OldName) Then sa.CommandName = "EXECUTE MACRO : " & NewName
+            If sa.Target = processor.Name And sa.CommandName = "EXECUTE MACRO : " & OldName Then sa.CommandName = "EXECUTE MACRO : " & NewName
         Next
 
         'Go through PebbleMenus of the project
         For Each pm In p.PebbleMenus
             For Each sa In pm.Actions
-                If sa.Target = processor.Name And sa.CommandName.Contains("EXECUTE MACRO : " & OldName) Then sa.CommandName = "EXECUTE MACRO : " & NewName
+                If sa.Target = processor.Name And sa.CommandName = "EXECUTE MACRO : " & OldName Then sa.CommandName = "EXECUTE MACRO : " & NewName
             Next
         Next
 
         'Go through Wakeup actions for the project
         For Each sa In p.WakeUpActions
-            If sa.Target = processor.Name And sa.CommandName.Contains("EXECUTE MACRO : " & OldName) Then sa.CommandName = "EXECUTE MACRO : " & NewName
+            If sa.Target = processor.Name And sa.CommandName = "EXECUTE MACRO : " & OldName Then sa.CommandName = "EXECUTE MACRO : " & NewName
         Next
 
         'Go through all devices
@@ -65,14 +65,14 @@ Public Class frmProcessorSchedules
             For Each ac In d.ActionConditions
                 'Go through the actions of that action condition
                 For Each a In ac.Actions
-                    If a.Target = processor.Name And a.CommandName.Contains("EXECUTE MACRO : " & OldName) Then a.CommandName = "EXECUTE MACRO : " & NewName
+                    If a.Target = processor.Name And a.CommandName = "EXECUTE MACRO : " & OldName Then a.CommandName = "EXECUTE MACRO : " & NewName
                 Next
             Next
 
             'Deal also with LinkedProcessorActionConditions for generic devices
             For Each lac In d.LinkedProcessorActionConditions
                 For Each a In lac.Actions
-                    If a.Target = processor.Name And a.CommandName.Contains("EXECUTE MACRO : " & OldName) Then a.CommandName = "EXECUTE MACRO : " & NewName
+                    If a.Target = processor.Name And a.CommandName = "EXECUTE MACRO : " & OldName Then a.CommandName = "EXECUTE MACRO : " & NewName
                 Next
             Next
 
@@ -80,7 +80,7 @@ Public Class frmProcessorSchedules
             For Each cp In d.ComPortSettings
                 For Each cac In cp.ActionConditions
                     For Each a In cac.Actions
-                        If a.Target = processor.Name And a.CommandName.Contains("EXECUTE MACRO : " & OldName) Then a.CommandName = "EXECUTE MACRO : " & NewName
+                        If a.Target = processor.Name And a.CommandName = "EXECUTE MACRO : " & OldName Then a.CommandName = "EXECUTE MACRO : " & NewName
                     Next
                 Next
             Next
@@ -92,7 +92,7 @@ Public Class frmProcessorSchedules
             For Each ca In nv.CustomActions
                 'Go through the actions of that custom action
                 For Each a In ca.Actions
-                    If a.Target = processor.Name And a.CommandName.Contains("EXECUTE MACRO : " & OldName) Then a.CommandName = "EXECUTE MACRO : " & NewName
+                    If a.Target = processor.Name And a.CommandName = "EXECUTE MACRO : " & OldName Then a.CommandName = "EXECUTE MACRO : " & NewName
                 Next
             Next
         Next
@@ -100,7 +100,7 @@ Public Class frmProcessorSchedules
         'Go through each page
         For Each pg In p.Pages
             For Each sa In pg.StartupActions
-                If sa.Target = processor.Name And sa.CommandName.Contains("EXECUTE MACRO : " & OldName) Then sa.CommandName = "EXECUTE MACRO : " & NewName
+                If sa.Target = processor.Name And sa.CommandName = "EXECUTE MACRO : " & OldName Then sa.CommandName = "EXECUTE MACRO : " & NewName
             Next
 
             For Each po In pg.Objects
@@ -108,7 +108,7 @@ Public Class frmProcessorSchedules
                 ' searched.
                 For x As Integer = 0 To 7
                     For Each sa In po.Actions(x)
-                        If sa.Target = processor.Name And sa.CommandName.Contains("EXECUTE MACRO : " & OldName) Then sa.CommandName = "EXECUTE MACRO : " & NewName
+                        If sa.Target = processor.Name And sa.CommandName = "EXECUTE MACRO : " & OldName Then sa.CommandName = "EXECUTE MACRO : " & NewName
                     Next
                 Next
             Next
