@@ -1137,6 +1137,7 @@ Public Class frmProcessorUpload
 		' Every message gets a different number: 3 for the count, then 5, 6, 7 and so on for the
 		' timers, and the next number for the Nest key.
 		Dim centroIDConnection As Integer = 3
+		Try
 		If connectSuccesful = True Then
 			connectSuccesful = False
 
@@ -1269,6 +1270,9 @@ Public Class frmProcessorUpload
 			Dim data() As Byte = ReplaceHexCodesInCommand(WrapPLNCommand(s) & "\x0A")
 			stream.Write(data, 0, data.Length)
 		End If
+		Catch ex As Exception
+			connectSuccesful = False
+		End Try
 
 		' This is also reached when the connection never opened. stream and client are then
 		' Nothing, and the resulting exception is swallowed.
@@ -1688,6 +1692,8 @@ Public Class frmProcessorUpload
 		End Try
 
 		If connectSuccessful = False Then
+			sftp.Disconnect()
+			sftp.Dispose()
 			MessageBox.Show(rm.GetString("String499"), rm.GetString("OK"), MessageBoxButtons.OK, MessageBoxIcon.Information)
 			lblProgress.Visible = False
 			lblProgress.Text = rm.GetString("String521")
