@@ -150,6 +150,7 @@ Public Class frmSelectDeviceCommandFolder
             butDependantFlags.Text = setflag.SelectedFlag
             ToolTip1.SetToolTip(butDependantFlags, setflag.SelectedFlag)
         End If
+        setflag.Dispose()
     End Sub
 
     Private Sub butDependantFlags_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butDependantFlags.TextChanged
