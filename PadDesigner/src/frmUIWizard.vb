@@ -244,6 +244,7 @@ Public Class frmUIWizard
                         subpa.ScrollingPageAtATime = True
                         landscapex = t.ButtonSpacing + subpa.LandscapeWidth - subpa.ScrollingLandscapeWidth
                         landscapey = t.LandscapeHeight / 2 - (landscapemaxrows * bmpback.Height)
+                        landscapey = landscapey + (bmpback.Height / 2 * landscapemaxrows)
                     Else
                         landscapex = t.ButtonSpacing + subpa.LandscapeWidth - subpa.ScrollingLandscapeWidth
                         landscapey = landscapey + bmpback.Height + t.ButtonSpacing
@@ -264,6 +265,7 @@ Public Class frmUIWizard
                         subpa.ScrollingPageAtATime = True
                         portx = t.ButtonSpacing + subpa.PortraitWidth - subpa.ScrollingPortraitWidth
                         porty = t.PortraitHeight / 2 - (portmaxrows * bmpback.Height)
+                        porty = porty + (bmpback.Height / 2 * portmaxrows)
                     Else
                         portx = t.ButtonSpacing + subpa.PortraitWidth - subpa.ScrollingPortraitWidth
                         porty = porty + bmpback.Height + t.ButtonSpacing
@@ -387,6 +389,7 @@ Public Class frmUIWizard
         p.Pages.RemoveRange(0, p.Pages.Count)
         p.PageFolders.RemoveRange(0, p.PageFolders.Count)
         p.Flags.RemoveRange(0, p.Flags.Count)
+        p.FlagGroups.RemoveRange(0, p.FlagGroups.Count)
 
         'Create the Home page
         subpa = New clsPage
@@ -487,7 +490,7 @@ Public Class frmUIWizard
         If chkIndividualZoneSourceSubpages.Checked Then
             For i = 1 To CInt(numMaximumZones.Value)
                 f = New clsFlagVariable
-                f.GroupName = "Current Subpage"
+                f.GroupName = rm.GetString("String1171")
                 f.Name = rm.GetString("String1166") & " " & rm.GetString("String1167") & ":" & i.ToString
                 f.ProcessorID = firstflagno
                 firstflagno = firstflagno + 1
