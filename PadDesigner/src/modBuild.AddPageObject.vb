@@ -94,7 +94,7 @@ Partial Module modBuild
                 End If
 
                 If pa_o.CrestronButtonHold = True Then result = result & "hold=" & Chr(34) & "1" & Chr(34) & " "
-                If pa_o.KeyboardCharacter <> "" Then result = result & "kc=" & Chr(34) & pa_o.KeyboardCharacter & Chr(34) & " "
+                If pa_o.KeyboardCharacter <> "" Then result = result & "kc=" & Chr(34) & pa_o.KeyboardCharacter.Replace("""", "\x22") & Chr(34) & " "
             End If
 
             If pa_o.ObjectType = PageObjectType.Object_ColorWheel Then
@@ -625,7 +625,7 @@ Partial Module modBuild
                 If pa_o.ObjectType = PageObjectType.Object_Button Then
                     result = result & "viserialjoin=" & Chr(34) & AddLabel(tempLabels, GetLabelFromName(pa_o.ImageLabelVariable, p)).ToString & Chr(34) & " "
                 End If
-                result = result & "imageurl=" & Chr(34) & GetLabelDefault(pa_o.ImageLabelVariable, p) & Chr(34) & " "
+                result = result & "imageurl=" & Chr(34) & Replace(GetLabelDefault(pa_o.ImageLabelVariable, p), """", "\x22") & Chr(34) & " "
                 If (pa_o.ImageRefreshRate <> 0) And (pa_o.ImageRefresh = True) Then
                     result = result & "refresh=" & Chr(34) & (pa_o.ImageRefreshRate.ToString) & Chr(34) & " "
                 End If
