@@ -65,7 +65,7 @@ Partial Module modBuild
         If p.AppleWatchEnabled Then
             ' Channels are scaled to 0..1 before being written. For example, R=51 gives 51/255 =
             ' 0.2 and R=255 gives 1.
-            Output += "'red':'" & (p.AppleWatchMenuColor.R / 255).ToString & "','green':'" & (p.AppleWatchMenuColor.G / 255).ToString & "','blue':'" & (p.AppleWatchMenuColor.B / 255).ToString & "',"
+            Output += "'red':'" & (p.AppleWatchMenuColor.R / 255).ToString(CultureInfo.InvariantCulture) & "','green':'" & (p.AppleWatchMenuColor.G / 255).ToString(CultureInfo.InvariantCulture) & "','blue':'" & (p.AppleWatchMenuColor.B / 255).ToString(CultureInfo.InvariantCulture) & "',"
         End If
 
 
@@ -107,8 +107,8 @@ Partial Module modBuild
             For Each pmi In PebbleMenus
                 If pmi.Parent = p1 Then
                     Output += "{"
-                    Output += "'title':'" & pmi.Name & "',"
-                    Output += "'subtitle':'" & pmi.AdditionalText & "',"
+                    Output += "'title':'" & Replace(Replace(pmi.Name, "\", "\\"), "'", "\'") & "',"
+                    Output += "'subtitle':'" & Replace(Replace(pmi.AdditionalText, "\", "\\"), "'", "\'") & "',"
 
                     If pmi.Actions.Count = 0 Then
                         Output += "'macro':null,"
@@ -248,7 +248,7 @@ Partial Module modBuild
             tempStr = tempStr.Replace("~[G]~", currCol.G.ToString)
             tempStr = tempStr.Replace("~[B]~", currCol.B.ToString)
             ' Alpha is written as 0..1. For example, A=255 gives 1 and A=0 gives 0.
-            tempStr = tempStr.Replace("~[A]~", (currCol.A / 255).ToString)
+            tempStr = tempStr.Replace("~[A]~", (currCol.A / 255).ToString(CultureInfo.InvariantCulture))
             Count = Count + 1
         Next
         Return (tempStr)
@@ -505,7 +505,7 @@ Partial Module modBuild
         If a.Delay = 0 Then
             tempStr = Filecontent.Replace("~[delay]~", "0")
         Else
-            tempStr = Filecontent.Replace("~[delay]~", a.Delay.ToString("0.00"))
+            tempStr = Filecontent.Replace("~[delay]~", a.Delay.ToString("0.00", CultureInfo.InvariantCulture))
         End If
         tempStr = tempStr.Replace("~[dependentFlag]~", ReturnWebInterfaceFlag(tempflags, a.DependantFlag))
         ' The dependent flag value is written as 1 or 0.
@@ -519,7 +519,7 @@ Partial Module modBuild
         If a.RepeatSeconds = 0 Then
             tempStr = tempStr.Replace("~[repeat]~", "")
         Else
-            tempStr = tempStr.Replace("~[repeat]~", a.RepeatSeconds.ToString("0.00"))
+            tempStr = tempStr.Replace("~[repeat]~", a.RepeatSeconds.ToString("0.00", CultureInfo.InvariantCulture))
         End If
 
         If InitialVariableRequest = True Then
