@@ -560,8 +560,9 @@ Partial Module modBuild
         ' stream instead.
         If isError = True Then
             Try
-                Dim t = New FileStream(TheSourceDir & theImage, FileMode.Open)
-                t.CopyTo(ms)
+                Using t = New FileStream(TheSourceDir & theImage, FileMode.Open)
+                    t.CopyTo(ms)
+                End Using
                 ms.Position = 0
             Catch ex As Exception
                 Return Nothing
