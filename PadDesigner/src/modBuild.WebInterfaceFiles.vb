@@ -30,6 +30,7 @@ Partial Module modBuild
                 Case Else 'load the image and save it to the destination.
                     tmp = Getimage(theImage, TheSourceDir, 0, 0, False, True)
                     tmp.Save(theDestinationDir & theImage)
+                    tmp.Dispose()
             End Select
         Catch ex As Exception
         End Try
