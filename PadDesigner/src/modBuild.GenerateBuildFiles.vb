@@ -637,7 +637,7 @@ Partial Module modBuild
         'now the labels
         strLabels = "<labels>"
         For Each t In alLabelsList
-            strLabels &= "<label def=" & ChrW(34) & t.DefaultValue & ChrW(34)
+            strLabels &= "<label def=" & ChrW(34) & Replace(t.DefaultValue, """", "\x22") & ChrW(34)
             If t.ProcessorLink Then
                 strLabels &= " pid=" & ChrW(34) & t.ProcessorID.ToString & ChrW(34) & " dev=" & ChrW(34) & strNumberValueTag & ChrW(34)
                 strLabels &= " pnetworknode=" & ChrW(34) & GetLabelNetworkNodeValueID(t, p) & ChrW(34)
@@ -712,15 +712,15 @@ Partial Module modBuild
             ' For this script host, "hostacct_" is put before the database name and the
             ' username.
             If p.DatabaseLogScriptLocation.Contains("www.jalnero.com") Then
-                strSettings &= "posdb=" & ChrW(34) & "hostacct_" & p.DatabaseName & ChrW(34) & " "
-                strSettings &= "posdbusername=" & ChrW(34) & "hostacct_" & p.DatabaseUsername & ChrW(34) & " "
+                strSettings &= "posdb=" & ChrW(34) & Replace("hostacct_" & p.DatabaseName, """", "\x22") & ChrW(34) & " "
+                strSettings &= "posdbusername=" & ChrW(34) & Replace("hostacct_" & p.DatabaseUsername, """", "\x22") & ChrW(34) & " "
             Else
-                strSettings &= "posdb=" & ChrW(34) & p.DatabaseName & ChrW(34) & " "
-                strSettings &= "posdbusername=" & ChrW(34) & p.DatabaseUsername & ChrW(34) & " "
+                strSettings &= "posdb=" & ChrW(34) & Replace(p.DatabaseName, """", "\x22") & ChrW(34) & " "
+                strSettings &= "posdbusername=" & ChrW(34) & Replace(p.DatabaseUsername, """", "\x22") & ChrW(34) & " "
             End If
 
-            strSettings &= "posdbpassword=" & ChrW(34) & p.DatabasePassword & ChrW(34) & " "
-            strSettings &= "posdbscript=" & ChrW(34) & p.DatabaseLogScriptLocation & ChrW(34) & " "
+            strSettings &= "posdbpassword=" & ChrW(34) & Replace(p.DatabasePassword, """", "\x22") & ChrW(34) & " "
+            strSettings &= "posdbscript=" & ChrW(34) & Replace(p.DatabaseLogScriptLocation, """", "\x22") & ChrW(34) & " "
         End If
 
         If blnHasiTunesConnection Then
