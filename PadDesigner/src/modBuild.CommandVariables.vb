@@ -359,9 +359,9 @@ Partial Module modBuild
         Dim Command As Integer = ModuleNumber + 1
         ' The check byte makes ModuleNumber + &H01 + check add up to 0 mod 256. Continuing the
         ' example: 34 + 1 = 35, and &H100 - 35 = &HDD, so the output is "#2201DD:". If the masked
-        ' value is 0 the check becomes &H100 and prints as three digits.
+        ' value is 0 the check is 00.
         Command = Command And &HFF
-        Command = &H100 - Command
+        Command = (&H100 - Command) And &HFF
         Return "#" & ModuleNumber.ToString("X2") & "01" & Command.ToString("X2") & ":"
     End Function
 
