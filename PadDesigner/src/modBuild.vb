@@ -10,9 +10,8 @@ Partial Module modBuild
 
         'Add image to temp list (if not already there)
         If imagefilename Is Nothing Then
-            ' A missing file name adds nothing and returns the current count, i.e. the last
-            ' image's index, or 0 when the list is empty.
-            Return tempImages.Count
+            ' A missing file name adds nothing and returns 0, the id of the generic error image.
+            Return 0
         End If
 
         ' Only the file name is kept, so two paths ending in the same name share one entry and one
