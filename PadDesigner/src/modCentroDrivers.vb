@@ -363,13 +363,6 @@ Module modCentroDrivers
 
             Comp = New clsCentroDriverComponent
             Comp.AssignedVariable = ""
-            Comp.Name = "Hold Temperature Label - Zone " & i.ToString
-            Comp.NodeID = i
-            Comp.ValueID = 9
-            Comp.Type = VariableType.Label
-
-            Comp = New clsCentroDriverComponent
-            Comp.AssignedVariable = ""
             Comp.Name = "Hold Temperature Number - Zone " & i.ToString
             Comp.NodeID = i
             Comp.ValueID = 9
@@ -632,6 +625,18 @@ Module modCentroDrivers
             Comp.Type = VariableType.Number
             Components.Add(Comp)
 
+        Next
+
+        ' The hold temperature labels come after all zones, so devices saved with the earlier list
+        ' get them appended in the same order.
+        For i = 1 To nodecount
+            Comp = New clsCentroDriverComponent
+            Comp.AssignedVariable = ""
+            Comp.Name = "Hold Temperature Label - Zone " & i.ToString
+            Comp.NodeID = i
+            Comp.ValueID = 9
+            Comp.Type = VariableType.Label
+            Components.Add(Comp)
         Next
 
         Return Components
