@@ -222,9 +222,9 @@ Public Class IRCodeTests
                                  "CREATE TABLE M_Codes (CodeID INTEGER, IRCode TEXT, SerialCode TEXT, SerialCodeType INTEGER)",
                                  "INSERT INTO M_Brands VALUES (1, 'Acme')", "INSERT INTO M_DeviceTypes VALUES (4, 'TV')",
                                  "INSERT INTO M_SetOfCodes VALUES (10, 'T100', 4, 1, 'IR')", "INSERT INTO M_SetOfCodes VALUES (11, 'T100 serial', 4, 1, 'RS')",
-                                 "INSERT INTO M_CodeLink VALUES (10, 'Power', 1)", "INSERT INTO M_CodeLink VALUES (10, 'Secret', 2)", "INSERT INTO M_CodeLink VALUES (11, 'Input', 3)",
+                                 "INSERT INTO M_CodeLink VALUES (10, 'Power', 1)", "INSERT INTO M_CodeLink VALUES (10, 'Secret', 2)", "INSERT INTO M_CodeLink VALUES (11, 'Input', 3)", "INSERT INTO M_CodeLink VALUES (11, 'Hex', 4)",
                                  "INSERT INTO M_Codes VALUES (1, '" & Pronto & "', '', 0)", "INSERT INTO M_Codes VALUES (2, 'EECF 0011 2233', '', 0)",
-                                 "INSERT INTO M_Codes VALUES (3, '', 'IN\r', 1)"}
+                                 "INSERT INTO M_Codes VALUES (3, '', 'IN\r', 1)", "INSERT INTO M_Codes VALUES (4, '', 'A', 0)"}
                     Call New System.Data.SQLite.SQLiteCommand(statement, conn).ExecuteReader().Close()
                 Next
             End Using
@@ -257,7 +257,7 @@ Public Class IRCodeTests
                     AnswerMessage(DialogResult.Yes)
                     f.btnImport.PerformClick()
                 End Sub)
-            Assert.Equal({"Power=sendir,1:1,1,38000,1,1,21,64,21,3000", "Input=IN\x0D"}, d.Commands.Cast(Of PadDesigner.clsCommand)().Select(Function(c) c.Name & "=" & c.Command))
+            Assert.Equal({"Power=sendir,1:1,1,38000,1,1,21,64,21,3000", "Input=IN\x0D", "Hex=\x0A"}, d.Commands.Cast(Of PadDesigner.clsCommand)().Select(Function(c) c.Name & "=" & c.Command))
             Assert.Contains(PadDesigner.modGeneral.rm.GetString("String920"), Messages)
         Finally
             main.Dispose()
@@ -272,10 +272,11 @@ Public Class IRCodeTests
         Try
             Using web As New WebStandIn
                 Dim api = "/api/v1/YOUR_API_KEY/Manufacturers"
-                web.Serve(api & "/index.html", Text.Encoding.UTF8.GetBytes("[{""Key"": ""acme"", ""Manufacturer"": ""Acme""}]"))
-                web.Serve(api & "/acme/devicetypes/index.html", Text.Encoding.UTF8.GetBytes("[{""Key"": ""tv"", ""DeviceType"": ""TV""}]"))
-                web.Serve(api & "/acme/devicetypes/tv/codesets/index.html", Text.Encoding.UTF8.GetBytes("[{""Key"": ""c1"", ""Codeset"": ""T100""}]"))
-                web.Serve(api & "/acme/devicetypes/tv/codesets/c1", Text.Encoding.UTF8.GetBytes("[{""KeyName"": ""Power"", ""IRCode"": ""38000,1,1,21,64,21,3000""}, {""KeyName"": ""Mute"", ""IRCode"": ""38000,1,1,21,21,21,3000""}]"))
+                ' Compact JSON, with no space after the colons.
+                web.Serve(api & "/index.html", Text.Encoding.UTF8.GetBytes("[{""Key"":""acme"",""Manufacturer"":""Acme""}]"))
+                web.Serve(api & "/acme/devicetypes/index.html", Text.Encoding.UTF8.GetBytes("[{""Key"":""tv"",""DeviceType"":""TV""}]"))
+                web.Serve(api & "/acme/devicetypes/tv/codesets/index.html", Text.Encoding.UTF8.GetBytes("[{""Key"":""c1"",""Codeset"":""T100""}]"))
+                web.Serve(api & "/acme/devicetypes/tv/codesets/c1", Text.Encoding.UTF8.GetBytes("[{""KeyName"":""Power"",""IRCode"":""38000,1,1,21,64,21,3000""}, {""KeyName"":""Mute"",""IRCode"":""38000,1,1,21,21,21,3000""}]"))
                 Dim p = OpenNewProject(main)
                 main.ButtonItem17.RaiseClick()
                 Dim d As PadDesigner.clsDevice = p.Devices(0)

@@ -319,6 +319,10 @@ Public Class IntegrationTests
             Assert.Contains("ftxadd=""3"" ftxparam1=""20"" ftxparam2=""0"" ftxparam3=""0"" ftxtype=""1""", xml)
             Assert.Contains("cmd=""#0203FB:""", xml)
             Assert.Contains("cmd=""#2201DD:""", xml)
+            ' The last module at the last address: the check byte wraps round to 00.
+            main.numFutronixAddress.Value = 31
+            main.numFutronixParam1.Value = 120
+            Assert.Contains("cmd=""#FF0100:""", Build())
         Finally
             main.Dispose()
         End Try
@@ -476,6 +480,11 @@ Public Class IntegrationTests
                                           f.Button5.PerformClick()   ' no name: refused
                                           f.txtName.Text = "Lights"
                                           f.Button5.PerformClick()
+                                          ' A name with an apostrophe, and an item not saved yet (no subtitle).
+                                          f.Button3.PerformClick()
+                                          f.txtName.Text = "Kid's room"
+                                          f.Button5.PerformClick()
+                                          f.Button3.PerformClick()
                                           f.btnExit.PerformClick()
                                       End Sub)
             Dim before = Messages.Count
@@ -484,6 +493,7 @@ Public Class IntegrationTests
             Dim xml = Build()
             Assert.Contains("pebble=""1""", xml)
             Assert.Contains("'title':'Lights'", xml)
+            Assert.Contains("'title':'Kid\'s room'", xml)
         Finally
             main.Dispose()
         End Try

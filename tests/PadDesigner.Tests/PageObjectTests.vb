@@ -179,6 +179,11 @@ Public Class PageObjectTests
             AnswerMessage(DialogResult.Yes)
             main.ButtonItem59.RaiseClick()
             Assert.False(home.Objects(1).PortraitVisible)
+            ' Del answered No deletes nothing and leaves the undo step as it was.
+            Drag(ObjectButton(main, 0), New Drawing.Point(5, 5))
+            AnswerMessage(DialogResult.No)
+            RaiseOn(ObjectButton(main, 0), "OnKeyDown", New KeyEventArgs(Keys.Delete))
+            Assert.True(home.Objects(0).PortraitVisible)
             AnswerMessage(DialogResult.Yes)
             main.btnUndo.RaiseClick()
             Dim undone As PadDesigner.clsPage = PadDesigner.modGeneral.Projects(PadDesigner.modGeneral.CurrentProjectID).Pages(0)
@@ -202,6 +207,11 @@ Public Class PageObjectTests
             Dim o = home.Objects.Cast(Of PadDesigner.clsPageObject).ToList()
             Dim xs = Function() o.Select(Function(x) x.Portrait_X).ToArray()
             Dim ys = Function() o.Select(Function(x) x.Portrait_Y).ToArray()
+            ' With nothing selected, centring moves nothing.
+            main.ButtonItem51.RaiseClick()
+            main.ButtonItem54.RaiseClick()
+            Assert.Equal({20, 200, 60}, xs())
+            Assert.Equal({20, 60, 200}, ys())
             main.ButtonItem75.RaiseClick()
             main.ButtonItem53.RaiseClick()
             Assert.Equal({20, 20, 20}, xs())

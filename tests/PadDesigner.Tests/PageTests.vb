@@ -119,6 +119,16 @@ Public Class PageTests
             main.ButtonItem118.RaiseClick()
             Assert.Equal(300, lamp.Landscape_Y)
             Assert.Equal(Drawing.Color.Navy, home.Landscape_BackgroundColor)
+
+            ' Deleting the pasted page also removes its link as a subpage.
+            AnswerMessage(DialogResult.Yes)
+            DragNode(main, PageNode(main, 1, "L"), PageNode(main, 0, "L"))
+            Assert.Equal("Hall", home.SubPages.Cast(Of PadDesigner.clsSubPage).Single().Name)
+            main.treeProjects.SelectedNode = PageNode(main, 1, "L")
+            AnswerMessage(DialogResult.Yes)
+            main.ButtonItem78.RaiseClick()
+            Pump()
+            Assert.Empty(home.SubPages)
         Finally
             main.Dispose()
         End Try
@@ -250,6 +260,9 @@ Public Class PageTests
                                                 End Sub)
             main.butSubPageTransitionFlag.RaiseClick()
             Assert.Equal("Night", link.DisplayFlag)
+            ' A hover over the other page's node in between does not move the transition to that page.
+            main.ButtonItem11.RaiseClick()
+            RaiseOn(main.treeProjects, "OnNodeMouseHover", New TreeNodeMouseHoverEventArgs(PageNode(main, 1, "O")))
             main.cboSubPageTransition.SelectedIndex = PadDesigner.modGeneral.DisplayTransitions.SlideLeft
             Assert.Equal(CInt(PadDesigner.modGeneral.DisplayTransitions.SlideLeft), link.DisplayTransition)
             OnNext(Of PadDesigner.frmDisplayAdvanced)(Sub(f)

@@ -136,20 +136,28 @@ Public Class ProcessorTests
         Dim proc As PadDesigner.clsDevice = Nothing
         Dim main = StartWithProcessor(proc)
         Try
+            ' A start-up action that runs "Morning", which updating a macro named "Morn" leaves alone.
+            Dim run As New PadDesigner.clsAction With {.Target = proc.Name, .CommandName = "EXECUTE MACRO : Morning"}
+            PadDesigner.modGeneral.Projects(PadDesigner.modGeneral.CurrentProjectID).StartupActions.Add(run)
             Using pln As New PlnStandIn()
                 AnswerMessage(DialogResult.Yes)
                 AddSchedules(main, Sub(f)
                                        f.lstSchedules.Items(1).Selected = True
                                        f.btnTestCommand.PerformClick()
+                                       f.txtName.Text = "Morn"
+                                       f.cmdAdd.PerformClick()
+                                       f.lstSchedules.Items(2).Selected = True
+                                       f.cmdUpdate.PerformClick()
                                    End Sub)
                 ' The manual macro is numbered after the timed ones.
                 Assert.Contains("{2} {{""msg"": { ""type"": ""MM_ACTUATOR_REQUEST"", ""key"": ""30_0_2"", ""value_type"" :  ""VAL_STRING"", ""value"" : ""run"", ""dst"":""centro_lua""}}}", pln.Record)
             End Using
-            Assert.Equal(PadDesigner.modGeneral.rm.GetString("String961"), Messages.Last())
+            Assert.Contains(PadDesigner.modGeneral.rm.GetString("String961"), Messages)
             Dim m As PadDesigner.clsTimedMacro = proc.TimedMacros(0)
             Assert.Equal({"Morning", "MTWTF--", "JFMAMJJASOND", "07:30"}, {m.Name, m.AllowedDays, m.AllowedMonths, m.MacroTime.ToString("HH:mm")})
             Assert.Equal(PadDesigner.MacroTypes.Daily, m.MacroType)
             Assert.Equal("Scene", CType(proc.TimedMacros(1), PadDesigner.clsTimedMacro).Name)
+            Assert.Equal("EXECUTE MACRO : Morning", run.CommandName)
         Finally
             main.Dispose()
         End Try
@@ -293,6 +301,12 @@ Public Class ProcessorTests
                     f.Button4.PerformClick()
                     PickFlag(f.lstComponents)
                     shown = f.lstComponents.Items(0).SubItems(2).Text & " / " & f.lstComponents.Items(0).SubItems(4).Text
+                    ' A second entry, then the first chosen with the keys: Update keeps the first as it is.
+                    f.txtName.Text = "Porch"
+                    f.numValueID.Value = 8
+                    f.Button4.PerformClick()
+                    f.lstComponents.Items(0).Selected = True
+                    f.Button5.PerformClick()
                     f.btnSave.PerformClick()
                 End Sub)
             Assert.Equal("3 - 5 / Heating", shown)
@@ -317,12 +331,17 @@ Public Class ProcessorTests
                                  Sub(f)
                                      shown = f.lstFiles.Items(0).Text & " " & f.lstFiles.Items(0).SubItems(2).Text
                                      f.Button1.PerformClick()
+                                     ' With the list emptied, the upload sends nothing.
+                                     f.lstFiles.Items(0).Selected = True
+                                     f.Button3.PerformClick()
+                                     f.Button1.PerformClick()
                                      f.Close()
                                  End Sub)
                              u.Close()
                          End Sub)
             Assert.Equal(Path.GetFileName(extra) & " 5", shown)
-            Assert.Equal("1 " & PadDesigner.modGeneral.rm.GetString("String634"), Messages.Last())
+            Assert.Contains("1 " & PadDesigner.modGeneral.rm.GetString("String634"), Messages)
+            Assert.Equal("0 " & PadDesigner.modGeneral.rm.GetString("String634"), Messages.Last())
             Assert.Equal("extra", File.ReadAllText(Device & "http/files/" & Path.GetFileName(extra)))
         Finally
             main.Dispose()

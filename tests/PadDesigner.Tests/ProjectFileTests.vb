@@ -257,21 +257,25 @@ Public Class ProjectFileTests
             GetType(frmMain).GetField("AutoSaveBackupTime", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(main, Date.MinValue)
             main.tmrSaveBackup.Interval = 50
             Dim failure As Exception = Nothing
-            OnNext(Of frmNewProject)(Sub(f)
-                                         Pump()
-                                         f.FolderBrowserDialog1.SelectedPath = Folder
-                                         AcceptNextFileDialog()
-                                         f.Button1.PerformClick()
-                                         f.cboSize.SelectedIndex = 1
-                                         f.txtName.Text = "Small"
-                                         Try
-                                             f.Button2.PerformClick()
-                                         Catch ex As Exception
-                                             failure = ex
-                                             f.Close()
-                                         End Try
-                                     End Sub)
-            main.ButtonItem20.RaiseClick()
+            ' The open project copied through the New Project dialog, at the size that setSize gives.
+            Dim copyAs = Sub(name As String, setSize As Action(Of frmNewProject))
+                             OnNext(Of frmNewProject)(Sub(f)
+                                                          Pump()
+                                                          f.FolderBrowserDialog1.SelectedPath = Folder
+                                                          AcceptNextFileDialog()
+                                                          f.Button1.PerformClick()
+                                                          setSize(f)
+                                                          f.txtName.Text = name
+                                                          Try
+                                                              f.Button2.PerformClick()
+                                                          Catch ex As Exception
+                                                              failure = ex
+                                                              f.Close()
+                                                          End Try
+                                                      End Sub)
+                             main.ButtonItem20.RaiseClick()
+                         End Sub
+            copyAs("Small", Sub(f) f.cboSize.SelectedIndex = 1)
             Assert.Null(failure)
             Dim small = Read(Path.Combine(Folder, "Small.pad"))
             Assert.Equal({320, 480}, {small.Width, small.Height})
@@ -279,6 +283,15 @@ Public Class ProjectFileTests
             Assert.Equal({160, 240, 80, 120}, {b.Portrait_X, b.Portrait_Y, b.Width, b.Height})
             Assert.Equal("Small", CType(Projects(CurrentProjectID), clsProject).Name)
             Assert.Equal(768, Read(file).Width)
+            ' A copy that changes only the height is scaled too.
+            copyAs("Short", Sub(f)
+                                f.cboSize.SelectedIndex = 1
+                                f.numY.Value = 400
+                            End Sub)
+            Assert.Null(failure)
+            Dim shortCopy = Read(Path.Combine(Folder, "Short.pad"))
+            Assert.Equal({320, 400}, {shortCopy.Width, shortCopy.Height})
+            Assert.Equal(100, CType(shortCopy.Pages(0).Objects(0), clsPageObject).Height)
         Finally
             main.Dispose()
         End Try

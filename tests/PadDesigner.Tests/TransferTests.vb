@@ -112,6 +112,13 @@ Public Class TransferTests
                                        Assert.EndsWith("Content-Length: 0" & vbCrLf & "Content-Type: text/html" & vbCrLf & vbCrLf, answer)
                                    End Using
                                Next
+                               ' A request with no path gets no answer, and its connection is closed.
+                               Using c As New Net.Sockets.TcpClient("127.0.0.1", 51001)
+                                   c.ReceiveTimeout = 5000
+                                   Dim ask = Text.Encoding.ASCII.GetBytes("GET" & vbCrLf & vbCrLf)
+                                   c.GetStream().Write(ask, 0, ask.Length)
+                                   Assert.Equal("", New StreamReader(c.GetStream()).ReadToEnd())
+                               End Using
                                Dim shot = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png")
                                f.picQRCode.Image.Save(shot)
                                Dim zbar = Process.Start(New ProcessStartInfo("zbarimg", "--raw -q " & shot) With {.UseShellExecute = False, .RedirectStandardOutput = True})

@@ -190,6 +190,7 @@ Public Class VariableTests
                     f.Button6.PerformClick()
                     f.txtDefault.Text = "5"
                     f.Button6.PerformClick()
+                    CType(p.Numbers(0), PadDesigner.clsNumberVariable).CustomActions.Add(New PadDesigner.clsNumberCustomAction With {.Notes = "Quiet"})
                     f.Button8.PerformClick()
                     EndEdit(tree, "Bass")
                     f.Button2.PerformClick()
@@ -202,6 +203,7 @@ Public Class VariableTests
             Assert.Equal("Volume@General,Bass@General", Names(p.Numbers))
             For Each n As PadDesigner.clsNumberVariable In p.Numbers
                 Assert.Equal({-10.0, 50.0, 5.0}, {n.MinimumValue, n.MaximumValue, n.DefaultValue})
+                Assert.Equal("Quiet", CType(n.CustomActions(0), PadDesigner.clsNumberCustomAction).Notes)
             Next
 
             ' Picked in a caller's number selection.
