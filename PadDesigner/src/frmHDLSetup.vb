@@ -184,7 +184,7 @@ Public Class frmHDLSetup
 
         ' Only the first selected entry is removed. Example: "1-2,3-4,5-6" becomes "1-2,5-6".
         ' The lines below collapse a double comma and trim a comma left at either end.
-        Dim parts As New System.Collections.Generic.List(Of String)(o.HDLDestinations.Split(","))
+        Dim parts As New List(Of String)(o.HDLDestinations.Split(","))
         parts.Remove(lstDestination.SelectedItems(0).ToString)
         o.HDLDestinations = String.Join(",", parts)
         o.HDLDestinations = o.HDLDestinations.Replace(",,", ",")
