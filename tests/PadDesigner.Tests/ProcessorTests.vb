@@ -140,19 +140,19 @@ Public Class ProcessorTests
             Dim run As New PadDesigner.clsAction With {.Target = proc.Name, .CommandName = "EXECUTE MACRO : Morning"}
             PadDesigner.modGeneral.Projects(PadDesigner.modGeneral.CurrentProjectID).StartupActions.Add(run)
             Using pln As New PlnStandIn()
-                AnswerMessage(DialogResult.Yes)
                 AddSchedules(main, Sub(f)
-                                       f.lstSchedules.Items(1).Selected = True
-                                       f.btnTestCommand.PerformClick()
                                        f.txtName.Text = "Morn"
                                        f.cmdAdd.PerformClick()
                                        f.lstSchedules.Items(2).Selected = True
                                        f.cmdUpdate.PerformClick()
+                                       f.lstSchedules.Items(1).Selected = True
+                                       AnswerMessage(DialogResult.Yes)
+                                       f.btnTestCommand.PerformClick()
                                    End Sub)
                 ' The manual macro is numbered after the timed ones.
                 Assert.Contains("{2} {{""msg"": { ""type"": ""MM_ACTUATOR_REQUEST"", ""key"": ""30_0_2"", ""value_type"" :  ""VAL_STRING"", ""value"" : ""run"", ""dst"":""centro_lua""}}}", pln.Record)
             End Using
-            Assert.Contains(PadDesigner.modGeneral.rm.GetString("String961"), Messages)
+            Assert.Equal(PadDesigner.modGeneral.rm.GetString("String961"), Messages.Last())
             Dim m As PadDesigner.clsTimedMacro = proc.TimedMacros(0)
             Assert.Equal({"Morning", "MTWTF--", "JFMAMJJASOND", "07:30"}, {m.Name, m.AllowedDays, m.AllowedMonths, m.MacroTime.ToString("HH:mm")})
             Assert.Equal(PadDesigner.MacroTypes.Daily, m.MacroType)
@@ -325,12 +325,13 @@ Public Class ProcessorTests
             Dim extra = Path.Combine(Path.GetTempPath(), "extra-" & Guid.NewGuid().ToString("N") & ".txt")
             File.WriteAllText(extra, "extra")
             proc.ProcessorAdditionalFiles.Add(extra)   ' as its Add button's file dialog puts it
-            Dim shown = ""
+            Dim shown = "", uploaded = ""
             OpenUpload(main, Sub(u)
                              VariableTests.InDialog(Of PadDesigner.frmProcessorAdditionalFiles)(AddressOf u.btnAdditionalFiles.PerformClick,
                                  Sub(f)
                                      shown = f.lstFiles.Items(0).Text & " " & f.lstFiles.Items(0).SubItems(2).Text
                                      f.Button1.PerformClick()
+                                     uploaded = Messages.Last()
                                      ' With the list emptied, the upload sends nothing.
                                      f.lstFiles.Items(0).Selected = True
                                      f.Button3.PerformClick()
@@ -340,7 +341,7 @@ Public Class ProcessorTests
                              u.Close()
                          End Sub)
             Assert.Equal(Path.GetFileName(extra) & " 5", shown)
-            Assert.Contains("1 " & PadDesigner.modGeneral.rm.GetString("String634"), Messages)
+            Assert.Equal("1 " & PadDesigner.modGeneral.rm.GetString("String634"), uploaded)
             Assert.Equal("0 " & PadDesigner.modGeneral.rm.GetString("String634"), Messages.Last())
             Assert.Equal("extra", File.ReadAllText(Device & "http/files/" & Path.GetFileName(extra)))
         Finally
