@@ -15,19 +15,19 @@ Public Class clsProcessorInputSettings
             _Name = value
         End Set
     End Property
-    Public Property ClosedMacro() As Boolean
+    Public Property ClosedMacro() As String
         Get
             Return _ClosedMacro
         End Get
-        Set(ByVal value As Boolean)
+        Set(ByVal value As String)
             _ClosedMacro = value
         End Set
     End Property
-    Public Property OpenedMacro() As Boolean
+    Public Property OpenedMacro() As String
         Get
             Return _OpenedMacro
         End Get
-        Set(ByVal value As Boolean)
+        Set(ByVal value As String)
             _OpenedMacro = value
         End Set
     End Property

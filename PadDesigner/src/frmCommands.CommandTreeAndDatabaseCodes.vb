@@ -406,6 +406,7 @@ Partial Public Class frmCommands
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                 Dim FS As New FileStream(.FileName, FileMode.Open)
                 Dim BF As New BinaryFormatter
+                BF.Binder = New SavedFileBinder
                 Dim TempArrayList As New ArrayList
                 Try
                     TempArrayList = CType(BF.Deserialize(FS), ArrayList)
@@ -668,6 +669,8 @@ Partial Public Class frmCommands
                                 Else
                                     Start = Finish
                                 End If
+                            Else
+                                Exit Do
                             End If
 
                             Start = TempLine.IndexOf("<Code name=", Start)

@@ -90,14 +90,14 @@ Partial Public Class frmCommands
                 End If
 
                 thisCommand = New clsCommand
-                ' Activities from every room share the single Activities group and keep their
-                ' unprefixed names, so an activity named the same in a later room overwrites the
-                ' earlier one.
+                ' Activities from every room share the single Activities group. Their names are
+                ' prefixed with the room ID and room name, as device commands are with their
+                ' device's, so an activity named the same in another room does not overwrite this one.
                 thisCommand.Group = "Activities"
                 ' Visual Basic does not interpret backslash escapes, so \x0D\x0A stays in the
                 ' command as literal text.
                 thisCommand.Command = "GET /redeye/rooms/" & CurrentRoomID & "/activities/launch?activityId=" & thisActivityID & " HTTP/1.0\x0D\x0A"
-                thisCommand.Name = thisActivityName
+                thisCommand.Name = CurrentRoomID & "_" & CurrentRoomName & "_" & thisActivityName
                 AddCommandToDevice(thisCommand, Device, True)
 
                 m = theReply.IndexOf("name=""", m + 1)

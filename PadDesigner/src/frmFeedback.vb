@@ -182,7 +182,7 @@ Public Class frmFeedback
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                 Dim tempStream As New FileStream(.FileName, FileMode.Open)
                 Dim tempFormatter As New BinaryFormatter
-                tempFormatter.Binder = New CommandFileBinder
+                tempFormatter.Binder = New SavedFileBinder
                 Dim tempArray As New ArrayList
                 Try
                     tempArray = tempFormatter.Deserialize(tempStream)
@@ -548,23 +548,4 @@ Public Class frmFeedback
         MessageBox.Show(C.ToString & " commands were assigned", rm.GetString("INFORMATION"), MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
-    Private NotInheritable Class CommandFileBinder
-        Inherits System.Runtime.Serialization.SerializationBinder
-        Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
-            Dim t As Type = Type.GetType(typeName & ", " & assemblyName, False)
-            If t Is Nothing OrElse Not IsAllowed(t) Then Throw New System.Runtime.Serialization.SerializationException(typeName)
-            Return t
-        End Function
-        Private Shared Function IsAllowed(t As Type) As Boolean
-            If t.IsArray Then Return IsAllowed(t.GetElementType())
-            If t.IsGenericType Then
-                If t.GetGenericTypeDefinition() IsNot GetType(List(Of )) Then Return False
-                For Each a As Type In t.GetGenericArguments()
-                    If Not IsAllowed(a) Then Return False
-                Next
-                Return True
-            End If
-            Return t.Assembly Is GetType(frmFeedback).Assembly OrElse t.IsPrimitive OrElse t Is GetType(String) OrElse t Is GetType(Decimal) OrElse t Is GetType(DateTime) OrElse t Is GetType(ArrayList)
-        End Function
-    End Class
 End Class

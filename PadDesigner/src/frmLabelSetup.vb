@@ -293,6 +293,7 @@ Public Class frmLabelSetup
         Dim Node2Delete As TreeNode
         Dim NodeLabelName As String = treeLabels.SelectedNode.Text
         Dim i As Integer = 0
+        Dim ComponentsToClear As New List(Of clsCentroDriverComponent)
 
         If treeLabels.SelectedNode.ImageIndex = 0 Then
             If treeLabels.SelectedNode.Nodes.Count > 0 Then
@@ -328,7 +329,7 @@ Public Class frmLabelSetup
         ' Every reference is checked before anything is removed. The first reference found refuses
         ' the delete and names where the label is used, so a refused delete leaves the label list
         ' unchanged. Driver component assignments do not block the delete; they are set to empty
-        ' instead.
+        ' once nothing has refused it.
         If treeLabels.SelectedNode.ImageIndex = 1 Then
             If MessageBox.Show(rm.GetString("String786"), rm.GetString("WARNING"), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question) <> System.Windows.Forms.DialogResult.Yes Then
                 Exit Sub
@@ -394,7 +395,7 @@ Public Class frmLabelSetup
                 Next
                 For Each c As clsCentroDriverComponent In d.CentroDriverComponents
                     If c.Type = VariableType.Label And c.AssignedVariable = NodeLabelName Then
-                        c.AssignedVariable = ""
+                        ComponentsToClear.Add(c)
                     End If
                 Next
                 For Each a As Object In d.ActionConditions
@@ -430,7 +431,7 @@ Public Class frmLabelSetup
                 For Each cps As clsComPortSettings In d.ComPortSettings
                     For Each comp As clsCentroDriverComponent In cps.CentroDriverComponents
                         If comp.Type = VariableType.Label And comp.AssignedVariable = NodeLabelName Then
-                            comp.AssignedVariable = ""
+                            ComponentsToClear.Add(comp)
                         End If
                     Next
                     For Each a As Object In cps.ActionConditions
@@ -488,6 +489,9 @@ Public Class frmLabelSetup
                         Next
                     End If
                 Next
+            Next
+            For Each c As clsCentroDriverComponent In ComponentsToClear
+                c.AssignedVariable = ""
             Next
             ' i was the page-action loop counter above, so it must be reset before it is used as
             ' the list index.

@@ -15,6 +15,7 @@ Partial Public Class frmMain
 #End Region
 
     Private Sub ButtonItem54_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonItem54.Click
+        If CurrentPageID < 0 Then Exit Sub
         Dim x As Integer
         Dim b As Bar
         Dim i As DockContainerItem
@@ -95,6 +96,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ButtonItem56_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonItem56.Click
+        If CurrentPageID < 0 Then Exit Sub
         Dim b As Bar
         Dim i As DockContainerItem
         Dim po As clsPage

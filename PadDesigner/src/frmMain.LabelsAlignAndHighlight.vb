@@ -77,6 +77,7 @@ Partial Public Class frmMain
     ''' counts as selected when its flat border is wider than zero.
     ''' </summary>
     Private Sub ButtonItem50_Click(sender As System.Object, e As System.EventArgs) Handles ButtonItem50.Click
+        If CurrentPageID < 0 Then Exit Sub
         Dim Pages As clsProject
         Dim Page As clsPage
         Dim MoveToMove As Integer
@@ -154,6 +155,7 @@ Partial Public Class frmMain
     ''' Aligns the highlighted objects to the largest bottom edge among them.
     ''' </summary>
     Private Sub ButtonItem52_Click(sender As System.Object, e As System.EventArgs) Handles ButtonItem52.Click
+        If CurrentPageID < 0 Then Exit Sub
         Dim Pages As clsProject
         Dim Page As clsPage
         Dim MoveToMove As Integer

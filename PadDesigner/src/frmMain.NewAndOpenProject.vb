@@ -332,6 +332,7 @@ Partial Public Class frmMain
                 'Load in project file
                 Dim fsx As New FileStream(theFile, FileMode.Open)
                 Dim formatter As BinaryFormatter = New BinaryFormatter
+                formatter.Binder = New SavedFileBinder
 
                 Try
                     p = formatter.Deserialize(fsx)

@@ -127,6 +127,7 @@ Partial Public Class frmMain
                         zentry.Extract(MS)
                         MS.Seek(0, SeekOrigin.Begin)
                         Dim FMT As New BinaryFormatter
+                        FMT.Binder = New SavedFileBinder
                         ListObjects = FMT.Deserialize(MS)
 
                         MS.Close()

@@ -226,6 +226,7 @@ Partial Public Class frmMain
             fs = New FileStream(FromFile, FileMode.Open)
             Dim f As BinaryFormatter
             f = New BinaryFormatter
+            f.Binder = New SavedFileBinder
             Try
                 dev = f.Deserialize(fs)
 

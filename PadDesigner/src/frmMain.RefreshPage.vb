@@ -67,6 +67,7 @@ Partial Public Class frmMain
     ''' left edges meet the left-most one, and writes each new X to the page data.
     ''' </summary>
     Private Sub ButtonItem53_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem53.Click
+        If CurrentPageID < 0 Then Exit Sub
 
         Dim objProject As clsProject = modGeneral.Projects.Item(modGeneral.CurrentProjectID)
         Dim objPage As clsPage = objProject.Pages.Item(modGeneral.CurrentPageID)
@@ -158,6 +159,7 @@ Partial Public Class frmMain
     ''' Works like the left alignment, but lines up right edges on the right-most one.
     ''' </summary>
     Private Sub ButtonItem55_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem55.Click
+        If CurrentPageID < 0 Then Exit Sub
 
         Dim objProject As clsProject = modGeneral.Projects.Item(modGeneral.CurrentProjectID)
         Dim objPage As clsPage = objProject.Pages.Item(modGeneral.CurrentPageID)
@@ -242,6 +244,7 @@ Partial Public Class frmMain
     ''' horizontal line, and writes each new Y to the page data.
     ''' </summary>
     Private Sub ButtonItem51_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem51.Click
+        If CurrentPageID < 0 Then Exit Sub
 
         Dim objProject As clsProject = modGeneral.Projects.Item(modGeneral.CurrentProjectID)
         Dim objPage As clsPage = objProject.Pages.Item(modGeneral.CurrentPageID)

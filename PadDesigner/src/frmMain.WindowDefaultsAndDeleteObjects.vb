@@ -135,6 +135,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ButtonItem57_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonItem57.Click
+        If CurrentPageID < 0 Then Exit Sub
         Dim bar1 As Bar
         Dim ctrDockContainer As DockContainerItem
         Dim tmpPageInfo As PageInfo

@@ -327,6 +327,7 @@ Public Class frmNumberCustomActions
             If .ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
             stream = New System.IO.FileStream(.FileName, IO.FileMode.Open, IO.FileAccess.Read)
             formatter = New BinaryFormatter
+            formatter.Binder = New SavedFileBinder
             temp = New ArrayList
             Try
                 temp = DirectCast(formatter.Deserialize(stream), ArrayList)

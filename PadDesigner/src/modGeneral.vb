@@ -535,6 +535,30 @@ Cleanup5:
     End Sub
 
     ''' <summary>
+    ''' Reads files from other hands (projects, devices, command and number files, object packages)
+    ''' only as the program's own types and the plain types they hold.
+    ''' </summary>
+    Friend NotInheritable Class SavedFileBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+        Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
+            Dim t As Type = Type.GetType(typeName & ", " & assemblyName, False)
+            If t Is Nothing OrElse Not IsAllowed(t) Then Throw New System.Runtime.Serialization.SerializationException(typeName)
+            Return t
+        End Function
+        Private Shared Function IsAllowed(t As Type) As Boolean
+            If t.IsArray Then Return IsAllowed(t.GetElementType())
+            If t.IsGenericType Then
+                If t.GetGenericTypeDefinition() IsNot GetType(List(Of )) Then Return False
+                For Each a As Type In t.GetGenericArguments()
+                    If Not IsAllowed(a) Then Return False
+                Next
+                Return True
+            End If
+            Return t.Assembly Is GetType(clsProject).Assembly OrElse t.IsPrimitive OrElse t Is GetType(String) OrElse t Is GetType(Decimal) OrElse t Is GetType(DateTime) OrElse t Is GetType(ArrayList) OrElse t Is GetType(Color) OrElse t Is GetType(Bitmap)
+        End Function
+    End Class
+
+    ''' <summary>
     ''' Restores the flag window's saved size from the current user's registry. The key must exist:
     ''' OpenSubKey returns Nothing for a missing key, and the first GetValue then throws. The size
     ''' is set before maximising, so it is the size the window returns to when restored.
@@ -1907,6 +1931,8 @@ Cleanup5:
 
         Catch ex As Exception
 
+            ' When the error image itself fails, there is no image to give.
+            If fileName = "Generic_Image_Error.png" And Directory = PROGRAM_DIR Then Return Nothing
             Return modGeneral.Getimage("Generic_Image_Error.png", PROGRAM_DIR, Height, Width, False, False)
 
         End Try

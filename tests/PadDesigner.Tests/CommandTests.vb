@@ -91,6 +91,18 @@ Public Class CommandTests
                     AnswerFileDialog(Path.Combine(folder, "codes.xml"))
                     AnswerMessage(DialogResult.Yes)
                     RaiseOn(f.Button7, "OnClick", EventArgs.Empty)
+
+                    ' A code file cut off inside a code's name ends the reading; nothing is imported.
+                    IO.File.WriteAllText(Path.Combine(folder, "cut.xml"), "<Codes><Code name=""Tv Off""")
+                    AnswerFileDialog(Path.Combine(folder, "cut.xml"))
+                    RaiseOn(f.Button7, "OnClick", EventArgs.Empty)
+                    ' A command file that holds an object of another kind is not read.
+                    Using s = File.Create(Path.Combine(folder, "other.dc1"))
+                        Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(s, New ArrayList From {New PadDesigner.clsCommand With {.Name = "Other"}, New Version(1, 0)})
+                    End Using
+                    AnswerFileDialog(Path.Combine(folder, "other.dc1"))
+                    f.Button12.PerformClick()
+                    Assert.Contains("The file could not be read.", Messages)
                 End Sub)
             Assert.Equal({"Power=PWR", "Input=IN 1", "Mute=MUTE", "Tv On=sendir,1:1,1,38000,1,1,21,64,21,3000"},
                          d.Commands.Cast(Of PadDesigner.clsCommand)().Select(Function(c) c.Name & "=" & c.Command))
@@ -315,7 +327,9 @@ Public Class IRCodeTests
         Dim main = StartMain()
         Try
             Using web As New WebStandIn
-                web.Serve("/redeye/rooms/index.html", Text.Encoding.UTF8.GetBytes("<rooms><room name=""Den"" roomId=""1"" /></rooms>"))
+                web.Serve("/redeye/rooms/index.html", Text.Encoding.UTF8.GetBytes("<rooms><room name=""Den"" roomId=""1"" /><room name=""Kitchen"" roomId=""2"" /></rooms>"))
+                web.Serve("/redeye/rooms/2/activities", Text.Encoding.UTF8.GetBytes("<activities><activity name=""Watch TV"" activityId=""8"" /></activities>"))
+                web.Serve("/redeye/rooms/2/devices", Text.Encoding.UTF8.GetBytes("<devices></devices>"))
                 web.Serve("/redeye/rooms/1/activities", Text.Encoding.UTF8.GetBytes("<activities><activity name=""Watch TV"" activityId=""7"" /></activities>"))
                 web.Serve("/redeye/rooms/1/devices/index.html", Text.Encoding.UTF8.GetBytes("<devices><device displayName=""TV"" deviceId=""5"" /></devices>"))
                 web.Serve("/redeye/rooms/1/devices/5/commands", Text.Encoding.UTF8.GetBytes("<commands><command commandId=""9"" name=""Power"" toggles=""no""></command></commands>"))
@@ -331,7 +345,9 @@ Public Class IRCodeTests
                         f.Button13.PerformClick()
                     End Sub)
                 Assert.Equal({"Commands", "Activities", "5_TV"}, d.CommandGroups.Cast(Of PadDesigner.clsCommandGroup)().Select(Function(g) g.Name))
-                Assert.Equal({"Activities:Watch TV=GET /redeye/rooms/1/activities/launch?activityId=7 HTTP/1.0\x0D\x0A", "5_TV:5_TV_Power=GET /redeye/rooms/1/devices/5/commands/send?commandId=9 HTTP/1.0\x0D\x0A"},
+                ' An activity of the same name in another room is a command of its own.
+                Assert.Equal({"Activities:1_Den_Watch TV=GET /redeye/rooms/1/activities/launch?activityId=7 HTTP/1.0\x0D\x0A", "5_TV:5_TV_Power=GET /redeye/rooms/1/devices/5/commands/send?commandId=9 HTTP/1.0\x0D\x0A",
+                              "Activities:2_Kitchen_Watch TV=GET /redeye/rooms/2/activities/launch?activityId=8 HTTP/1.0\x0D\x0A"},
                              d.Commands.Cast(Of PadDesigner.clsCommand)().Select(Function(c) c.Group & ":" & c.Name & "=" & c.Command))
             End Using
         Finally

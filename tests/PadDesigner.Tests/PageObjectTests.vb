@@ -8,11 +8,12 @@ Public Class PageObjectTests
             Dim home As PadDesigner.clsPage = p.Pages(0)
             ImageSet("Lamps", "lamp.png", 100, 50)
             ImageSet("Lamps", "photo.png", 120, 90)
+            ImageSet("Lamps", "rule.png", 1000, 1)   ' too thin to shrink: listed without a picture
             ClickNode(main, PageNode(main, 0, "O"))
 
             main.ButtonItem9.RaiseClick()
             OpenImageFolder(main, "Lamps")
-            Assert.Equal({"lamp.png", "photo.png"}, main.ItemPanelImages.Items.Cast(Of DevComponents.DotNetBar.BaseItem).Select(Function(i) i.Text).OrderBy(Function(t) t))
+            Assert.Equal({"lamp.png", "photo.png", "rule.png"}, main.ItemPanelImages.Items.Cast(Of DevComponents.DotNetBar.BaseItem).Select(Function(i) i.Text).OrderBy(Function(t) t))
             main.txtPreviewText.Text = "Lamp"
             Hover(main, "lamp.png")
             DropPreview(main, 100, 200)
@@ -207,6 +208,12 @@ Public Class PageObjectTests
             Dim o = home.Objects.Cast(Of PadDesigner.clsPageObject).ToList()
             Dim xs = Function() o.Select(Function(x) x.Portrait_X).ToArray()
             Dim ys = Function() o.Select(Function(x) x.Portrait_Y).ToArray()
+            ' With the project chosen in the tree no page is current: aligning and spacing do nothing.
+            ClickNode(main, main.treeProjects.Nodes(0))
+            For Each b In {main.ButtonItem50, main.ButtonItem51, main.ButtonItem52, main.ButtonItem53, main.ButtonItem54, main.ButtonItem55, main.ButtonItem56, main.ButtonItem57}
+                b.RaiseClick()
+            Next
+            ClickNode(main, PageNode(main, 0, "O"))
             ' With nothing selected, centring moves nothing.
             main.ButtonItem51.RaiseClick()
             main.ButtonItem54.RaiseClick()

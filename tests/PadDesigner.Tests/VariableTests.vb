@@ -155,6 +155,9 @@ Public Class VariableTests
                 End Sub)
             Dim a As PadDesigner.clsAction = CType(p.Pages(0), PadDesigner.clsPage).StartupActions(0)
             Assert.Equal(PadDesigner.ActionTypes.SendVirtualLabelCommand, a.Type)
+            main.ButtonItem17.RaiseClick()
+            Dim link As New PadDesigner.clsCentroDriverComponent With {.Type = PadDesigner.VariableType.Label, .AssignedVariable = "Heading"}
+            CType(p.Devices(0), PadDesigner.clsDevice).CentroDriverComponents.Add(link)
 
             InDialog(Of PadDesigner.frmLabelSetup)(AddressOf main.ButtonItem140.RaiseClick,
                 Sub(f)
@@ -168,6 +171,7 @@ Public Class VariableTests
                 End Sub)
             Assert.Equal("Heading", a.Target)
             Assert.Contains("Cannot remove - in use within the startup actions of page Home", Messages)
+            Assert.Equal("Heading", link.AssignedVariable)   ' a refused delete leaves the driver's link
             Assert.Equal("Heading@General,Status@Texts,Label 0@General", Names(p.Labels))
         Finally
             main.Dispose()
