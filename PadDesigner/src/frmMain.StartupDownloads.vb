@@ -443,7 +443,8 @@ Partial Public Class frmMain
                         Try
                             File.Delete(thefile.FullName)
                         Catch ex As Exception
-
+                            ' A zip that can't be deleted stays, and the loop goes on to the next file rather than find it again.
+                            Continue For
                         End Try
 
                         GoTo NewLoop

@@ -962,6 +962,31 @@ Cleanup5:
             aAction.ActionClassType = ActionClassTypes.AppLoad
         Next
 
+        If p.FlagGroups Is Nothing Then
+            p.FlagGroups = New ArrayList
+
+            Dim flagGroup As New clsFlagGroup
+            flagGroup.Name = rm.GetString("General")
+            p.FlagGroups.Add(flagGroup)
+
+            Dim newFlags As New ArrayList
+
+            ' Files without flag groups stored flags as plain names. Each name is rebuilt as a
+            ' clsFlagVariable in the "General" group, and the list is replaced before the flags are
+            ' numbered below.
+            For Each o As Object In p.Flags
+
+                Dim theFlag As New clsFlagVariable
+                theFlag.Name = CType(o, String)
+                theFlag.GroupName = rm.GetString("General")
+                newFlags.Add(theFlag)
+
+            Next
+
+            p.Flags = newFlags
+
+        End If
+
         ' New thing for version 2.138
         counter = 1
         ' Gives each flag without a processor ID (0 or negative) a unique one above the current
@@ -1007,30 +1032,6 @@ Cleanup5:
                 counter += 1
             End If
         Next
-
-        If p.FlagGroups Is Nothing Then
-            p.FlagGroups = New ArrayList
-
-            Dim flagGroup As New clsFlagGroup
-            flagGroup.Name = rm.GetString("General")
-            p.FlagGroups.Add(flagGroup)
-
-            Dim newFlags As New ArrayList
-
-            ' Files without flag groups stored flags as plain names. Each name is rebuilt as a
-            ' clsFlagVariable in the "General" group, and the list is replaced.
-            For Each o As Object In p.Flags
-
-                Dim theFlag As New clsFlagVariable
-                theFlag.Name = CType(o, String)
-                theFlag.GroupName = rm.GetString("General")
-                newFlags.Add(theFlag)
-
-            Next
-
-            p.Flags = newFlags
-
-        End If
 
         If p.LabelGroups Is Nothing Then
             p.LabelGroups = New ArrayList
@@ -1888,19 +1889,20 @@ Cleanup5:
             Else
 
                 fs = New System.IO.FileStream(imagePath, IO.FileMode.Open, IO.FileAccess.Read)
-                b1 = New Bitmap(fs)
+                ' Read into memory, so that a bitmap given back at full size keeps its source open.
+                mstream = New System.IO.MemoryStream
+                fs.CopyTo(mstream)
+                mstream.Position = 0
+                b1 = New Bitmap(mstream)
 
             End If
 
             ' The full-size bitmap is returned when no size is asked for (0 × 0 without Retina) or
-            ' when ReturnOriginalImageSizeforWeb is set.
+            ' when ReturnOriginalImageSizeforWeb is set. The memory stream stays open, as the bitmap
+            ' reads from it for as long as it lives.
             If (Height = 0 And Width = 0 And Retina = False) Or ReturnOriginalImageSizeforWeb Then
                 If Not fs Is Nothing Then
                     fs.Close()
-                End If
-
-                If Not mstream Is Nothing Then
-                    mstream.Close()
                 End If
 
                 Return b1

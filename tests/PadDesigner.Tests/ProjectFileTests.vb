@@ -60,14 +60,31 @@ Public Class ProjectFileTests
                 key.DeleteValue(v, False)
             Next
             key.SetValue("RecentFile1", recent)
+            ' A zip that can't be deleted is unpacked and stays; should it be read again and again,
+            ' it is freed after ten times.
+            Dim locked = "/JalneRo Resources/Downloaded Files/Locked.zip"
+            Directory.CreateDirectory(Path.GetDirectoryName(locked))
+            File.WriteAllBytes(locked, Zip({New KeyValuePair(Of String, Byte())("Images/locked.txt", {4})}))
+            Process.Start("chattr", "+i """ & locked & """").WaitForExit()
+            Dim unlock As New Timer With {.Interval = 20}
+            AddHandler unlock.Tick, Sub()
+                                        If Messages.Where(Function(m) m.Contains("Locked.zip")).Count() >= 10 Then Process.Start("chattr", "-i """ & locked & """").WaitForExit()
+                                    End Sub
+            unlock.Start()
             Dim main = StartMain()
+            unlock.Dispose()
+            Process.Start("chattr", "-i """ & locked & """").WaitForExit()
             Try
+                Assert.Equal({4}, File.ReadAllBytes(HOME_DIR & "Images/locked.txt"))
+                File.Delete(HOME_DIR & "Images/locked.txt")
+                Assert.InRange(Messages.Where(Function(m) m.Contains("Locked.zip")).Count(), 1, 9)
+                Assert.Equal({"Locked.zip"}, Directory.GetFiles(HOME_DIR & "Downloaded Files").Select(AddressOf Path.GetFileName))
+                File.Delete(locked)
                 Assert.Contains("A newer version of this software is available (2.5) - would you like to download it now?", Messages)
                 For Each s In sets
                     Assert.Equal({1, 2, 3}, File.ReadAllBytes(HOME_DIR & s.Value))
                     Assert.Contains("GET /files/" & s.Key & ".zip", web.Log)
                 Next
-                Assert.Empty(Directory.GetFiles(HOME_DIR & "Downloaded Files"))
                 Assert.Equal("True", Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\JalneRo\\PadDesigner").GetValue("DeviceLibrary1Downloaded"))
                 Assert.False(PRO_VERSION OrElse TRIAL_VERSION OrElse JALNERO_PROCESSOR_ENABLED)
                 Assert.Contains("Amp", main.ButtonItem17.SubItems.Cast(Of DevComponents.DotNetBar.BaseItem).Select(Function(b) b.Text))
@@ -203,6 +220,18 @@ Public Class ProjectFileTests
             Assert.Equal({"Home", "Page 1"}, again.Pages.Cast(Of clsPage).Select(Function(g) g.Name))
             Assert.Equal(192, again.Pages(1).Objects(0).Width)
             Assert.True(IO.File.Exists(file & Now.ToString("yyyyMMdd")))
+            ' A file from before flag groups holds its flags as plain names.
+            Dim old = Path.Combine(Folder, "Old.pad")
+            Using s = IO.File.Create(old)
+                Dim o As New clsProject With {.Filename = old, .FlagGroups = Nothing, .Flags = New ArrayList From {"Night"}}
+                o.Pages.Add(New clsPage With {.Name = "Home"})
+                Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(s, o)
+            End Using
+            main.OpenFileDialog2.FileName = old
+            AcceptNextFileDialog()
+            main.ButtonItem3.RaiseClick()
+            Dim flag As PadDesigner.clsFlagVariable = CType(Projects(CurrentProjectID), clsProject).Flags(0)
+            Assert.Equal({"Night", "1"}, {flag.Name, CStr(flag.ProcessorID)})
         Finally
             main.Dispose()
         End Try
